@@ -1,0 +1,47 @@
+''' <summary>
+''' Splits an address into a local part (Email) and a domain.
+''' </summary>
+Public Class Mailbox
+    Private _email As String
+    Private _domain As String
+    Private _address As String
+
+    ''' <summary>
+    ''' The argument must not be Nothing, because Trim is called on it. Domain and Email come from
+    ''' the untrimmed text, while ToString returns it trimmed.
+    ''' </summary>
+    Public Sub New(ByVal RFC822Address As String)
+        _domain = GetDomain(RFC822Address)
+        _address = RFC822Address.Trim
+        Try
+            _email = RFC822Address.Substring(0, RFC822Address.IndexOf("@"))
+        Catch ex As Exception
+            _email = RFC822Address
+        End Try
+    End Sub
+
+    Public ReadOnly Property Email() As String
+        Get
+            Return _email
+        End Get
+    End Property
+
+    Public ReadOnly Property Domain() As String
+        Get
+            Return _domain
+        End Get
+    End Property
+
+    Public Overrides Function ToString() As String
+        Return (_address)
+    End Function
+    Private Function GetDomain(ByVal email As String) As String
+        Dim myDomain As String
+        Try
+            myDomain = email.Substring(email.IndexOf("@") + 1)
+        Catch ex As Exception
+            myDomain = email
+        End Try
+        Return myDomain
+    End Function
+End Class

@@ -1,0 +1,35 @@
+Public Class Mailbox
+    Private _email As String
+    Private _domain As String
+    Private _address As String
+
+    Sub New(ByVal RFC822Address As String)
+        _domain = GetDomain(RFC822Address)
+        _address = RFC822Address.Trim
+        ' Without an "@", IndexOf returns -1 and this Substring throws
+        ' ArgumentOutOfRangeException.
+        _email = RFC822Address.Substring(0, RFC822Address.IndexOf("@"))
+    End Sub
+
+    Public ReadOnly Property Email() As String
+        Get
+            Return _email
+        End Get
+    End Property
+
+    Public ReadOnly Property Domain() As String
+        Get
+            Return _domain
+        End Get
+    End Property
+
+    Public Overrides Function ToString() As String
+        Return _address
+    End Function
+
+    Private Function GetDomain(ByVal email As String) As String
+        ' The split is at the first "@", so "a@b@c" gives domain "b@c".
+        Return email.Substring(email.IndexOf("@") + 1)
+    End Function
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class user_help_options
+    Inherits BasePage
+    
+End Class

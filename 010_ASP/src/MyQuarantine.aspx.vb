@@ -1,0 +1,4 @@
+Partial Public Class user_help_quarantine
+    Inherits BasePage
+    
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Has no members of its own; all page behaviour comes from BasePage.
+''' </summary>
+Public Class admin_help_blockedlist
+    Inherits BasePage
+End Class

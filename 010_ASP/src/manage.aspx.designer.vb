@@ -1,0 +1,7 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class user_help_manage
+    Protected WithEvents Localize1 As Global.System.Web.UI.WebControls.Localize
+End Class

@@ -1,0 +1,3 @@
+Public Partial Class user_help_manage
+    Inherits BasePage
+End Class

@@ -1,0 +1,68 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class user_safelist
+
+    '''<summary>
+    '''PageTitle control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents PageTitle As Global.System.Web.UI.WebControls.Label
+
+    '''<summary>
+    '''Ctl_userlist1 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents Ctl_userlist1 As Global.ASP.controls_ctl_userlist_ascx
+
+    '''<summary>
+    '''HelpButton control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents HelpButton As Global.System.Web.UI.WebControls.ImageButton
+
+    '''<summary>
+    '''Safelist1 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents Safelist1 As Global.ASP.controls_safelist_ascx
+
+    '''<summary>
+    '''MyPanel control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents MyPanel As Global.System.Web.UI.WebControls.Panel
+
+    '''<summary>
+    '''Callback1 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents Callback1 As Global.ComponentArt.Web.UI.CallBack
+
+    '''<summary>
+    '''User1 control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents User1 As Global.ASP.controls_user_ascx
+End Class

@@ -1,0 +1,6 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class user_help_safelist
+    Protected WithEvents Localize1 As Global.System.Web.UI.WebControls.Localize
+End Class

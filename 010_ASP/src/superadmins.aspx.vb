@@ -1,0 +1,4 @@
+Partial Public Class system_help_superadmins
+    Inherits Page
+
+End Class
