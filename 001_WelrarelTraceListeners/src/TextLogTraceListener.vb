@@ -25,7 +25,7 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
             '$Begin
             _IncludeTimeStamp = True
             'Lesen der aktuellen Konfigurationsdaten
-            Dim MyConfigFile As String = System.Reflection.Assembly.GetCallingAssembly.Location & ".config"
+            Dim MyConfigFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
             Dim MyDocument As New XmlDocument
             ' With no resolver, external DTDs and entities referenced by the file are not fetched.
             MyDocument.XmlResolver = Nothing
@@ -218,9 +218,9 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
         Close()
 
         'Configview : Lösche die existierende MaxNumber Datei
-        Dim MyString As String = Directory & "\" & FilePrefix & FileSuffix
-        If File.Exists(Directory & "\" & FilePrefix & MaxNumber.ToString & FileSuffix) Then
-            File.Delete(Directory & "\" & FilePrefix & MaxNumber.ToString & FileSuffix)
+        Dim MyString As String = Path.Combine(Directory, FilePrefix & FileSuffix)
+        If File.Exists(Path.Combine(Directory, FilePrefix & Format(MaxNumber, "0#") & FileSuffix)) Then
+            File.Delete(Path.Combine(Directory, FilePrefix & Format(MaxNumber, "0#") & FileSuffix))
         End If
 
         'Configview : Rotiere die Dateien anhand der Dateinamen um 1.
@@ -231,10 +231,10 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
         ' digits. Copying with overwrite leaves each source file in place.
         For MyNewNumber = MaxNumber To 1 Step -1
             'Configview : Wenn die Datei existiert kopieren einen Sicherungslauf durchführen
-            If File.Exists(Directory & "\" & FilePrefix & Format(MyNewNumber - 1, "0#") & FileSuffix) Then
-                Dim MyCopyFile As String = Directory & "\" & FilePrefix & Format(MyNewNumber - 1, "0#") & FileSuffix
+            If File.Exists(Path.Combine(Directory, FilePrefix & Format(MyNewNumber - 1, "0#") & FileSuffix)) Then
+                Dim MyCopyFile As String = Path.Combine(Directory, FilePrefix & Format(MyNewNumber - 1, "0#") & FileSuffix)
                 'Configview : Schreibe die Werte in die Ziel-Datei
-                File.Copy(MyCopyFile, Directory & "\" & FilePrefix & Format(MyNewNumber, "0#") & FileSuffix, True)
+                File.Copy(MyCopyFile, Path.Combine(Directory, FilePrefix & Format(MyNewNumber, "0#") & FileSuffix), True)
             End If
         Next
 
@@ -242,7 +242,7 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
         If File.Exists(MyString) Then
             ' The main log always becomes backup 01, replacing whatever the loop just copied
             ' there.
-            File.Copy(MyString, Directory & "\" & FilePrefix & "01" & FileSuffix, True)
+            File.Copy(MyString, Path.Combine(Directory, FilePrefix & "01" & FileSuffix), True)
         End If
 
         'Configview : Öffne das Trace Log
@@ -356,11 +356,11 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
                 Dim TempString As String
                 TempString = Assembly.GetCallingAssembly.Location
                 ' For example, C:\App\Lib.dll gives C:\App.
-                TempString = TempString.Substring(0, TempString.LastIndexOf("\"))
+                TempString = Path.GetDirectoryName(TempString)
                 _Directory = TempString
             End If
             'Configview : Schneide einen evtl. Backslash nach dem Verzeichnis raus.
-            If _Directory.LastIndexOf("\") = _Directory.Length - 1 Then
+            If _Directory.LastIndexOf(Path.DirectorySeparatorChar) = _Directory.Length - 1 Then
                 _Directory = _Directory.Substring(0, _Directory.Length - 1)
 
             End If

@@ -1,0 +1,42 @@
+Imports Welrarel.TraceListeners
+
+Public Class TextLogTests
+
+    Private Shared Function NewDir() As String
+        Dim d = Path.Combine(Path.GetTempPath(), "sc-log-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    <Fact>
+    Public Sub TraceLinesLandInTheConfiguredFile()
+        Dim d = NewDir()
+        Dim listener As New TextLogTraceListener("directoryName=" & d & ", maxFileSize=1, maxFileCount=3, filePrefix=Agent")
+        Trace.Listeners.Add(listener)
+        Try
+            Trace.WriteLine("first line", "Info")
+        Finally
+            Trace.Listeners.Remove(listener)
+            listener.Close()
+        End Try
+        Dim text = File.ReadAllText(Path.Combine(d, "Agent.log"))
+        Assert.Contains("first line", text)
+    End Sub
+
+    <Fact>
+    Public Sub FileRotatesIntoNumberedBackupsAndKeepsAtMostMaxNumber()
+        Dim d = NewDir()
+        Dim listener As New TextLogTraceListener("directoryName=" & d & ", maxFileSize=1, maxFileCount=2, filePrefix=Rot")
+        For i = 1 To 40
+            listener.WriteLine("line " & i.ToString("000") & New String("x"c, 200))
+        Next
+        listener.Close()
+        Assert.True(File.Exists(Path.Combine(d, "Rot.log")))
+        Assert.True(File.Exists(Path.Combine(d, "Rot01.log")))
+        Assert.Contains("line 040", File.ReadAllText(Path.Combine(d, "Rot.log")))
+        Assert.DoesNotContain("line 040", File.ReadAllText(Path.Combine(d, "Rot01.log")))
+        ' maxFileCount=2: backup 02 is deleted before each rotation, so none above 02 is left.
+        Assert.False(File.Exists(Path.Combine(d, "Rot03.log")))
+        Assert.True(New FileInfo(Path.Combine(d, "Rot.log")).Length <= 1024 + 300)
+    End Sub
+End Class
