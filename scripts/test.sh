@@ -1,6 +1,8 @@
 #!/bin/bash
-# Builds the solution and runs every test.
+# Builds the solution, starts the servers the tests need, runs every test, and ends the servers.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build SpamCenter.slnx -nologo -v q
+trap 'bash scripts/smtp-stop.sh' EXIT
+bash scripts/smtp-start.sh
 dotnet test SpamCenter.slnx --no-build -nologo

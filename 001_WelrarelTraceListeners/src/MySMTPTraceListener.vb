@@ -4,8 +4,7 @@ Imports System.Text
 Imports System.IO
 
 ''' <summary>
-''' Speaks SMTP directly over a TcpClient. Write needs Stream, which only Connect assigns, so a
-''' successful Connect must come before any message.
+''' Speaks SMTP directly over a TcpClient. Each Write connects, sends the message and quits.
 ''' </summary>
 Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
 
@@ -21,11 +20,17 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
     ''' <summary>
     ''' Das Tracelistener could be initialised with commadelimited string
     ''' </summary>
-    ''' <param name="initializationData"></param>
+    ''' <param name="initializationData">property=value pairs, e.g. "SMTPServer=mail, Port=25, From=a@b, To=c@d, Subject=Trace, User=u, Password=p"</param>
     ''' <remarks></remarks>
     Sub New(ByVal initializationData As String)
         MyBase.New()
         Client = New TcpClient
+        For Each entry As String In initializationData.Split(","c)
+            Dim pair() As String = entry.Split(New Char() {"="c}, 2)
+            If pair.Length = 2 Then CallByName(Me, pair(0).Trim, CallType.Let, pair(1).Trim)
+        Next
+        ' A user in the settings turns authentication on.
+        _Authenticate = Not String.IsNullOrEmpty(_User)
     End Sub
 
     Sub New(ByVal ServerName As String, ByVal Port As Integer)
@@ -42,20 +47,24 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
         _Port = Port
         _User = User
         _Password = Pass
-        ' Only this constructor turns authentication on.
+        ' This constructor, or a User in the initialization data, turns authentication on.
         _Authenticate = True
     End Sub
 
     Public Overrides Sub Write(ByVal message As String)
-        ' Each message goes out as header lines, then the message line, then the "." terminator.
-        ' Exactly one server reply is then read and checked.
+        ' Each message is one SMTP session: DATA, header lines, a blank line, the message line,
+        ' then the "." terminator, each reply read and checked, and QUIT.
+        Connect(_Server, Port)
+        Send(MailCommands.Data & ControlChars.CrLf)
+        CheckResponse(GetResponse)
         Send(MailCommands.Mailer & ControlChars.CrLf)
         Send(MailCommands.Date & Now.ToLongDateString & ControlChars.CrLf)
-        Send(MailCommands.Subject & _Subject & ControlChars.CrLf)
+        Send(MailCommands.Subject & _Subject & ControlChars.CrLf & ControlChars.CrLf)
         Send(message & ControlChars.CrLf)
         Send(MailCommands.End)
-        ' A failing reply closes the client and throws, so the next Write needs a new Connect.
+        ' A failing reply closes the client and throws; the next Write connects anew.
         CheckResponse(GetResponse)
+        Disconnect()
 
     End Sub
 
@@ -215,12 +224,15 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
     Private Function GetResponse() As String
         Dim StrRead As String
         Dim strRet As String = ""
-        ' Reads one byte at a time up to the CR. The LF after it stays in the stream, becomes the
-        ' first byte of the next reply, and is trimmed there.
+        ' Reads one byte at a time up to the LF; the lines of a multi-line reply ("250-...") are
+        ' read up to the last one ("250 ..."), which is returned.
         Do
-            StrRead = Chr(Stream.ReadByte).ToString
-            strRet &= StrRead
-        Loop Until StrRead = ControlChars.Cr
+            strRet = ""
+            Do
+                StrRead = Chr(Stream.ReadByte).ToString
+                strRet &= StrRead
+            Loop Until StrRead = ControlChars.Lf
+        Loop While strRet.Length > 3 AndAlso strRet.Chars(3) = "-"c
 
         strRet = strRet.Trim(ControlChars.CrLf)
         Return strRet
@@ -242,12 +254,14 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
             ServerCode = 0
         End Try
 
-        ' Only 250, 354, 221 and 334 pass. Any other code closes the client, clears Connected and
+        ' Only 220, 235, 250, 354, 221 and 334 pass. Any other code closes the client, clears Connected and
         ' throws an ApplicationException carrying the reply.
         If Not (ServerCode = MailCommands.ServerOK Or _
                 ServerCode = MailCommands.DataOK Or _
                 ServerCode = MailCommands.QuitOK Or _
-                ServerCode = MailCommands.LoginOK) Then
+                ServerCode = MailCommands.LoginOK Or _
+                ServerCode = MailCommands.Ready Or _
+                ServerCode = MailCommands.AuthOK) Then
             Client.Close()
             Connected = False
             Throw New ApplicationException("Response " & Response & _
@@ -262,6 +276,7 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
             Disconnect()
         End If
 
+        Client = New TcpClient
         Client.Connect(ServerName, Port)
         ' Every command sent here is followed by reading and checking exactly one reply, which
         ' keeps client and server in step.
@@ -277,19 +292,21 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
 
         ' Authenticate if required.
         If _Authenticate Then
-            ' Runs only when the four-argument constructor set _Authenticate. User, then password,
-            ' are each sent Base64 encoded.
-            Send(Convert.ToBase64String(Encoding.ASCII.GetBytes(_User)))
+            ' Runs only when a user was given. After AUTH LOGIN, user, then password, are each sent
+            ' Base64 encoded.
+            Send(MailCommands.Auth & ControlChars.CrLf)
+            CheckResponse(GetResponse)
+            Send(Convert.ToBase64String(Encoding.ASCII.GetBytes(_User)) & ControlChars.CrLf)
             CheckResponse(GetResponse)
 
-            Send(Convert.ToBase64String(Encoding.ASCII.GetBytes(_Password)))
+            Send(Convert.ToBase64String(Encoding.ASCII.GetBytes(_Password)) & ControlChars.CrLf)
             CheckResponse(GetResponse)
         End If
 
         ' Specify sender and recipient.
-        Send(MailCommands.From & _From & ControlChars.CrLf)
+        Send(MailCommands.From & "<" & _From & ">" & ControlChars.CrLf)
         CheckResponse(GetResponse)
-        Send(MailCommands.To & _To + ControlChars.CrLf)
+        Send(MailCommands.To & "<" & _To & ">" & ControlChars.CrLf)
         CheckResponse(GetResponse)
 
         ' Set only after every step succeeded. A failed step has already closed the client.
@@ -302,6 +319,7 @@ Public Class SMTPTraceListener : Inherits System.Diagnostics.TraceListener
             Send(MailCommands.Quit)
             CheckResponse(GetResponse)
             Connected = False
+            Client.Close()
         End If
     End Sub
 End Class
@@ -314,12 +332,13 @@ Friend Class MailCommands
     ' to send an Email via this method.
     Public Const User As String = "USER "
     Public Const Password As String = "PASS "
-    Public Const From As String = "MSG FROM "
-    Public Const [To] As String = "RCPT TO "
+    Public Const From As String = "MAIL FROM:"
+    Public Const [To] As String = "RCPT TO:"
     Public Const Data As String = "DATA"
-    Public Const [End] As String = "."
+    Public Const [End] As String = "." & ControlChars.CrLf
     Public Const HELLO As String = "EHLO "
-    Public Const Quit As String = "QUIT"
+    Public Const Quit As String = "QUIT" & ControlChars.CrLf
+    Public Const Auth As String = "AUTH LOGIN"
     Public Const [Date] As String = "DATE: "
     Public Const Mailer As String = "X-Mailer: Welrarel.TraceListener"
     Public Const Subject As String = "SUBJECT: "
@@ -332,5 +351,7 @@ Friend Class MailCommands
     Public Const LoginOK As Integer = 334
     Public Const DataOK As Integer = 354
     Public Const QuitOK As Integer = 221
+    Public Const Ready As Integer = 220
+    Public Const AuthOK As Integer = 235
 
 End Class

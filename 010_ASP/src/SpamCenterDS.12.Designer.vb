@@ -963,4 +963,32 @@ Partial Public Class SpamCenterDS
     Public Delegate Sub GetSiteMessagesRowChangeEventHandler(ByVal sender As Object, ByVal e As GetSiteMessagesRowChangeEvent)
     
     Public Delegate Sub LicenseDataRowChangeEventHandler(ByVal sender As Object, ByVal e As LicenseDataRowChangeEvent)
+    
+    Public Delegate Sub LicensesRowChangeEventHandler(ByVal sender As Object, ByVal e As LicensesRowChangeEvent)
+    
+    Public Delegate Sub ManagedMBsRowChangeEventHandler(ByVal sender As Object, ByVal e As ManagedMBsRowChangeEvent)
+    
+    Public Delegate Sub MessagesRowChangeEventHandler(ByVal sender As Object, ByVal e As MessagesRowChangeEvent)
+    
+    Public Delegate Sub ReportsRowChangeEventHandler(ByVal sender As Object, ByVal e As ReportsRowChangeEvent)
+    
+    Public Delegate Sub RSSMessagesRowChangeEventHandler(ByVal sender As Object, ByVal e As RSSMessagesRowChangeEvent)
+    
+    Public Delegate Sub SitesRowChangeEventHandler(ByVal sender As Object, ByVal e As SitesRowChangeEvent)
+    
+    Public Delegate Sub UserGroupsRowChangeEventHandler(ByVal sender As Object, ByVal e As UserGroupsRowChangeEvent)
+    
+    Public Delegate Sub UserGroupsInSiteRowChangeEventHandler(ByVal sender As Object, ByVal e As UserGroupsInSiteRowChangeEvent)
+    
+    Public Delegate Sub UserInfoRowChangeEventHandler(ByVal sender As Object, ByVal e As UserInfoRowChangeEvent)
+    
+    Public Delegate Sub UsersInRolesRowChangeEventHandler(ByVal sender As Object, ByVal e As UsersInRolesRowChangeEvent)
+    
+    Public Delegate Sub UsersInSiteRowChangeEventHandler(ByVal sender As Object, ByVal e As UsersInSiteRowChangeEvent)
+    
+    Public Delegate Sub WhiteListRowChangeEventHandler(ByVal sender As Object, ByVal e As WhiteListRowChangeEvent)
+    
+    Public Delegate Sub aspnet_MembershipRowChangeEventHandler(ByVal sender As Object, ByVal e As aspnet_MembershipRowChangeEvent)
+    
+    Public Delegate Sub getChartDataRowChangeEventHandler(ByVal sender As Object, ByVal e As getChartDataRowChangeEvent)
 End Class

@@ -1,69 +1,12 @@
 Option Strict Off
 Option Explicit On
 
-Namespace Welrarel.SpamCenter.DAL
 Partial Public Class SpamCenterDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class SitesDataTable
         Inherits Global.System.Data.DataTable
         Implements Global.System.Collections.IEnumerable
-        
-        Private columnsiteID As Global.System.Data.DataColumn
-        
-        Private columnadminID As Global.System.Data.DataColumn
-        
-        Private columnname As Global.System.Data.DataColumn
-        
-        Private columnwebURL As Global.System.Data.DataColumn
-        
-        Private columnmaxSpamAge As Global.System.Data.DataColumn
-        
-        Private columnallowUserChoiceSpamAge As Global.System.Data.DataColumn
-        
-        Private columnmaxUserSpamAge As Global.System.Data.DataColumn
-        
-        Private columnmaxSCL As Global.System.Data.DataColumn
-        
-        Private columnallowUserSCL As Global.System.Data.DataColumn
-        
-        Private columnminUserSCL As Global.System.Data.DataColumn
-        
-        Private columnemailFrom As Global.System.Data.DataColumn
-        
-        Private columnupdateIncludeSubjects As Global.System.Data.DataColumn
-        
-        Private columnupdateAllowUserChoice As Global.System.Data.DataColumn
-        
-        Private columnupdateFrequency As Global.System.Data.DataColumn
-        
-        Private columncreated As Global.System.Data.DataColumn
-        
-        Private columnallowShowImages As Global.System.Data.DataColumn
-        
-        Private columnuseAdAuthentication As Global.System.Data.DataColumn
-        
-        Private columnadServer As Global.System.Data.DataColumn
-        
-        Private columnadPath As Global.System.Data.DataColumn
-        
-        Private columndeleteInactiveUsers As Global.System.Data.DataColumn
-        
-        Private columndomain As Global.System.Data.DataColumn
-        
-        Private columnlogo As Global.System.Data.DataColumn
-        
-        Private columnadUser As Global.System.Data.DataColumn
-        
-        Private columnadPassword As Global.System.Data.DataColumn
-        
-        Public Event SitesRowChanging As SitesRowChangeEventHandler
-        
-        Public Event SitesRowChanged As SitesRowChangeEventHandler
-        
-        Public Event SitesRowDeleting As SitesRowChangeEventHandler
-        
-        Public Event SitesRowDeleted As SitesRowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function AddSitesRow(ByVal siteID As System.Guid, ByVal adminID As System.Guid, ByVal name As String, ByVal webURL As String, ByVal maxSpamAge As Byte, ByVal allowUserChoiceSpamAge As Boolean, ByVal maxUserSpamAge As Byte, ByVal maxSCL As Byte, ByVal allowUserSCL As Boolean, ByVal minUserSCL As Byte, ByVal emailFrom As String, ByVal updateIncludeSubjects As Boolean, ByVal updateAllowUserChoice As Boolean, ByVal updateFrequency As Byte, ByVal created As Date, ByVal allowShowImages As Boolean, ByVal useAdAuthentication As Boolean, ByVal adServer As String, ByVal adPath As String, ByVal deleteInactiveUsers As Integer, ByVal domain As String, ByVal logo As String, ByVal adUser As String, ByVal adPassword As String) As SitesRow
@@ -301,50 +244,6 @@ Partial Public Class SpamCenterDS
         Inherits Global.System.Data.DataTable
         Implements Global.System.Collections.IEnumerable
         
-        Private columnApplicationId As Global.System.Data.DataColumn
-        
-        Private columnUserId As Global.System.Data.DataColumn
-        
-        Private columnPassword As Global.System.Data.DataColumn
-        
-        Private columnPasswordFormat As Global.System.Data.DataColumn
-        
-        Private columnPasswordSalt As Global.System.Data.DataColumn
-        
-        Private columnMobilePIN As Global.System.Data.DataColumn
-        
-        Private columnEmail As Global.System.Data.DataColumn
-        
-        Private columnLoweredEmail As Global.System.Data.DataColumn
-        
-        Private columnPasswordQuestion As Global.System.Data.DataColumn
-        
-        Private columnPasswordAnswer As Global.System.Data.DataColumn
-        
-        Private columnIsApproved As Global.System.Data.DataColumn
-        
-        Private columnIsLockedOut As Global.System.Data.DataColumn
-        
-        Private columnCreateDate As Global.System.Data.DataColumn
-        
-        Private columnLastLoginDate As Global.System.Data.DataColumn
-        
-        Private columnLastPasswordChangedDate As Global.System.Data.DataColumn
-        
-        Private columnLastLockoutDate As Global.System.Data.DataColumn
-        
-        Private columnLastMailSent As Global.System.Data.DataColumn
-        
-        Private columnFailedPasswordAttemptCount As Global.System.Data.DataColumn
-        
-        Private columnFailedPasswordAttemptWindowStart As Global.System.Data.DataColumn
-        
-        Private columnFailedPasswordAnswerAttemptCount As Global.System.Data.DataColumn
-        
-        Private columnFailedPasswordAnswerAttemptWindowStart As Global.System.Data.DataColumn
-        
-        Private columnComment As Global.System.Data.DataColumn
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Sub New()
             MyBase.New
@@ -546,14 +445,6 @@ Partial Public Class SpamCenterDS
             End Get
         End Property
         
-        Public Event aspnet_MembershipRowChanging As aspnet_MembershipRowChangeEventHandler
-        
-        Public Event aspnet_MembershipRowChanged As aspnet_MembershipRowChangeEventHandler
-        
-        Public Event aspnet_MembershipRowDeleting As aspnet_MembershipRowChangeEventHandler
-        
-        Public Event aspnet_MembershipRowDeleted As aspnet_MembershipRowChangeEventHandler
-        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Sub Addaspnet_MembershipRow(ByVal row As aspnet_MembershipRow)
             Me.Rows.Add(row)
@@ -615,4 +506,3 @@ Partial Public Class SpamCenterDS
     End Class
     
 End Class
-End Namespace
