@@ -36,13 +36,12 @@ Public Class Main
 
       ' Both config paths come from this tool's own folder. With the tool at C:\A\B\tool.exe, the
       ' agent file is C:\A\B\Welrarel.SpamCenter.Agent.exe.config and the web file is C:\A\Welrarel
-      ' SpamCenter\config\spamcenter.config. If the path has no backslash, Substring(0, -1) throws
-      ' and the message box below reports it.
+      ' SpamCenter\config\spamcenter.config.
       Dim FilePath As String = System.Reflection.Assembly.GetEntryAssembly().Location
-      FilePath = FilePath.Substring(0, FilePath.LastIndexOf("\"))
-      Me.AgentConfigLocation.Text = FilePath & "\Welrarel.SpamCenter.Agent.exe.config"
-      FilePath = FilePath.Substring(0, FilePath.LastIndexOf("\"))
-      Me.WebConfigLocation.Text = FilePath & "\Welrarel SpamCenter\config\spamcenter.config"
+      FilePath = IO.Path.GetDirectoryName(FilePath)
+      Me.AgentConfigLocation.Text = IO.Path.Combine(FilePath, "Welrarel.SpamCenter.Agent.exe.config")
+      FilePath = IO.Path.GetDirectoryName(FilePath)
+      Me.WebConfigLocation.Text = IO.Path.Combine(FilePath, "Welrarel SpamCenter", "config", "spamcenter.config")
 
       LoadResources()
       LoadSettings()
@@ -156,8 +155,8 @@ Public Class Main
         Dim configFile As New ExeConfigurationFileMap()
         ' The file opened is fixed to the application folder. AgentConfigLocation.Text is only
         ' checked for existence above.
-        configFile.ExeConfigFilename = My.Application.Info.DirectoryPath & _
-                                        "\welrarel.spamcenter.agent.exe.config"
+        configFile.ExeConfigFilename = IO.Path.Combine(My.Application.Info.DirectoryPath, _
+                                        "Welrarel.SpamCenter.Agent.exe.config")
         'Note that there are other overloads that open custom configuration files
         'with ConfigurationManager.OpenMappedExeConfiguration(..)
         Dim config As System.Configuration.Configuration = _
@@ -354,8 +353,8 @@ Public Class Main
     'Get the configuration file.
     ' We still use ConfigurationManager since the AppSettings work fine with that class
     Dim configFile As New ExeConfigurationFileMap()
-    configFile.ExeConfigFilename = My.Application.Info.DirectoryPath & _
-                                    "\welrarel.spamcenter.agent.exe.config"
+    configFile.ExeConfigFilename = IO.Path.Combine(My.Application.Info.DirectoryPath, _
+                                    "Welrarel.SpamCenter.Agent.exe.config")
     'Note that there are other overloads that open custom configuration files
     'with ConfigurationManager.OpenMappedExeConfiguration(..)
     Dim config As System.Configuration.Configuration = _
@@ -508,8 +507,8 @@ Public Class Main
       sb.Append(Me.txtdbName.Text)
     Else
       Dim ConfigFilePath As String = System.Reflection.Assembly.GetEntryAssembly().Location
-      ConfigFilePath = ConfigFilePath.Substring(0, ConfigFilePath.LastIndexOf("\"))
-      Dim ConfigFile As String = ConfigFilePath & "\Welrarel.SpamCenter.Agent.exe.config"
+      ConfigFilePath = IO.Path.GetDirectoryName(ConfigFilePath)
+      Dim ConfigFile As String = IO.Path.Combine(ConfigFilePath, "Welrarel.SpamCenter.Agent.exe.config")
       Try
         If System.IO.File.Exists(ConfigFile) Then
           Dim info As New ConfigEditor(ConfigFile)
@@ -642,8 +641,8 @@ Public Class Main
       Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
       If folder = Windows.Forms.DialogResult.OK Then
         ' TextChanged then ticks chkUpdateAgent only if the file exists in the chosen folder.
-        Me.AgentConfigLocation.Text = Me.FolderBrowserDialog1.SelectedPath & _
-        "\Welrarel.SpamCenter.Agent.exe.config"
+        Me.AgentConfigLocation.Text = IO.Path.Combine(Me.FolderBrowserDialog1.SelectedPath, _
+        "Welrarel.SpamCenter.Agent.exe.config")
       End If
     End Sub
 
@@ -651,8 +650,8 @@ Public Class Main
       Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
       If folder = Windows.Forms.DialogResult.OK Then
         ' This file name differs from the default path built in Main_Load.
-        Me.WebConfigLocation.Text = Me.FolderBrowserDialog1.SelectedPath & _
-        "\SpamCenter\Config\Welrarel.SpamCenter.config"
+        Me.WebConfigLocation.Text = IO.Path.Combine(Me.FolderBrowserDialog1.SelectedPath, _
+        "SpamCenter", "Config", "Welrarel.SpamCenter.config")
       End If
     End Sub
 
@@ -813,8 +812,8 @@ Public Class Main
     ' POP3 linking logic
     'Get the configuration file.
     Dim configFile As New ExeConfigurationFileMap()
-    configFile.ExeConfigFilename = My.Application.Info.DirectoryPath & _
-                                    "\welrarel.spamcenter.agent.exe.config"
+    configFile.ExeConfigFilename = IO.Path.Combine(My.Application.Info.DirectoryPath, _
+                                    "Welrarel.SpamCenter.Agent.exe.config")
     'Note that there are other overloads that open custom configuration files
     'with ConfigurationManager.OpenMappedExeConfiguration(..)
     Dim config As System.Configuration.Configuration = _
@@ -858,8 +857,8 @@ Public Class Main
     If Not Me.lstMailboxes.SelectedItem Is Nothing Then
       'Get the configuration file.
       Dim configFile As New ExeConfigurationFileMap()
-      configFile.ExeConfigFilename = My.Application.Info.DirectoryPath & _
-                                        "\welrarel.spamcenter.agent.exe.config"
+      configFile.ExeConfigFilename = IO.Path.Combine(My.Application.Info.DirectoryPath, _
+                                        "Welrarel.SpamCenter.Agent.exe.config")
       'Note that there are other overloads that open custom configuration files
       'with ConfigurationManager.OpenMappedExeConfiguration(..)
       Dim config As System.Configuration.Configuration = _
