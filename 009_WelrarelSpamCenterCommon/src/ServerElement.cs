@@ -7,13 +7,13 @@ namespace Welrarel.SpamCenter.Common
     /// </summary>
     public sealed class ServerElement : ConfigurationElement
     {
-        [ConfigurationProperty("serverName", IsKey = true, IsRequired = true)]
+        [ConfigurationProperty("serverName", IsKey = true)]
         public string ServerName { get { return (string)this["serverName"]; } set { this["serverName"] = value; } }
 
         [ConfigurationProperty("accountName")]
         public string AccountName { get { return (string)this["accountName"]; } set { this["accountName"] = value; } }
 
-        [ConfigurationProperty("port", DefaultValue = 110)]
+        [ConfigurationProperty("port")]
         public int Port { get { return (int)this["port"]; } set { this["port"] = value; } }
 
         [ConfigurationProperty("useSsl")]

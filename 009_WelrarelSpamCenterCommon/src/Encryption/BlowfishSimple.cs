@@ -1,6 +1,8 @@
 using System;
+using System.Linq;
 using System.Security.Cryptography;
 using System.Text;
+using Org.BouncyCastle.Crypto;
 using Org.BouncyCastle.Crypto.Engines;
 using Org.BouncyCastle.Crypto.Modes;
 using Org.BouncyCastle.Crypto.Paddings;
@@ -24,28 +26,20 @@ namespace Welrarel.SpamCenter.Common.Encryption
         {
             byte[] iv = new byte[8];
             RandomNumberGenerator.Create().GetBytes(iv);
-            byte[] data = Run(true, iv, Encoding.UTF8.GetBytes(plainText));
-            byte[] result = new byte[8 + data.Length];
-            iv.CopyTo(result, 0);
-            data.CopyTo(result, 8);
-            return Convert.ToBase64String(result);
+            return Convert.ToBase64String(iv.Concat(Cipher(true, iv).DoFinal(Encoding.UTF8.GetBytes(plainText))).ToArray());
         }
 
         public string Decrypt(string cipherText)
         {
             byte[] all = Convert.FromBase64String(cipherText);
-            byte[] iv = new byte[8];
-            Array.Copy(all, iv, 8);
-            byte[] data = new byte[all.Length - 8];
-            Array.Copy(all, 8, data, 0, data.Length);
-            return Encoding.UTF8.GetString(Run(false, iv, data));
+            return Encoding.UTF8.GetString(Cipher(false, all).DoFinal(all, 8, all.Length - 8));
         }
 
-        private byte[] Run(bool encrypt, byte[] iv, byte[] data)
+        private IBufferedCipher Cipher(bool encrypt, byte[] iv)
         {
-            var cipher = new PaddedBufferedBlockCipher(new CbcBlockCipher(new BlowfishEngine()), new Pkcs7Padding());
-            cipher.Init(encrypt, new ParametersWithIV(new KeyParameter(_key), iv));
-            return cipher.DoFinal(data);
+            var cipher = new PaddedBufferedBlockCipher(new CbcBlockCipher(new BlowfishEngine()));
+            cipher.Init(encrypt, new ParametersWithIV(new KeyParameter(_key), iv, 0, 8));
+            return cipher;
         }
     }
 }
