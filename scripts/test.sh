@@ -3,6 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build SpamCenter.slnx -nologo -v q
-trap 'bash scripts/smtp-stop.sh' EXIT
+trap 'bash scripts/smtp-stop.sh; bash scripts/db-stop.sh' EXIT
 bash scripts/smtp-start.sh
+bash scripts/db-start.sh
 dotnet test SpamCenter.slnx --no-build -nologo
