@@ -1,9 +1,12 @@
 #!/bin/bash
-# Builds the solution, starts the servers the tests need, runs every test, and ends the servers.
+# Builds the solution, starts the servers the tests need, runs every test, and ends the servers it
+# started (servers already running are left running).
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build SpamCenter.slnx -nologo -v q
-trap 'bash scripts/smtp-stop.sh; bash scripts/db-stop.sh' EXIT
-bash scripts/smtp-start.sh
-bash scripts/db-start.sh
+stops=""
+trap 'for s in $stops; do bash scripts/$s-stop.sh; done' EXIT
+up() { (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null; }
+up 2525 || { bash scripts/smtp-start.sh; stops="$stops smtp"; }
+up 1433 || { bash scripts/db-start.sh; stops="$stops db"; }
 dotnet test SpamCenter.slnx --no-build -nologo
