@@ -314,9 +314,15 @@ END //
 
 -- one user's row as the provider reads it; p_ById selects UserName instead of UserId in column 8
 CREATE PROCEDURE aspnet_Membership_SelectUser(p_UserId CHAR(36) CHARACTER SET ascii, p_ById INT)
-SELECT m.Email, m.PasswordQuestion, m.Comment, m.IsApproved, m.CreateDate, m.LastLoginDate, u.LastActivityDate,
-  m.LastPasswordChangedDate, IF(p_ById = 1, u.UserName, u.UserId), m.IsLockedOut, m.LastLockoutDate
-FROM aspnet_Users u JOIN aspnet_Membership m ON m.UserId = u.UserId WHERE u.UserId = p_UserId //
+IF p_ById = 1 THEN
+  SELECT m.Email, m.PasswordQuestion, m.Comment, m.IsApproved, m.CreateDate, m.LastLoginDate, u.LastActivityDate,
+    m.LastPasswordChangedDate, u.UserName, m.IsLockedOut, m.LastLockoutDate
+  FROM aspnet_Users u JOIN aspnet_Membership m ON m.UserId = u.UserId WHERE u.UserId = p_UserId;
+ELSE
+  SELECT m.Email, m.PasswordQuestion, m.Comment, m.IsApproved, m.CreateDate, m.LastLoginDate, u.LastActivityDate,
+    m.LastPasswordChangedDate, u.UserId, m.IsLockedOut, m.LastLockoutDate
+  FROM aspnet_Users u JOIN aspnet_Membership m ON m.UserId = u.UserId WHERE u.UserId = p_UserId;
+END IF //
 
 CREATE PROCEDURE aspnet_Membership_GetUserByName(p_ApplicationName VARCHAR(256), p_UserName VARCHAR(256),
   p_CurrentTimeUtc DATETIME(3), p_UpdateLastActivity TINYINT(1), OUT p_RETURN_VALUE INT)
