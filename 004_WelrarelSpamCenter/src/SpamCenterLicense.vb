@@ -191,9 +191,7 @@ Public Class SpamCenterLicense : Inherits Component
 		Get
 			Dim asm As [Assembly] = [Assembly].GetExecutingAssembly()
 			Dim dirPath As String = asm.CodeBase
-			dirPath = dirPath.Replace("file:///", "")
-			dirPath = dirPath.Replace("/", "\")
-			dirPath = dirPath.Replace("\Welrarel.SpamCenter.License.DLL", "")
+			dirPath = Path.GetDirectoryName(New Uri(dirPath).LocalPath)
 			Return dirPath
 		End Get
 	End Property

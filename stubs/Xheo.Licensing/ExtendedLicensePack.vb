@@ -28,7 +28,7 @@ Public Class ExtendedLicensePack : Inherits ObjectModel.Collection(Of ExtendedLi
 	End Sub
 
 	Public Sub Save(ByVal path As String, ByVal overwrite As Boolean)
-		If overwrite OrElse Not IO.File.Exists(path) Then <Licenses><%= From l In Me Select <License Trial=<%= l.IsTrial %> User=<%= l.User %> Organization=<%= l.Organization %> Serial=<%= l.SerialNumber %> Expires=<%= l.Expires %> TrialEnds=<%= l.GetTrialLimit.Ends %> Activation=<%= l.IsActivation %>/> %></Licenses>.Save(path)
+		If overwrite OrElse Not IO.File.Exists(path) Then Call <Licenses><%= From l In Me Select <License Trial=<%= l.IsTrial %> User=<%= l.User %> Organization=<%= l.Organization %> Serial=<%= l.SerialNumber %> Expires=<%= l.Expires %> TrialEnds=<%= l.GetTrialLimit.Ends %> Activation=<%= l.IsActivation %>/> %></Licenses>.Save(path)
 		_path = path
 	End Sub
 
