@@ -8,5 +8,6 @@ stops=""
 trap 'for s in $stops; do bash scripts/$s-stop.sh; done' EXIT
 up() { (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null; }
 up 2525 || { bash scripts/smtp-start.sh; stops="$stops smtp"; }
+up 11110 || { bash scripts/pop3-start.sh; stops="$stops pop3"; }
 up 1433 || { bash scripts/db-start.sh; stops="$stops db"; }
 dotnet test SpamCenter.slnx --no-build -nologo

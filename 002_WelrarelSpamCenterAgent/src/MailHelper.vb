@@ -18,7 +18,7 @@ Public Class MailHelper
     ''' Finds or creates the member for an address and returns its key. The ShowADAuth app setting
     ''' must exist, because ToLower is called on it, and "Or" evaluates both conditions.
     ''' </summary>
-    Friend Function GetUserID(ByVal userEmail As String, ByVal SiteOptions As Welrarel.SpamCenter.Options.SiteOptions) As Guid
+    Friend Function GetUserID(ByVal userEmail As String, ByVal SiteOptions As SiteOptions) As Guid
         Dim myDecrypt As New BlowfishSimple("SpamCenter")
         Dim MyUser As MembershipUser = Nothing
         If ConfigurationManager.AppSettings("ShowADAuth").ToLower = "always" Or SiteOptions.UseAdAuthentication Then
@@ -119,7 +119,7 @@ Public Class MailHelper
         Dim MyUser As MembershipUser
         MyUser = Membership.GetUser(userID)
         ' Membership in either role counts. Both checks always run because of "Or".
-        If Roles.IsUserInRole(MyUser.UserName, "Admins") Or Roles.IsUserInRole(MyUser.UserName, "Settingsdmins") Then
+        If Roles.IsUserInRole(MyUser.UserName, "Admins") Or Roles.IsUserInRole(MyUser.UserName, "SettingsAdmins") Then
             Return True
         End If
         Return False
@@ -136,7 +136,7 @@ Public Class MailHelper
         Try
             ' If the copy fails, the source stays and False is returned. If the delete fails, the
             ' copy remains in pickup but False is still returned.
-            File.Copy(filePath, PickUpDir & "\" & tempFile)
+            File.Copy(filePath, IO.Path.Combine(PickUpDir, tempFile))
             File.Delete(filePath)
             Return True
         Catch ex As Exception
@@ -148,7 +148,7 @@ Public Class MailHelper
     Friend Function ReturnMessagetoPickup(ByVal message As Message, ByVal PickupDir As String) As Boolean
         ' Writing happens outside the Try, so write errors are thrown rather than returned as
         ' False.
-        Dim tempFile As String = GetTempFile()
+        Dim tempFile As String = IO.Path.GetTempFileName()
         ' ASCII encoding turns any non-ASCII character into "?".
         Dim objwriter As New System.IO.StreamWriter(tempFile, False, Encoding.ASCII)
         objwriter.Write(message.ToString())
@@ -157,7 +157,7 @@ Public Class MailHelper
         objwriter = Nothing
 
         Try
-            File.Copy(tempFile, PickupDir & "\" & Guid.NewGuid.ToString("N") & ".eml")
+            File.Copy(tempFile, IO.Path.Combine(PickupDir, Guid.NewGuid.ToString("N") & ".eml"))
             File.Delete(tempFile)
             Return True
         Catch ex As Exception

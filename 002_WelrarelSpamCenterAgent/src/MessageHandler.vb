@@ -97,13 +97,12 @@ Public Class MessageHandler
                         Trace.WriteLine(My.Resources.MoveToBadmail)
 
                         Dim badWriter As IO.StreamWriter
-                        ' The badmail folder sits beside the executing assembly. The path is cut
-                        ' at its last backslash to get that folder.
+                        ' The badmail folder sits beside the executing assembly.
                         Dim myPath As String = Reflection.Assembly.GetExecutingAssembly().Location
-                        myPath = myPath.Substring(0, myPath.LastIndexOf("\"))
+                        myPath = IO.Path.GetDirectoryName(myPath)
                         ' A GUID in "N" format gives a 32-digit hex name, so badmail files from
                         ' POP messages do not collide.
-                        badWriter = New IO.StreamWriter(myPath & "\badmail\" & Guid.NewGuid.ToString("N") & ".eml", False, System.Text.Encoding.ASCII)
+                        badWriter = New IO.StreamWriter(IO.Path.Combine(myPath, "badmail", Guid.NewGuid.ToString("N") & ".eml"), False, System.Text.Encoding.ASCII)
                         badWriter.Write(messageString)
                         badWriter.Flush()
                         badWriter.Close()
@@ -111,7 +110,7 @@ Public Class MessageHandler
 
                         'cleaning up the badmail dir
                         ' don't keep files past badMailMaximumAge
-                        Dim files() As String = IO.Directory.GetFiles(myPath & "\badmail")
+                        Dim files() As String = IO.Directory.GetFiles(IO.Path.Combine(myPath, "badmail"))
 
                         For Each myFile As String In files
                             Dim fileInfo = New IO.FileInfo(myFile)
@@ -218,7 +217,7 @@ Public Class MessageHandler
                     Dim AD As Welrarel.ActiveDirectory.AdUtils
                     AD = New Welrarel.ActiveDirectory.AdUtils
                     'If we have a user and password for the LDAP query, go set them.
-                    If siteOptions.AdUser IsNot Nothing And siteOptions.AdUser IsNot Nothing Then
+                    If siteOptions.AdUser IsNot Nothing And siteOptions.AdPassword IsNot Nothing And siteOptions.AdDomain IsNot Nothing Then
                         AD.Domain = siteOptions.AdDomain
                         AD.User = siteOptions.AdUser
                         AD.Password = blowfish.Decrypt(siteOptions.AdPassword)
@@ -243,7 +242,7 @@ Public Class MessageHandler
                         'This is a little parinoid, but we're paranoid programmers after all
                         AD = New Welrarel.ActiveDirectory.AdUtils(siteOptions.AdServer)
                         'If we have a user and password for the LDAP query, go set them.
-                        If siteOptions.AdUser IsNot Nothing And siteOptions.AdUser IsNot Nothing Then
+                        If siteOptions.AdUser IsNot Nothing And siteOptions.AdPassword IsNot Nothing And siteOptions.AdDomain IsNot Nothing Then
                             AD.Domain = siteOptions.AdDomain
                             AD.User = siteOptions.AdUser
                             AD.Password = blowfish.Decrypt(siteOptions.AdPassword)
@@ -338,9 +337,9 @@ Public Class MessageHandler
             Trace.WriteLine(String.Format(My.Resources.CouldNotAdd, ParsedMail.Subject))
         Finally
             Dim processingInterval As TimeSpan = Now.Subtract(processingStart)
-            procTimeCounter.RawValue = processingInterval.Milliseconds
+            procTimeCounter.RawValue = processingInterval.TotalMilliseconds
             If CurrentLevel.Level >= TraceLevel.Info Then
-                Trace.WriteLine(String.Format(My.Resources.ProcessedOK, ParsedMail.Subject, processingInterval.Milliseconds))
+                Trace.WriteLine(String.Format(My.Resources.ProcessedOK, ParsedMail.Subject, processingInterval.TotalMilliseconds))
             End If
         End Try
         ParsedMail = Nothing
@@ -352,7 +351,7 @@ Public Class MessageHandler
     Public Function ProcessNewMessage(ByVal MyFile As String) As Boolean
 
         Dim myFileName As String
-        myFileName = MyFile.Substring(MyFile.LastIndexOf("\") + 1)
+        myFileName = IO.Path.GetFileName(MyFile)
 
         Dim mh As New MailHelper
 
@@ -569,15 +568,15 @@ Public Class MessageHandler
             End If
             Trace.WriteLine(My.Resources.MoveToBadmail)
             Dim myPath As String = Reflection.Assembly.GetExecutingAssembly().Location
-            myFileName = MyFile.Substring(MyFile.LastIndexOf("\") + 1)
-            myPath = myPath.Substring(0, myPath.LastIndexOf("\"))
+            myFileName = IO.Path.GetFileName(MyFile)
+            myPath = IO.Path.GetDirectoryName(myPath)
             ' Overwrite is on, so a later file with the same name replaces the earlier badmail
             ' copy instead of throwing.
-            System.IO.File.Copy(MyFile, myPath & "\badmail\" & myFileName, True)
+            System.IO.File.Copy(MyFile, IO.Path.Combine(myPath, "badmail", myFileName), True)
 
             ' cleaning up the badmail dir
             ' don't keep files past badMailMaximumAge
-            Dim files() As String = IO.Directory.GetFiles(myPath & "\badmail")
+            Dim files() As String = IO.Directory.GetFiles(IO.Path.Combine(myPath, "badmail"))
 
             For Each file As String In files
                 Dim fileInfo = New IO.FileInfo(file)
@@ -596,9 +595,9 @@ Public Class MessageHandler
                 End Try
             End If
             Dim processingInterval As TimeSpan = Now.Subtract(processingStart)
-            procTimeCounter.RawValue = processingInterval.Milliseconds
+            procTimeCounter.RawValue = processingInterval.TotalMilliseconds
             If CurrentLevel.Level >= TraceLevel.Info Then
-                Trace.WriteLine(String.Format(My.Resources.ProcessedOK, MyFile, processingInterval.Milliseconds))
+                Trace.WriteLine(String.Format(My.Resources.ProcessedOK, MyFile, processingInterval.TotalMilliseconds))
             End If
         End Try
 
