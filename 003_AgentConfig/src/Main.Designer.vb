@@ -893,6 +893,7 @@ Partial Class Main
     'Timer1
     '
     Me.Timer1.Interval = 10000
+    Me.Timer1.Enabled = True
     '
     'Main
     '

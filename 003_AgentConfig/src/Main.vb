@@ -248,7 +248,8 @@ Public Class Main
         Next
 
         'Save the configuration file.
-        config.Save(System.Configuration.ConfigurationSaveMode.Modified, True)
+        ' Mono drops a loaded system.diagnostics section unless it saves in Full mode.
+        config.Save(System.Configuration.ConfigurationSaveMode.Full, True)
       End If
 
       If Me.chkUpdateWeb.Checked Then
@@ -273,6 +274,11 @@ Public Class Main
         End If
 
         'Then web.config contained databases info
+        ' Outside a web host Mono opens this program's own config for any virtual path, so the tool
+        ' acts as the host of /spamcenter: the site folder above config/spamcenter.config.
+        AppDomain.CurrentDomain.SetData(".:!MonoAspNetHostedApp!:.", "yes")
+        AppDomain.CurrentDomain.SetData(".appVPath", "/spamcenter")
+        AppDomain.CurrentDomain.SetData(".appPath", IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(Me.WebConfigLocation.Text)))
         Dim wconfig As System.Configuration.Configuration = _
         WebConfigurationManager.OpenWebConfiguration("/spamcenter")
         ' Without a web.config at the /spamcenter virtual path there is nothing left to write.
@@ -601,7 +607,7 @@ Public Class Main
     End If
   End Sub
 
-  Private Sub txtDefaultDomain_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub txtDefaultDomain_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDefaultOu.TextChanged
     Me.Dirty = True
   End Sub
 
@@ -877,7 +883,8 @@ Public Class Main
         Dim newServer As New ServerElement
         newServer = pop3Servers.ServerItems(serverName)
         pop3Servers.ServerItems.RemoveElement(newServer)
-        config.Save(ConfigurationSaveMode.Modified)
+        ' Mono writes an emptied collection only when told to save all.
+        config.Save(ConfigurationSaveMode.Modified, True)
         ' The list entry is removed only when the config held that server. Otherwise it stays
         ' shown.
         Me.lstMailboxes.Items.Remove(Me.lstMailboxes.SelectedItem)

@@ -44,6 +44,7 @@ Namespace System.ServiceProcess
 
         Public Sub Start()
             If Status = ServiceControllerStatus.Running Then Throw New InvalidOperationException(ServiceName & " is already running.")
+            File.Delete(LockFile) ' left by a process that ended without removing it; mono-service refuses to start while it exists
             Process.Start("mono-service", "-l:" & LockFile & " -d:" & Path.GetDirectoryName(Exe) & " " & Exe).WaitForExit()
         End Sub
 
