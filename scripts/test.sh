@@ -14,4 +14,4 @@ if [ -z "${DISPLAY:-}" ]; then   # AgentConfig's form needs a display
   Xvfb :99 -screen 0 1024x768x24 > /dev/null 2>&1 & xvfb=$!; export DISPLAY=:99
   trap 'kill $xvfb; for s in $stops; do bash scripts/$s-stop.sh; done' EXIT
 fi
-dotnet test SpamCenter.slnx --no-build -nologo
+dotnet test SpamCenter.slnx --no-build -nologo -m:1
