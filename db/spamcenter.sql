@@ -761,3 +761,58 @@ CREATE PROCEDURE getDbVer(OUT p_dbVer VARCHAR(50))
 SET p_dbVer = VERSION() //
 
 DELIMITER ;
+
+-- ---------------------------------------------------------------- Manager (issue 9)
+-- What the Manager's QueriesTableAdapter (005 ManagerDSTableAdapters) calls. A site's members are
+-- the accounts whose address ends in one of its domains (DomainsInSites).
+DELIMITER //
+
+CREATE OR REPLACE FUNCTION SiteMember(p_email VARCHAR(256), p_siteID CHAR(36) CHARACTER SET ascii) RETURNS INT
+RETURN EXISTS (SELECT 1 FROM DomainsInSites d WHERE d.SiteId = p_siteID AND p_email LIKE CONCAT('%@', d.Domain)) //
+
+CREATE OR REPLACE PROCEDURE purgeDeletedSpam()
+BEGIN
+  DELETE FROM Messages WHERE deleted = 1;
+  SELECT ROW_COUNT();
+END //
+
+CREATE OR REPLACE PROCEDURE DeleteSiteMessages(p_siteID CHAR(36) CHARACTER SET ascii, p_days INT)
+DELETE g FROM Messages g JOIN aspnet_Membership m ON m.UserId = g.userID
+WHERE SiteMember(m.LoweredEmail, p_siteID) AND g.receivedDate < NOW() - INTERVAL p_days DAY //
+
+CREATE OR REPLACE PROCEDURE deleteOldSpam(p_userID CHAR(36) CHARACTER SET ascii, p_days INT)
+BEGIN
+  DELETE FROM Messages WHERE userID = p_userID AND receivedDate < NOW() - INTERVAL p_days DAY;
+  SELECT ROW_COUNT();
+END //
+
+CREATE OR REPLACE PROCEDURE DatabaseMaintenance()
+OPTIMIZE TABLE Messages //
+
+-- the site's activity of the last day: new and released messages, logins
+CREATE OR REPLACE PROCEDURE updateActivity(p_siteID CHAR(36) CHARACTER SET ascii)
+INSERT INTO Activity (activityID, siteID, activityDate, newMessages, releasedMessages, logins)
+SELECT UUID(), p_siteID, NOW(),
+  COUNT(CASE WHEN g.receivedDate > NOW() - INTERVAL 1 DAY THEN 1 END),
+  COUNT(CASE WHEN g.released > NOW() - INTERVAL 1 DAY THEN 1 END),
+  (SELECT COUNT(*) FROM aspnet_Membership u WHERE SiteMember(u.LoweredEmail, p_siteID) AND u.LastLoginDate > NOW() - INTERVAL 1 DAY)
+FROM Messages g JOIN aspnet_Membership m ON m.UserId = g.userID WHERE SiteMember(m.LoweredEmail, p_siteID) //
+
+-- the member's own data; the account itself goes through Membership.DeleteUser
+CREATE OR REPLACE PROCEDURE DeleteUser(p_userID CHAR(36) CHARACTER SET ascii)
+BEGIN
+  DELETE FROM Messages WHERE userID = p_userID;
+  DELETE FROM WhiteList WHERE userID = p_userID;
+  DELETE FROM BlackList WHERE userID = p_userID;
+  DELETE FROM UserGroups WHERE userID = p_userID OR otherID = p_userID;
+  DELETE FROM Notifications WHERE UserId = p_userID;
+END //
+
+CREATE OR REPLACE PROCEDURE TotalMessageCount(p_userID CHAR(36) CHARACTER SET ascii)
+SELECT COUNT(*) FROM Messages WHERE userID = p_userID AND IFNULL(deleted, 0) = 0 //
+
+CREATE OR REPLACE PROCEDURE UpdateMailSent(p_userID CHAR(36) CHARACTER SET ascii)
+INSERT INTO Notifications (UserId, lastMessageSent) VALUES (p_userID, NOW())
+ON DUPLICATE KEY UPDATE lastMessageSent = NOW() //
+
+DELIMITER ;

@@ -54,7 +54,7 @@ Public Class MailHelper
         Try
             ' The copy runs before the delete, so a failed copy leaves the source in place.
             ' File.Copy does not overwrite, so an existing name fails and returns False.
-            IO.File.Copy(filePath, PickUpDir & "\" & fName)
+            IO.File.Copy(filePath, IO.Path.Combine(PickUpDir, fName))
             IO.File.Delete(filePath)
             Return True
         Catch ex As Exception
@@ -69,7 +69,7 @@ Public Class MailHelper
         myu = Guid.NewGuid
         fName = myu.ToString.Substring(0, myu.ToString.IndexOf("-")) & ".eml"
         Try
-            IO.File.Copy(filePath, PickUpDir & "\" & fName)
+            IO.File.Copy(filePath, IO.Path.Combine(PickUpDir, fName))
             IO.File.Delete(filePath)
             Return True
         Catch ex As Exception

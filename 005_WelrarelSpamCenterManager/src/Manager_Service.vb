@@ -135,9 +135,9 @@ Public Class Manager_Service
         Get
             Dim myPath As String
             myPath = System.Reflection.Assembly.GetExecutingAssembly().Location
-            ' Cuts at the last backslash to leave the folder holding the assembly. For example,
+            ' Takes the folder holding the assembly. For example,
             ' C:\App\bin\Manager.exe gives C:\App\bin.
-            myPath = myPath.Substring(0, myPath.LastIndexOf("\"))
+            myPath = Path.GetDirectoryName(myPath)
             Return myPath
         End Get
     End Property
@@ -146,17 +146,17 @@ Public Class Manager_Service
         Get
             Dim myPath As String
             myPath = System.Reflection.Assembly.GetExecutingAssembly().Location
-            myPath = myPath.Substring(0, myPath.LastIndexOf("\"))
+            myPath = Path.GetDirectoryName(myPath)
             ' Cuts one level more than ServiceDirectory. For example, C:\App\bin\Manager.exe gives
             ' C:\App.
-            myPath = myPath.Substring(0, myPath.LastIndexOf("\"))
+            myPath = Path.GetDirectoryName(myPath)
             Return myPath
         End Get
     End Property
 
     Public Shared ReadOnly Property QueueDirectory() As String
         Get
-            Return WebDirectory & "\queue"
+            Return Path.Combine(WebDirectory, "queue")
         End Get
     End Property
 
@@ -164,7 +164,7 @@ Public Class Manager_Service
         Get
             ' The config file is reread on every access, so changes to PickupDir apply without a
             ' restart.
-            Dim pickupConfig As New ConfigEditor(WebDirectory & "\config\spamcenter.config")
+            Dim pickupConfig As New ConfigEditor(Path.Combine(WebDirectory, "config", "spamcenter.config"))
             Return pickupConfig.Item("PickupDir").Value
         End Get
     End Property
@@ -195,7 +195,7 @@ Public Class Manager_Service
             If CurrentLevel.Level >= TraceLevel.Info Then
                 Trace.WriteLine(My.Resources.Reading_settings)
             End If
-            m_EventLogFile = WebDirectory & "\config\spamcenter.config"
+            m_EventLogFile = Path.Combine(WebDirectory, "config", "spamcenter.config")
 
             ServiceConfig = New ConfigEditor(m_EventLogFile)
             ' The config value is parsed as a time on today's date, for example "09:00" becomes
@@ -549,7 +549,7 @@ Public Class Manager_Service
         ' this method.
         Timer1.Enabled = False
         Timer1.Stop()
-        Dim EventLogFile As String = WebDirectory & "\config\spamcenter.config"
+        Dim EventLogFile As String = Path.Combine(WebDirectory, "config", "spamcenter.config")
         Dim ServiceConfig As New ConfigEditor(EventLogFile)
         ' Processing continues when the Notifications key is absent or true, and stops only when
         ' it is present and false.
@@ -699,21 +699,21 @@ Public Class Manager_Service
                                 ' en\custom.htm, <lang>\notification.htm, then
                                 ' en\notification.htm. <lang> is the two-letter ISO language of
                                 ' the user's culture, for example "de" for de-DE.
-                                If File.Exists(WebDirectory & "\library\templates\" & CultureData.TwoLetterISOLanguageName & "\" & currentSiteOptions.SiteID.ToString & ".htm") Then
-                                    EmailTemplateFile = WebDirectory & "\library\templates\" & CultureData.TwoLetterISOLanguageName & "\" & currentSiteOptions.SiteID.ToString & ".htm"
+                                If File.Exists(Path.Combine(WebDirectory, "library", "templates", CultureData.TwoLetterISOLanguageName, currentSiteOptions.SiteID.ToString & ".htm")) Then
+                                    EmailTemplateFile = Path.Combine(WebDirectory, "library", "templates", CultureData.TwoLetterISOLanguageName, currentSiteOptions.SiteID.ToString & ".htm")
                                 Else
-                                    If File.Exists(WebDirectory & "\library\templates\en\" & currentSiteOptions.SiteID.ToString & ".htm") Then
-                                        EmailTemplateFile = WebDirectory & "\library\templates\en\" & currentSiteOptions.SiteID.ToString & ".htm"
-                                    ElseIf File.Exists(WebDirectory & "\library\templates\" & CultureData.TwoLetterISOLanguageName & "\custom.htm") Then
-                                        EmailTemplateFile = WebDirectory & "\library\templates\" & CultureData.TwoLetterISOLanguageName & "\custom.htm"
-                                    ElseIf File.Exists(WebDirectory & "\library\templates\en\custom.htm") Then
-                                        EmailTemplateFile = WebDirectory & "\library\templates\en\custom.htm"
-                                    ElseIf File.Exists(WebDirectory & "\library\templates\" & CultureData.TwoLetterISOLanguageName & "\notification.htm") Then
-                                        EmailTemplateFile = WebDirectory & "\library\templates\" & CultureData.TwoLetterISOLanguageName & "\notification.htm"
+                                    If File.Exists(Path.Combine(WebDirectory, "library", "templates", "en", currentSiteOptions.SiteID.ToString & ".htm")) Then
+                                        EmailTemplateFile = Path.Combine(WebDirectory, "library", "templates", "en", currentSiteOptions.SiteID.ToString & ".htm")
+                                    ElseIf File.Exists(Path.Combine(WebDirectory, "library", "templates", CultureData.TwoLetterISOLanguageName, "custom.htm")) Then
+                                        EmailTemplateFile = Path.Combine(WebDirectory, "library", "templates", CultureData.TwoLetterISOLanguageName, "custom.htm")
+                                    ElseIf File.Exists(Path.Combine(WebDirectory, "library", "templates", "en", "custom.htm")) Then
+                                        EmailTemplateFile = Path.Combine(WebDirectory, "library", "templates", "en", "custom.htm")
+                                    ElseIf File.Exists(Path.Combine(WebDirectory, "library", "templates", CultureData.TwoLetterISOLanguageName, "notification.htm")) Then
+                                        EmailTemplateFile = Path.Combine(WebDirectory, "library", "templates", CultureData.TwoLetterISOLanguageName, "notification.htm")
                                     Else
                                         ' The last fallback is not checked for existence. If it is
                                         ' missing, the StreamReader throws into the Catch below.
-                                        EmailTemplateFile = WebDirectory & "\library\templates\en\notification.htm"
+                                        EmailTemplateFile = Path.Combine(WebDirectory, "library", "templates", "en", "notification.htm")
                                     End If
                                 End If
                                 EmailTemplate = New StreamReader(EmailTemplateFile)
@@ -857,7 +857,7 @@ Public Class Manager_Service
     End Sub
 
     Private Function RedeliverMail(ByVal myFile As String) As Boolean
-        Dim myFilename As String = myFile.Substring(myFile.LastIndexOf("\") + 1)
+        Dim myFilename As String = Path.GetFileName(myFile)
         Try
             If CurrentLevel.Level >= TraceLevel.Info Then
                 ' Logging-only parse of the message. Any failure here, including a message with no
@@ -873,7 +873,7 @@ Public Class Manager_Service
             End If
 
             'Copy to outgoing spamcenter folder, we'll do the actual sending.
-            File.Copy(myFile, PickupDirectory & "\" & myFilename, True)
+            File.Copy(myFile, Path.Combine(PickupDirectory, myFilename), True)
             File.Delete(myFile)
             Return True
         Catch ed As DirectoryNotFoundException
