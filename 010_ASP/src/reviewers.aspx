@@ -1,4 +1,4 @@
-<%@ Page Language="vb" Culture="auto" UICulture="auto" AutoEventWireup="false" MasterPageFile="~/master.master" CodeFile="reviewers.aspx.vb" Inherits="admin_reviewers" Title="Welrarel SpamCenter :: Editing Report Content"  %>
+<%@ Page Language="vb" Culture="auto" UICulture="auto" AutoEventWireup="false" MasterPageFile="~/master.master" Inherits="admin_reviewers" Title="Welrarel SpamCenter :: Editing Report Content"  %>
 <%@ OutputCache Location="None" %>
 
 <%@ Register TagPrefix="uc1" TagName="Admin" Src="~/controls/admin.ascx" %>

@@ -1,5 +1,5 @@
 <%@ Page Language="VB" MasterPageFile="~/master.master" AutoEventWireup="false"
-    CodeFile="admins.aspx.vb" Inherits="admin_admins" Title="Welrarel SpamCenter :: Manage Administrators"
+ Inherits="admin_admins" Title="Welrarel SpamCenter :: Manage Administrators"
     Culture="Auto" UICulture="Auto" EnableEventValidation="false" %>
 
 <%@ Register TagPrefix="TG" TagName="Admin" Src="~/controls/admin.ascx" %>

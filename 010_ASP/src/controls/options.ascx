@@ -1,4 +1,4 @@
-<%@ Control Language="VB" AutoEventWireup="false" CodeFile="options.ascx.vb" Inherits="user_options" %>
+<%@ Control Language="VB" AutoEventWireup="false" Inherits="user_options" %>
 <ComponentArt:TabStrip ID="TabStrip1" runat="server" 
     CssClass="TopGroup"    
     DefaultGroupTabSpacing="1" 

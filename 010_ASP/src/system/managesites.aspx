@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="managesites.aspx.vb" Inherits="config_managesites" MasterPageFile="~/master.master" title="Welrarel SpamCenter :: Manage Sites" Culture="Auto" UICulture="Auto" EnableEventValidation="false" %>
+<%@ Page Language="VB" AutoEventWireup="false" Inherits="config_managesites" MasterPageFile="~/master.master" title="Welrarel SpamCenter :: Manage Sites" Culture="Auto" UICulture="Auto" EnableEventValidation="false" %>
 
 <%@ Register TagPrefix="componentart" Namespace="componentart.web.ui" Assembly="componentart.web.ui" %>
 <%@ Register TagName="superadmin" TagPrefix="Welrarel" Src="~/controls/superadmin.ascx" %>

@@ -1,4 +1,4 @@
-<%@ Control Inherits="geo_admin_reports_topdomains" Language="VB" AutoEventWireup="false" CodeFile="geo_topdomains.ascx.vb" %>
+<%@ Control Inherits="geo_admin_reports_topdomains" Language="VB" AutoEventWireup="false" %>
 
 <table class="dialog" cellpadding="3" cellspacing="0" width="100%">
     <tr>
