@@ -9,8 +9,8 @@ Public Class MailHelper
     Public ReadOnly Property AppDir() As String
         Get
             Dim applicationPath As String = My.Request.PhysicalPath
-            applicationPath = applicationPath.Substring(0, applicationPath.LastIndexOf("\"))
-            applicationPath = applicationPath.Substring(0, applicationPath.LastIndexOf("\"))
+            applicationPath = IO.Path.GetDirectoryName(applicationPath)
+            applicationPath = IO.Path.GetDirectoryName(applicationPath)
             Return applicationPath
         End Get
     End Property
@@ -70,7 +70,7 @@ Public Class MailHelper
         messagedt = messagest.GetDataByViewMessage(Message)
 
         For Each thisrow As SpamCenterDS.MessagesRow In messagedt
-            Dim fork As New System.IO.StreamWriter(String.Concat(AppDir, "\queue\", MessageName), True, System.Text.Encoding.ASCII)
+            Dim fork As New System.IO.StreamWriter(IO.Path.Combine(AppDir, "queue", MessageName), True, System.Text.Encoding.ASCII)
             thisrow.released = Now
             fork.Write(thisrow.message)
             fork.Flush()

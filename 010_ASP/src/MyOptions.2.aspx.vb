@@ -1,4 +1,4 @@
-Partial Class user_MyOptions
+Public Partial Class user_MyOptions
     Inherits BasePage
     Implements System.Web.SessionState.IRequiresSessionState
 

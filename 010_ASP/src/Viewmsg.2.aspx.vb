@@ -13,6 +13,22 @@ Partial Class user_viewmsg
         AddHandler Load, AddressOf Page_Load
     End Sub
 
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        LoadResources()
+        If Request.QueryString("msgID") Is Nothing Then
+            NoMessageToView()
+            Exit Sub
+        End If
+        MsgID = New Guid(Request.QueryString("msgID"))
+        MessageDT = GetMessage(MsgID)
+        If MessageDT.Rows.Count = 0 Then
+            NoMessageToView()
+        Else
+            itemID.Value = MsgID.ToString
+            ShowMessage(CType(MessageDT.Rows(0), SpamCenterDS.MessagesRow))
+        End If
+    End Sub
+
     Public Function GetCallbackResult() As String Implements System.Web.UI.ICallbackEventHandler.GetCallbackResult
         Return _callbackResult
     End Function

@@ -8,7 +8,7 @@ Imports System.Web.UI.WebControls
 Imports System.Web.UI.WebControls.WebControl
 Imports ComponentArt.Web.UI
 
-Partial Class system_agents
+Public Partial Class system_agents
     Inherits System.Web.UI.Page
     
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -5,7 +5,7 @@ Imports System.Text
 Imports System.Web.UI
 
 Partial Public Class admin_allblocked
-    Inherits Welrarel.SpamCenter.Common.BasePage
+    Inherits BasePage
     Implements System.Web.UI.ICallbackEventHandler
     Dim MessagesDT As SpamCenterDS.GetSiteMessagesDataTable
     Dim MyCallBack As ComponentArt.Web.UI.CallBack
@@ -36,6 +36,12 @@ Partial Public Class admin_allblocked
     Protected WithEvents MenuItem1 As ComponentArt.Web.UI.MenuItem
     Protected WithEvents MenuItem2 As ComponentArt.Web.UI.MenuItem
     Protected WithEvents GridContextMenu As ComponentArt.Web.UI.Menu
+
+    Protected ReadOnly Property Profile() As ProfileCommon
+        Get
+            Return CType(Me.Context.Profile, ProfileCommon)
+        End Get
+    End Property
 
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not IsPostBack Then

@@ -60,9 +60,9 @@ Public Class config_options
     End Sub
 
     Sub LoadSettings()
-        Dim objConfig As New ConfigEditor(AppDir & "\config\spamcenter.config")
+        Dim objConfig As New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
         ' Get a list of languages (subdirectories)
-        Dim strLanguages() As String = Directory.GetDirectories(AppDir & "\bin")
+        Dim strLanguages() As String = Directory.GetDirectories(IO.Path.Combine(AppDir, "bin"))
         ' English is always listed first, whether or not a folder exists for it.
         Dim info As CultureInfo = CultureInfo.GetCultureInfo("en")
         lslLanguages.Items.Add(info.DisplayName)
@@ -70,7 +70,7 @@ Public Class config_options
             ' Keeps only the folder name after the last backslash. Folders whose name contains
             ' "database" are skipped. Any other folder name must be a culture name, or
             ' GetCultureInfo throws.
-            language = language.Substring(language.LastIndexOf("\") + 1)
+            language = IO.Path.GetFileName(language)
             If language.IndexOf("database") = -1 Then
                 info = CultureInfo.GetCultureInfo(language)
                 lslLanguages.Items.Add(info.DisplayName)
@@ -112,7 +112,7 @@ Public Class config_options
         Results.Text = Resources.WebAdmin.SystemSettings_Saved
 
 
-        Dim objConfig As New ConfigEditor(AppDir & "\config\spamcenter.config")
+        Dim objConfig As New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
 
         objConfig.Item("SendErrors").Value = chkSendErrors.Checked.ToString
         objConfig.Item("PickupDir").Value = txtExchangePickup.Text

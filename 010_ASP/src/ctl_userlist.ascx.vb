@@ -18,7 +18,7 @@ Partial Public Class controls_ctl_userlist
             Dim up As MembershipUser
             ' Assumes the signed-in user has a membership record, since up is used without a
             ' Nothing check.
-            up = Membership.GetUser(My.w.User.Name)
+            up = Membership.GetUser(My.User.Name)
 
 
             Dim liSelf As ListItem
@@ -31,7 +31,7 @@ Partial Public Class controls_ctl_userlist
 
             ' The all-mailboxes entry is offered only under /myquarantine/, matched
             ' case-insensitively.
-            If (My.w.Request.Url.AbsolutePath.ToLower.IndexOf("/myquarantine/") > -1) Then
+            If (My.Request.Url.AbsolutePath.ToLower.IndexOf("/myquarantine/") > -1) Then
                 Dim liAll As ListItem
                 liAll = New ListItem()
                 liAll.Text = Resources.WebAdmin.AllMailboxes

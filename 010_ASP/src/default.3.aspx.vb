@@ -21,7 +21,7 @@ Partial Public Class _default
             ' The texts are set only on the first GET, and on postback the literals keep them
             ' through view state.
             If Not Page.IsPostBack Then
-                Dim ce As New ConfigEditor(AppDir + "\config\spamcenter.config")
+                Dim ce As New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
                 ' The comparison ignores case, so "Always" also hides the account creation and
                 ' password retrieval links. Any other value leaves them shown.
                 If ce.Item("ShowADAuth").Value.ToLower = "always" Then

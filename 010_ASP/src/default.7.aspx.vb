@@ -9,7 +9,7 @@ Imports System.Web.UI.WebControls.WebControl
 Imports ComponentArt.Web.UI
 Imports System.Web.UI.WebControls.WebParts
 
-Partial Class config_default
+Public Partial Class config_default
     Inherits BasePage
     
     ''' <summary>

@@ -55,10 +55,10 @@ Public Class recover
                 Dim myUserPass As String = member.GetPassword()
                 Dim MyCulture As CultureInfo = CultureInfo.CurrentCulture
                 Dim TemplateFile As String
-                If File.Exists(AppDir & "\library\templates\" & MyCulture.TwoLetterISOLanguageName & "\recover.htm") Then
-                    TemplateFile = AppDir & "\library\templates\" & MyCulture.TwoLetterISOLanguageName & "\recover.htm"
+                If File.Exists(IO.Path.Combine(AppDir, "library", "templates", MyCulture.TwoLetterISOLanguageName, "recover.htm")) Then
+                    TemplateFile = IO.Path.Combine(AppDir, "library", "templates", MyCulture.TwoLetterISOLanguageName, "recover.htm")
                 Else
-                    TemplateFile = AppDir & "\library\templates\en\recover.htm"
+                    TemplateFile = IO.Path.Combine(AppDir, "library", "templates", "en", "recover.htm")
                 End If
                 Dim intro As New StreamReader(TemplateFile)
                 Dim body As String = intro.ReadToEnd()
@@ -72,7 +72,7 @@ Public Class recover
                 MailMsg.SubjectEncoding = System.Text.Encoding.UTF8
                 Dim SmtpMail As New System.Net.Mail.SmtpClient()
                 SmtpMail.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory
-                SmtpMail.PickupDirectoryLocation = AppDir & "\queue"
+                SmtpMail.PickupDirectoryLocation = IO.Path.Combine(AppDir, "queue")
                 SmtpMail.Send(MailMsg)
 
                 Result.Text = Resources.WebAdmin.Recover_Success
@@ -100,7 +100,7 @@ Public Class recover
 
     Protected Sub btnSubmit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSubmit.Click
         Result.Text = String.Empty
-        Dim CEditor As New ConfigEditor(AppDir & "\config\spamcenter.config")
+        Dim CEditor As New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
         Select Case CEditor.Item("ShowADAuth").Value.ToLower
             Case "always"
                 Result.Visible = True

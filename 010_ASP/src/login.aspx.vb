@@ -24,7 +24,7 @@ Partial Class login
     ''' "choose" and "never" leave the form's defaults.
     ''' </summary>
     Private Sub LoadResources()
-        Dim ce As New ConfigEditor(AppDir & "\config\spamcenter.config")
+        Dim ce As New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
         Dim ShowADAuth As String = ce.Item("ShowADAuth").Value.ToLower
         If ShowADAuth = "always" Then
             DomainRequired.Enabled = True
@@ -54,7 +54,7 @@ Partial Class login
         chkRememberMe.Text = Resources.WebAdmin.Login_RememberMe
         btnLogin.Text = Resources.WebAdmin.LogIn
         ' The help link is shown only when loginhelp.htm exists in the application folder.
-        If Not IO.File.Exists(AppDir & "\loginhelp.htm") Then
+        If Not IO.File.Exists(IO.Path.Combine(AppDir, "loginhelp.htm")) Then
             localhelp.Visible = False
         Else
             localhelp.NavigateUrl = "loginhelp.htm"
@@ -69,7 +69,7 @@ Partial Class login
     Protected Sub btnLogin_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLogin.Click
         Result.Visible = False
         Result.Text = ""
-        Dim ce As New ConfigEditor(AppDir & "\config\spamcenter.config")
+        Dim ce As New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
         Dim DC As String = Nothing
         ' The mode values "always", "choose" and "never" are compared lowercased; any other value
         ' does nothing on click.

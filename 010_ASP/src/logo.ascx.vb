@@ -20,7 +20,7 @@ Public Class controls_logo
     ''' site is being viewed.
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim SO As New SpamCenter.Common.SiteOptions(SiteToShow)
+        Dim SO As New SiteOptions(SiteToShow)
         Image1.ImageUrl = SO.Logo
     End Sub
 End Class

@@ -127,7 +127,7 @@ Partial Class controls_mailboxes
             row.CreateDate = row.CreateDate.ToLocalTime
             row.LastLoginDate = row.LastLoginDate.ToLocalTime
         Next
-        Dim sOpts As New Welrarel.SpamCenter.SiteOptions(SiteToShow)
+        Dim sOpts As New SiteOptions(SiteToShow)
         ' The lock column is hidden for sites that use AD authentication, so lock changes can only
         ' be made from this grid for other sites.
         If sOpts.UseAdAuthentication = False Then

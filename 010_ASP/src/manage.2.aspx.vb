@@ -33,10 +33,10 @@ Partial Public Class user_manage
 
         ' Uses the template folder for the two-letter language, for example "de-DE" gives "de". If
         ' that folder has no template, the English one is used.
-        If File.Exists(AppDir & "\library\templates\" & cultureInfo.TwoLetterISOLanguageName & "\manage_new_mailbox.htm") Then
-            templateFile = AppDir & "\library\templates\" & cultureInfo.TwoLetterISOLanguageName & "\manage_new_mailbox.htm"
+        If File.Exists(IO.Path.Combine(AppDir, "library", "templates", cultureInfo.TwoLetterISOLanguageName, "manage_new_mailbox.htm")) Then
+            templateFile = IO.Path.Combine(AppDir, "library", "templates", cultureInfo.TwoLetterISOLanguageName, "manage_new_mailbox.htm")
         Else
-            templateFile = AppDir & "\library\templates\en\manage_new_mailbox.htm"
+            templateFile = IO.Path.Combine(AppDir, "library", "templates", "en", "manage_new_mailbox.htm")
         End If
 
         Dim reader As StreamReader = New StreamReader(templateFile)
@@ -82,7 +82,7 @@ Partial Public Class user_manage
         ' Send writes the message as a file into the queue folder. No SMTP connection is opened
         ' here.
         SmtpMail.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory
-        SmtpMail.PickupDirectoryLocation = AppDir & "\queue"
+        SmtpMail.PickupDirectoryLocation = IO.Path.Combine(AppDir, "queue")
 
         SmtpMail.Send(Mail)
 

@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Imports System.Web.Security
 Imports System.Web.UI
 
-Class user_managing_now
+Public Class user_managing_now
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 

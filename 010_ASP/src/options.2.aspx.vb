@@ -304,7 +304,7 @@ Partial Public Class admin_options
     Private Function SendHTMLMail() As Integer
         Dim MessageCount As Integer
         Dim User As MembershipUser = Membership.GetUser(My.User.Name)
-        Dim ConfigFile As String = AppDir & "\config\spamcenter.config"
+        Dim ConfigFile As String = IO.Path.Combine(AppDir, "config", "spamcenter.config")
         Dim configobj As ConfigEditor = New ConfigEditor(ConfigFile)
 
         ' Only an explicit false for "Notifications" stops the mail. A missing key lets it go
@@ -342,18 +342,18 @@ Partial Public Class admin_options
                 ' the site file in "en", then custom.htm in the user's language, then in "en",
                 ' then notification.htm in the user's language, and finally in "en". The language
                 ' folder is the two-letter name, so "de-DE" looks in "de".
-                If System.IO.File.Exists(AppDir & "\library\templates\" & ThisCulture.TwoLetterISOLanguageName & "\" & Options.SiteID.ToString & ".htm") Then
-                    StreamReader = New StreamReader(AppDir & "\library\templates\" & ThisCulture.TwoLetterISOLanguageName & "\" & Options.SiteID.ToString & ".htm")
-                ElseIf System.IO.File.Exists(AppDir & "\library\templates\en\" & Options.SiteID.ToString & ".htm") Then
-                    StreamReader = New StreamReader(AppDir & "\library\templates\en\" & Options.SiteID.ToString & ".htm")
-                ElseIf System.IO.File.Exists(AppDir & "\library\templates\" & ThisCulture.TwoLetterISOLanguageName & "\custom.htm") Then
-                    StreamReader = New StreamReader(AppDir & "\library\templates\" & ThisCulture.TwoLetterISOLanguageName & "\custom.htm")
-                ElseIf System.IO.File.Exists(AppDir & "\library\templates\en\custom.htm") Then
-                    StreamReader = New StreamReader(AppDir & "\library\templates\en\custom.htm")
-                ElseIf System.IO.File.Exists(AppDir & "\library\templates\" & ThisCulture.TwoLetterISOLanguageName & "\notification.htm") Then
-                    StreamReader = New StreamReader(AppDir & "\library\templates\" & ThisCulture.TwoLetterISOLanguageName & "\notification.htm")
+                If System.IO.File.Exists(IO.Path.Combine(AppDir, "library", "templates", ThisCulture.TwoLetterISOLanguageName, Options.SiteID.ToString & ".htm")) Then
+                    StreamReader = New StreamReader(IO.Path.Combine(AppDir, "library", "templates", ThisCulture.TwoLetterISOLanguageName, Options.SiteID.ToString & ".htm"))
+                ElseIf System.IO.File.Exists(IO.Path.Combine(AppDir, "library", "templates", "en", Options.SiteID.ToString & ".htm")) Then
+                    StreamReader = New StreamReader(IO.Path.Combine(AppDir, "library", "templates", "en", Options.SiteID.ToString & ".htm"))
+                ElseIf System.IO.File.Exists(IO.Path.Combine(AppDir, "library", "templates", ThisCulture.TwoLetterISOLanguageName, "custom.htm")) Then
+                    StreamReader = New StreamReader(IO.Path.Combine(AppDir, "library", "templates", ThisCulture.TwoLetterISOLanguageName, "custom.htm"))
+                ElseIf System.IO.File.Exists(IO.Path.Combine(AppDir, "library", "templates", "en", "custom.htm")) Then
+                    StreamReader = New StreamReader(IO.Path.Combine(AppDir, "library", "templates", "en", "custom.htm"))
+                ElseIf System.IO.File.Exists(IO.Path.Combine(AppDir, "library", "templates", ThisCulture.TwoLetterISOLanguageName, "notification.htm")) Then
+                    StreamReader = New StreamReader(IO.Path.Combine(AppDir, "library", "templates", ThisCulture.TwoLetterISOLanguageName, "notification.htm"))
                 Else
-                    StreamReader = New StreamReader(AppDir & "\library\templates\en\notification.htm")
+                    StreamReader = New StreamReader(IO.Path.Combine(AppDir, "library", "templates", "en", "notification.htm"))
                 End If
 
             Catch ex As Exception
@@ -523,7 +523,7 @@ Partial Public Class admin_options
                 ' The message is written as a file into AppDir\queue rather than handed to a
                 ' server. Send therefore does not need an SMTP host to be reachable.
                 sc.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory
-                sc.PickupDirectoryLocation = AppDir & "\queue"
+                sc.PickupDirectoryLocation = IO.Path.Combine(AppDir, "queue")
                 sc.Send(mail)
             Catch ex As Exception
                 Result.Text = ex.Message

@@ -10,7 +10,7 @@ Imports System.Text
 Imports System.Web.ApplicationServices
 Imports ComponentArt.Web.UI
 
-Class user_quarantine
+Public Class user_quarantine
   Inherits BaseControl
   Implements System.Web.UI.ICallbackEventHandler
 

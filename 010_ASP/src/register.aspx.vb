@@ -12,7 +12,7 @@ Partial Class register
     Protected Sub btnRegister_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRegister.Click
         Result.Text = String.Empty
 
-        Dim cfg As ConfigEditor = New ConfigEditor(AppDir & "\config\spamcenter.config")
+        Dim cfg As ConfigEditor = New ConfigEditor(IO.Path.Combine(AppDir, "config", "spamcenter.config"))
         ' The value is lower-cased, so "Always" also matches. Any value other than "always" or
         ' "choose" lets sign-up go ahead.
         Select Case cfg.Item("ShowADAuth").Value.ToLower
@@ -54,10 +54,10 @@ Partial Class register
 
             ' The folder is named by the current culture's two-letter language, for example "de"
             ' for "de-AT". Any language without a register.htm falls back to "en".
-            If System.IO.File.Exists(AppDir & "\library\templates\" & langinfo.TwoLetterISOLanguageName & "\register.htm") Then
-                TemplateFile = AppDir & "\library\templates\" & langinfo.TwoLetterISOLanguageName & "\register.htm"
+            If System.IO.File.Exists(IO.Path.Combine(AppDir, "library", "templates", langinfo.TwoLetterISOLanguageName, "register.htm")) Then
+                TemplateFile = IO.Path.Combine(AppDir, "library", "templates", langinfo.TwoLetterISOLanguageName, "register.htm")
             Else
-                TemplateFile = AppDir & "\library\templates\en\register.htm"
+                TemplateFile = IO.Path.Combine(AppDir, "library", "templates", "en", "register.htm")
             End If
 
             Dim stream As New System.IO.StreamReader(TemplateFile)
@@ -79,7 +79,7 @@ Partial Class register
             ' Send writes the message as a file into AppDir\queue and makes no network connection.
             ' Delivery depends on whatever reads that folder.
             smtpClient.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory
-            smtpClient.PickupDirectoryLocation = AppDir & "\queue"
+            smtpClient.PickupDirectoryLocation = IO.Path.Combine(AppDir, "queue")
             smtpClient.Send(refmessage)
 
             Result.Text = Resources.WebAdmin.Register_OK

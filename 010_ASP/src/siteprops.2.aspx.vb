@@ -12,6 +12,11 @@ Partial Class system_siteprops
         AddHandler Me.Load, AddressOf Page_Load
     End Sub
 
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        SiteId = SiteToShow
+        If Not IsPostBack Then LoadSiteSettings(SiteId)
+    End Sub
+
     Private Sub LoadSiteSettings(ByVal SiteId As Guid)
         'Create the site options object for this site
         Dim mySO As New SiteOptions(SiteId)

@@ -6,7 +6,7 @@ Imports System.Text
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
-Partial Class geo_admin_reports_topdomains
+Public Partial Class geo_admin_reports_topdomains
     Inherits BaseControl
 
     Protected WithEvents Label1 As Global.System.Web.UI.WebControls.Label

@@ -8,7 +8,7 @@ Partial Public Class controls_unauthenticated
             Exit Sub
         End If
         ' Settings come from config\spamcenter.config under the application's physical root.
-        Dim c As New ConfigEditor(Request.MapPath(Request.ApplicationPath) & "\config\spamcenter.config")
+        Dim c As New ConfigEditor(IO.Path.Combine(Request.MapPath(Request.ApplicationPath), "config", "spamcenter.config"))
         ' The lower-cased value is compared, so "Always" in any casing hides sign-up and password
         ' recovery. Any other value leaves both visible.
         If c.Item("ShowADAuth").Value.ToLower = "always" Then

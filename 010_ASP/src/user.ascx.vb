@@ -7,7 +7,7 @@ Partial Class controls_user
         ' Runs only on the first request, so on postbacks none of the visibility or caption
         ' changes below are applied again by this method.
         If (Not (IsPostBack)) Then
-            Dim oSM As New SiteOptions(My.w.User.Name)
+            Dim oSM As New SiteOptions(My.User.Name)
             Dim menuItem As New ComponentArt.Web.UI.NavBarItem
             ' ChangePass is built hidden, so it appears only when UseAdAuthentication is off.
             If Not oSM.UseAdAuthentication Then
@@ -15,13 +15,13 @@ Partial Class controls_user
                 menuItem.Visible = True
             End If
             'in case this web should later turn into a 'site settings web', and super users are allowed...
-            If (Not My.w.User.IsInRole("SettingsAdmins")) Then
+            If (Not My.User.IsInRole("SettingsAdmins")) Then
                 Dim settingsweb As New ComponentArt.Web.UI.NavBarItem
                 settingsweb = Me.NavBar1.FindItemById("SettingsWeb")
                 settingsweb.Visible = False
             End If
             'Admins should be able to see the Navigation items...
-            If Not (My.w.User.IsInRole("Admins") Or My.w.User.IsInRole("SettingsAdmins")) Then
+            If Not (My.User.IsInRole("Admins") Or My.User.IsInRole("SettingsAdmins")) Then
                 ' Navigate and its links stay visible for members of Admins or SettingsAdmins.
                 ' SettingsWeb is hidden separately above for anyone outside SettingsAdmins, so an
                 ' Admins-only user sees just AdminWeb under Navigate.

@@ -1,6 +1,6 @@
 Imports System.Web.UI.WebControls
 
-Partial Class controls_userstats
+Public Partial Class controls_userstats
     Inherits BaseControl
 
     Protected WithEvents lblToday As Label

@@ -55,6 +55,22 @@ Partial Public Class admin_viewmsg
     Public Sub New()
     End Sub
 
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        LoadResources()
+        If Request.QueryString("msgID") Is Nothing Then
+            NoMessageToView()
+            Exit Sub
+        End If
+        MsgID = New Guid(Request.QueryString("msgID"))
+        MessageDT = GetMessage(MsgID)
+        If MessageDT.Rows.Count = 0 Then
+            NoMessageToView()
+        Else
+            itemID.Value = MsgID.ToString
+            ShowMessage(CType(MessageDT.Rows(0), SpamCenterDS.MessagesRow))
+        End If
+    End Sub
+
     Public Function GetCallbackResult() As String _
         Implements System.Web.UI.ICallbackEventHandler.GetCallbackResult
         Return _callbackResult
@@ -148,7 +164,7 @@ Partial Public Class admin_viewmsg
           System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.LongDatePattern & " " & _
           System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortTimePattern)
 
-        Dim msg As New Welrarel.Email.Inbound.Message(Message.message, True)
+        Dim msg As New Global.Message(Message.message, True)
 
         If msg.HTMLBody = "" Then
             Literal1.Text = Server.HtmlEncode(msg.TextBody)

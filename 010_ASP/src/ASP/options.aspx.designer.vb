@@ -395,7 +395,7 @@ Public Class admin_options_aspx
         ctrl.ID = "chkAllowPersonalDeletion"
         ctrl.CssClass = "SmallText"
         ctrl.Text = "Allow users to set a personal retention time"
-        ctrl.TextAlign = TextAlign.Left
+        ctrl.TextAlign = System.Web.UI.WebControls.TextAlign.Left
         Return ctrl
     End Function
 
@@ -486,7 +486,7 @@ Public Class admin_options_aspx
         ctrl.ID = "chkAllowUsersToSetSCL"
         ctrl.CssClass = "SmallText"
         ctrl.Text = "Allow users to set a personal retention time"
-        ctrl.TextAlign = TextAlign.Left
+        ctrl.TextAlign = System.Web.UI.WebControls.TextAlign.Left
         Return ctrl
     End Function
 
@@ -549,7 +549,7 @@ Public Class admin_options_aspx
         ctrl.ID = "chkAllowViewImages"
         ctrl.CssClass = "SmallText"
         ctrl.Text = "Allow users to view images in blocked messages"
-        ctrl.TextAlign = TextAlign.Left
+        ctrl.TextAlign = System.Web.UI.WebControls.TextAlign.Left
         Return ctrl
     End Function
 
@@ -600,7 +600,7 @@ Public Class admin_options_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "chkAllowUsersToChooseFrequency"
         ctrl.CssClass = "SmallText"
-        ctrl.TextAlign = TextAlign.Left
+        ctrl.TextAlign = System.Web.UI.WebControls.TextAlign.Left
         Return ctrl
     End Function
 
@@ -611,7 +611,7 @@ Public Class admin_options_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "chkIncludeSubjects"
         ctrl.CssClass = "SmallText"
-        ctrl.TextAlign = TextAlign.Left
+        ctrl.TextAlign = System.Web.UI.WebControls.TextAlign.Left
         Return ctrl
     End Function
 
