@@ -12,6 +12,10 @@ namespace Welrarel.ActiveDirectory {
         string domain;
         string adServer;
         string ou;
+        // Under Mono, Dispose closes an LDAP connection bound with a password in a race with its
+        // reader thread (a NullReferenceException at random): there entries are not disposed, and
+        // the server's idle timeout ends their connections.
+        static bool mono = Type.GetType("Mono.Runtime") != null;
 
         public AdUtils() { }
         public AdUtils(string server) {
@@ -63,10 +67,13 @@ namespace Welrarel.ActiveDirectory {
                 // Credentials are applied only when both User and Domain are set. Otherwise the
                 // bind runs as the current process identity.
                 if (User != null && Domain != null) {
-                    entry.Username = Domain + @"\" + User;
+                    entry.Username = BindName(Domain + @"\" + User);
                     entry.Password = Password;
                 }
                 entry.AuthenticationType = AuthenticationTypes.Secure;
+                // Mono loads the rootDSE only through Name; reading Properties first would search
+                // "rootDSE" as a DN.
+                string name = entry.Name;
                 return string.Format("LDAP://{0}/{1}", AdServer,entry.Properties["defaultNamingContext"].Value);
 
             }
@@ -107,6 +114,21 @@ namespace Welrarel.ActiveDirectory {
             return sb.ToString();
         }
 
+        /// <summary>
+        /// Mono ignores Secure and binds simply, where an LDAP server takes the name only as a DN,
+        /// not as domain\user or user@domain. Under Mono the account is looked up anonymously by the
+        /// name after "\" (with "@" as userPrincipalName, else as sAMAccountName) and its DN is sent;
+        /// unknown names go as given.
+        /// </summary>
+        string BindName(string name) {
+            if (!mono) {
+                return name;
+            }
+            string account = name.Substring(name.IndexOf('\\') + 1);
+            SearchResult result = new DirectorySearcher(new DirectoryEntry("LDAP://" + AdServer), string.Format(account.Contains("@") ? "(userPrincipalName={0})" : "(sAMAccountName={0})", EscapeFilterValue(account))).FindOne();
+            return result == null ? name : result.Properties["distinguishedName"][0].ToString();
+        }
+
         public UserInfo GetUserInfoFromEmail(string Email) {
             
             DirectoryEntry entry = null;
@@ -123,13 +145,13 @@ namespace Welrarel.ActiveDirectory {
                 else {
                     u = Domain + @"\" + User;
                 }
-                entry = new DirectoryEntry(Path, u, Password, AuthenticationTypes.Secure);
+                entry = new DirectoryEntry(Path, BindName(u), Password, AuthenticationTypes.Secure);
                 
             }
             try {
-                // Reading NativeObject forces the bind, so bad credentials or an unreachable
-                // server fail here, inside the try, before any search is built.
-                Object nativeObject = entry.NativeObject;
+                // RefreshCache forces the bind (Mono has no NativeObject), so bad credentials or an
+                // unreachable server fail here, inside the try, before any search is built.
+                entry.RefreshCache();
                 DirectorySearcher ds = new DirectorySearcher(entry);
                 ds.PageSize = 100;
                 // Matches an address stored with the "SMTP:" prefix, so only an exact address
@@ -200,13 +222,13 @@ namespace Welrarel.ActiveDirectory {
                 else {
                     u = Domain + @"\" + User;
                 }
-                entry = new DirectoryEntry(Path, u, Password, AuthenticationTypes.Secure);
+                entry = new DirectoryEntry(Path, BindName(u), Password, AuthenticationTypes.Secure);
 
             }
             try {
-                // Reading NativeObject forces the bind, so connection and credential failures
-                // surface here and get wrapped by the catch below.
-                Object nativeObject = entry.NativeObject;
+                // RefreshCache forces the bind (Mono has no NativeObject), so connection and
+                // credential failures surface here and get wrapped by the catch below.
+                entry.RefreshCache();
                 DirectorySearcher ds = new DirectorySearcher(entry);
                 ds.PageSize = 100;
                 // A name containing "@" is looked up as a user principal name. Anything else is
@@ -272,8 +294,8 @@ namespace Welrarel.ActiveDirectory {
             if (Domain == null || User == null || Password == null) {
                 entry = new DirectoryEntry(Path);
 
-                Object nativeObject1 = entry.NativeObject;
-                using (DirectoryEntry entry1 = entry) {
+                entry.RefreshCache();
+                using (DirectoryEntry entry1 = mono ? null : entry) {
                     DirectorySearcher ds = new DirectorySearcher(entry, string.Format("(proxyAddresses=SMTP:{0})", EscapeFilterValue(EmailAddress)));
                     // FindOne returns at most one result, so only whether a match exists matters.
                     ds.SizeLimit = 10;
@@ -282,9 +304,9 @@ namespace Welrarel.ActiveDirectory {
             }
             else {
                 string u = Domain + @"\" + User;
-                entry = new DirectoryEntry(Path, u, Password, AuthenticationTypes.Secure);
-                Object nativeObject2 = entry.NativeObject;
-                using (DirectoryEntry entry2 = entry) {
+                entry = new DirectoryEntry(Path, BindName(u), Password, AuthenticationTypes.Secure);
+                entry.RefreshCache();
+                using (DirectoryEntry entry2 = mono ? null : entry) {
               
                     DirectorySearcher ds = new DirectorySearcher(entry, string.Format("(proxyAddresses=SMTP:{0})", EscapeFilterValue(EmailAddress))); 
                     ds.SizeLimit = 10;
@@ -301,17 +323,21 @@ namespace Welrarel.ActiveDirectory {
         }
 
         public Boolean Authenticate(string u, string p, string d) {
-            string userName = d + @"\" + u;
+            string userName = BindName(d + @"\" + u);
             // FastBind skips reading the object's class data. The bind itself is what checks the
             // supplied credentials.
             DirectoryEntry entry = new DirectoryEntry(Path, userName, p, AuthenticationTypes.Secure | AuthenticationTypes.FastBind);
             try {
-                using (DirectoryEntry entry1 = entry) {
-                    Object nativeObject = entry.NativeObject;
+                using (DirectoryEntry entry1 = mono ? null : entry) {
+                    entry.RefreshCache();
                 }
                 // Reaching this line means the bind with the given credentials succeeded.
                 return true;
 
+            }
+            catch (Exception ex) when (ex.Message == "Invalid Credentials" || ex.Message == "Invalid DN Syntax") {
+                // Mono throws its LDAP library's exception: a wrong password, or a name that is no account.
+                return false;
             }
             catch (System.Runtime.InteropServices.COMException ex) {
                 if (ex.ErrorCode == -2147023570) {
