@@ -5,14 +5,15 @@
 set -e
 cd "$(dirname "$0")/.."
 D=$PWD/.data
-mkdir -p "$D/nginx" 010_ASP/src/queue
+mkdir -p "$D/nginx" 010_ASP/src/queue 010_ASP/src/logs
 alive() { [ -f "$D/$1.pid" ] && kill -0 "$(cat "$D/$1.pid")" 2>/dev/null; }
 [ "$1" = --no-db ] || scripts/db-start.sh
 dotnet build 010_ASP/src/App.vbproj -nologo -v q
 [ -f stubs/vbnc/obj/project.assets.json ] || dotnet restore stubs/vbnc/vbnc.csproj -v q
 if ! alive fastcgi; then
-  PATH=$PWD/stubs/vbnc:$PATH nohup fastcgi-mono-server4 /applications=/spamcenter:$PWD/010_ASP/src \
-    /socket=tcp:127.0.0.1:9100 /loglevels=Standard /logfile="$D/fastcgi.log" > "$D/fastcgi.out" 2>&1 &
+  R=$PWD   # run in the site's folder: its trace log is logs/ there
+  (cd 010_ASP/src && PATH=$R/stubs/vbnc:$PATH exec nohup fastcgi-mono-server4 /applications=/spamcenter:$R/010_ASP/src \
+    /socket=tcp:127.0.0.1:9100 /loglevels=Standard /logfile="$D/fastcgi.log" > "$D/fastcgi.out" 2>&1) &
   echo $! > "$D/fastcgi.pid"
 fi
 alive nginx || nginx -p "$PWD/" -c "$PWD/scripts/nginx.conf"
