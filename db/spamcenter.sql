@@ -816,3 +816,14 @@ INSERT INTO Notifications (UserId, lastMessageSent) VALUES (p_userID, NOW())
 ON DUPLICATE KEY UPDATE lastMessageSent = NOW() //
 
 DELIMITER ;
+
+-- ---------------------------------------------------------------- Site (issue 12): seed
+-- The site's application and the roles its folders and pages name; nothing else creates them.
+INSERT INTO aspnet_Applications (ApplicationName, LoweredApplicationName, ApplicationId)
+SELECT '/SpamCenter', '/spamcenter', UUID() FROM DUAL
+WHERE NOT EXISTS (SELECT 1 FROM aspnet_Applications WHERE LoweredApplicationName = '/spamcenter');
+INSERT INTO aspnet_Roles (ApplicationId, RoleId, RoleName, LoweredRoleName)
+SELECT a.ApplicationId, UUID(), r.n, LOWER(r.n)
+FROM aspnet_Applications a, (SELECT 'SettingsAdmins' n UNION ALL SELECT 'Admins' UNION ALL SELECT 'Reviewers') r
+WHERE a.LoweredApplicationName = '/spamcenter'
+  AND NOT EXISTS (SELECT 1 FROM aspnet_Roles x WHERE x.ApplicationId = a.ApplicationId AND x.LoweredRoleName = LOWER(r.n));

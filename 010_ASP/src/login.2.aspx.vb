@@ -17,6 +17,7 @@ Imports SystemdotText = System.Text
 
 Public Class recover
     Inherits BasePage
+    Implements System.Web.SessionState.IRequiresSessionState
 
 #Region " Properties "
 

@@ -53,8 +53,10 @@ namespace ComponentArt.Web.UI
         internal abstract IList Children { get; }
     }
 
-    public class MenuItem : BaseMenuItem
+    public class MenuItem : BaseMenuItem, System.Web.UI.IAttributeAccessor
     {
+        public string GetAttribute(string k) => k == "NoWrap" ? NoWrap.ToString() : null;
+        public void SetAttribute(string k, string v) { if (k == "NoWrap") NoWrap = bool.Parse(v); }
         public MenuItemCollection Items { get; } = new MenuItemCollection();
         public W.Unit DefaultSubGroupItemSpacing { get; set; }
         public W.Unit SubGroupItemSpacing { get; set; }
@@ -119,7 +121,7 @@ namespace ComponentArt.Web.UI
 
         protected string Href(BaseMenuItem i, string path) =>
             !string.IsNullOrEmpty(i.ClientSideCommand) ? HttpUtility.HtmlAttributeEncode("javascript:" + i.ClientSideCommand)
-            : !string.IsNullOrEmpty(i.NavigateUrl) ? ResolveUrl(i.NavigateUrl)
+            : !string.IsNullOrEmpty(i.NavigateUrl) ? Page.ResolveUrl(i.NavigateUrl)
             : i.AutoPostBackOnSelect || AutoPostBackOnSelect ? HttpUtility.HtmlAttributeEncode("javascript:" + ClientID + ".sel('" + path + "')") : null;
 
         void RenderItems(HtmlTextWriter w, IList l, string path)
@@ -244,7 +246,7 @@ namespace ComponentArt.Web.UI
             for (int k = 0; k < Tabs.Count; k++)
                 if (Tabs[k].Visible)
                     w.Write("<a class=\"" + (k == s ? "SelectedTab" : "DefaultTab") + "\" href=\"" +
-                        (string.IsNullOrEmpty(Tabs[k].NavigateUrl) ? "javascript:" + ClientID + ".tab(" + k + "," + n + ")" : ResolveUrl(Tabs[k].NavigateUrl)) + "\">" + HttpUtility.HtmlEncode(Tabs[k].Text) + "</a> ");
+                        (string.IsNullOrEmpty(Tabs[k].NavigateUrl) ? "javascript:" + ClientID + ".tab(" + k + "," + n + ")" : Page.ResolveUrl(Tabs[k].NavigateUrl)) + "\">" + HttpUtility.HtmlEncode(Tabs[k].Text) + "</a> ");
         }
 
         protected override string ClientOptions() => "mp:" + Js(Pages?.ClientID);
