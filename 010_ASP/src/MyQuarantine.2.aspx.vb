@@ -14,6 +14,7 @@ Imports Welrarel.SpamCenter.Common
 
 Partial Class user_MyQuarantine
     Inherits BasePage
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If IsPostBack = False Then

@@ -17,7 +17,7 @@ Partial Class about
             ' Each version lookup has its own Try, so a missing file or failed query leaves only
             ' that label unchanged while the others still fill.
             Try
-                fileName = Me.AppDir & "/bin/App_Code.dll"
+                fileName = Me.AppDir & "/bin/App.dll"
                 fileVersio = System.Diagnostics.FileVersionInfo.GetVersionInfo(fileName)
                 txtSCWeb.Text = fileVersio.FileVersion
             Catch ex As Exception

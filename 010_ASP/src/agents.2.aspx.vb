@@ -10,6 +10,7 @@ Imports ComponentArt.Web.UI
 
 Public Partial Class system_agents
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
     
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then

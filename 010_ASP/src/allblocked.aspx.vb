@@ -125,6 +125,13 @@ Partial Public Class admin_allblocked
             sb.Append("    } " & vbCrLf)
             sb.Append(vbCrLf)
 
+            'Action links of the grid's rows
+            sb.Append("    function ProcessAction(action, rowId)" & vbCrLf)
+            sb.Append("    { " & vbCrLf)
+            sb.Append("        if (action == 'delete') deleteMsg(rowId); else releaseMsg(rowId);" & vbCrLf)
+            sb.Append("    } " & vbCrLf)
+            sb.Append(vbCrLf)
+
             'Release function
             sb.Append("    function releaseMsg(rowId)" & vbCrLf)
             sb.Append("    { " & vbCrLf)

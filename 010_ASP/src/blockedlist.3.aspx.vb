@@ -5,6 +5,7 @@ Imports ComponentArt.Web.UI
 
 Partial Class admin_blockedlist
     Inherits BasePage
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then

@@ -1,5 +1,6 @@
 Partial Public Class user_changepassword
     Inherits BasePage
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The localized strings are set on the first request only. On postbacks they come back

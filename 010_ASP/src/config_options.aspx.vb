@@ -92,6 +92,7 @@ Public Class config_options
 
         ' The stored ShowADAuth value must exactly match, case included, the value of one of the
         ' radio items, or FindByValue finds nothing.
+        rdoADOptions.ClearSelection()
         rdoADOptions.Items.FindByValue(objConfig.Item("ShowADAuth").Value).Selected = True
         txtDefaultOu.Text = objConfig.Item("DefaultOu").Value
 

@@ -11,6 +11,7 @@ Imports System.Web.UI.WebControls.WebParts
 
 Public Partial Class config_default
     Inherits BasePage
+    Implements System.Web.SessionState.IRequiresSessionState
     
     ''' <summary>
     ''' SelectedValue is a mode name added in Page_Init, looked up in SupportedDisplayModes by name.

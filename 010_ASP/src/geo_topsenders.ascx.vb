@@ -5,7 +5,7 @@ Imports System.Web.UI.WebControls.WebParts
 Imports Welrarel.SpamCenter.Common
 Imports System.Text
 
-Partial Class geo_admin_reports_topsenders
+Partial Public Class geo_admin_reports_topsenders
     Inherits BaseControl
 
     Protected WithEvents Label1 As System.Web.UI.WebControls.Label

@@ -28,6 +28,8 @@ Partial Class system_license
             HelpButton.Attributes.Add("onClick", "showHelp('help/license.aspx'); return false;")
 
             LoadResources()
+            UpdateGrid()
+            Grid1.DataBind()
         End If
 
         'Catch any exceptions from the license file

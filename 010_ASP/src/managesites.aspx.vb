@@ -105,6 +105,7 @@ Partial Class config_managesites
 
         ds = ta.GetData
         Grid1.DataSource = ds
+        Grid1.DataBind()
     End Sub
 
     Protected Sub Grid1_DeleteCommand(ByVal sender As Object, ByVal e As ComponentArt.Web.UI.GridItemEventArgs) Handles Grid1.DeleteCommand

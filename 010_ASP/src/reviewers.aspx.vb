@@ -3,6 +3,7 @@ Imports System.Data.SqlClient
 
 Public Class admin_reviewers
     Inherits BasePage
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Protected WithEvents Admin1 As ASP.controls_admin_ascx
     Protected WithEvents PageTitle As System.Web.UI.WebControls.Literal

@@ -4,7 +4,7 @@ Imports System.Web.UI.WebControls
 Imports System.Web.UI
 Imports Welrarel.SpamCenter.Common
 
-Partial Class admin_reports_topsenders
+Partial Public Class admin_reports_topsenders
     Inherits BaseControl
     Protected WithEvents Label1 As Global.System.Web.UI.WebControls.Label
     Protected WithEvents lstTopN As Global.System.Web.UI.WebControls.DropDownList

@@ -187,7 +187,7 @@ Namespace ASP
             ' Text between ## markers is evaluated per row in the browser. ShowMb and deleteRow
             ' come from the MailboxJS block in Page_Load, so the links fail if that block is not
             ' registered.
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <a href=""javascript:ShowMb('viewmb.aspx?user=## DataItem.GetMember('UserID').Value ##');"">" & vbCrLf & "                Settings</a> | <a href=""javascript:deleteRow('## DataItem.ClientId ##')"">" & vbCrLf & "                Delete</a>" & vbCrLf & "        "))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <a href=""javascript:ShowMb('../user/MyOptions.aspx?user=## DataItem.GetMember('UserID').Value ##');"">" & vbCrLf & "                Settings</a> | <a href=""javascript:deleteRow('## DataItem.ClientId ##')"">" & vbCrLf & "                Delete</a>" & vbCrLf & "        "))
             Return template
         End Function
 

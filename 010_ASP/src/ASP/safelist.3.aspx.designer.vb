@@ -12,21 +12,6 @@ Namespace ASP
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
 
-        Protected WithEvents Sender_Welcome As Global.System.Web.UI.WebControls.Label
-        Protected WithEvents Sender_Prompt As Global.System.Web.UI.WebControls.Label
-        Protected WithEvents Sender_Example As Global.System.Web.UI.WebControls.Label
-        Protected WithEvents txtSender As Global.System.Web.UI.WebControls.TextBox
-        Protected WithEvents btnAddSender As Global.System.Web.UI.WebControls.Button
-        Protected WithEvents lstSenders As Global.System.Web.UI.WebControls.ListBox
-        Protected WithEvents btnDeleteSender As Global.System.Web.UI.WebControls.Button
-        Protected WithEvents Phrase_Welcome As Global.System.Web.UI.WebControls.Label
-        Protected WithEvents Phrase_Instruction As Global.System.Web.UI.WebControls.Label
-        Protected WithEvents txtPhrase As Global.System.Web.UI.WebControls.TextBox
-        Protected WithEvents btnAddPhrase As Global.System.Web.UI.WebControls.Button
-        Protected WithEvents lstPhrases As Global.System.Web.UI.WebControls.ListBox
-        Protected WithEvents btnDeletePhrase As Global.System.Web.UI.WebControls.Button
-        Protected WithEvents ViewUser As Global.System.Web.UI.WebControls.HiddenField
-
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/controls/safelist.ascx"
             If Not initialized Then

@@ -14,10 +14,6 @@ Public Class admin_reports_topreceivers_ascx
     Private Shared initialized As Boolean
     Private Shared stringResource As Object
 
-    Protected Label1 As Global.System.Web.UI.WebControls.Label
-    Protected lstTopN As Global.System.Web.UI.WebControls.DropDownList
-    Protected Label2 As Global.System.Web.UI.WebControls.Label
-
     Public Sub New()
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/admin/reports/topreceivers.ascx"

@@ -177,6 +177,25 @@ Namespace SpamCenterDSTableAdapters
             Me.Adapter.Fill(dataTable)
             Return dataTable
         End Function
+
+        'The site's mailboxes that others manage (Managed Mailboxes page)
+        Public Overridable Function FillUserGroupsInSite(ByVal dataTable As SpamCenterDS.UserGroupsInSiteDataTable, ByVal siteID As System.Guid) As Integer
+            Return FillInSite(dataTable, "SELECT DISTINCT g.otherID, m.LoweredEmail FROM UserGroups g INNER JOIN aspnet_Membership m ON m.UserId = g.otherID WHERE " & InSite & " ORDER BY m.LoweredEmail", siteID)
+        End Function
+
+        'Who manages which of the site's mailboxes
+        Public Overridable Function FillManagedMBs(ByVal dataTable As SpamCenterDS.ManagedMBsDataTable, ByVal siteID As System.Guid) As Integer
+            Return FillInSite(dataTable, "SELECT g.groupID, g.userID AS OwnerId, o.LoweredEmail AS OwnerEmail, g.otherID AS ManagedId, m.LoweredEmail AS ManagedEmail, g.requestDate FROM UserGroups g INNER JOIN aspnet_Membership m ON m.UserId = g.otherID INNER JOIN aspnet_Membership o ON o.UserId = g.userID WHERE " & InSite & " ORDER BY o.LoweredEmail", siteID)
+        End Function
+
+        Private Const InSite As String = "g.validated = 1 AND EXISTS (SELECT 1 FROM DomainsInSites d WHERE (d.SiteId = @siteID) AND (m.LoweredEmail LIKE CONCAT('%@', d.Domain)))"
+
+        Private Function FillInSite(ByVal dataTable As Global.System.Data.DataTable, ByVal sql As String, ByVal siteID As System.Guid) As Integer
+            Dim command As New Global.System.Data.SqlClient.SqlCommand(sql, Me.Connection)
+            command.Parameters.Add("@siteID", Global.System.Data.SqlDbType.UniqueIdentifier).Value = siteID
+            Me.Adapter.SelectCommand = command
+            Return Me.Adapter.Fill(dataTable)
+        End Function
     End Class
     
 End Namespace

@@ -1,8 +1,9 @@
-<%@ Page Language="vb" AutoEventWireup="false" Inherits="admin_allblocked" EnableEventValidation="False" MasterPageFile="~/master.master" Culture="Auto" UICulture="Auto" Title="Welrarel SpamCenter :: All Blocked Messages" %>
+<%@ Page Language="vb" AutoEventWireup="false" Inherits="admin_allblocked" EnableEventValidation="False" MasterPageFile="~/master.master" Culture="auto" UICulture="auto" Title="Welrarel SpamCenter :: All Blocked Messages" %>
 
-<%@ Register Src="../controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="uc3" %>
+<%@ Register TagPrefix="ComponentArt" Namespace="ComponentArt.Web.UI" Assembly="ComponentArt.Web.UI" %>
+<%@ Register Src="~/controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="uc3" %>
 
-<%@ Register Src="../controls/admin.ascx" TagName="admin" TagPrefix="uc4" %>
+<%@ Register Src="~/controls/admin.ascx" TagName="admin" TagPrefix="uc4" %>
 <asp:Content id="Content1" runat="server" contentplaceholderid="Menu">
     <uc4:admin id="Admin1" runat="server"></uc4:admin>
 </asp:Content>
@@ -91,7 +92,7 @@
                                     title="## htmlEncodeGridValue(DataItem.GetMember('LoweredEmail').Value) ##" width="20" />
                             </componentart:ClientTemplate>
                             <COMPONENTART:CLIENTTEMPLATE id="SubjectTemplate">
-                                <a alt="View message" href="view_msg.aspx?msgID=## DataItem.GetMember('msgID').Value ##"
+                                <a alt="View message" href="viewmsg.aspx?msgID=## DataItem.GetMember('msgID').Value ##"
                                 target="_blank">## htmlEncodeGridValue(DataItem.GetMember("Subject").Value) ##</a></COMPONENTART:CLIENTTEMPLATE>
                             <componentart:ClientTemplate id="LoadingFeedbackTemplate">
                                 <table cellspacing="0">

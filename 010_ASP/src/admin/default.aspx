@@ -1,4 +1,4 @@
-<%@ Page Language="vb" MasterPageFile="~/master.master" AutoEventWireup="false" Inherits="ASP.admin_default" title="Welrarel SpamCenter :: My SpamCenter Admin Today" EnableEventValidation="false" UICulture="Auto" Culture="Auto" %>
+<%@ Page Language="vb" MasterPageFile="~/master.master" AutoEventWireup="false" Inherits="admin_default" title="Welrarel SpamCenter :: My SpamCenter Admin Today" EnableEventValidation="false" UICulture="auto" Culture="auto" %>
 <%@ Register TagPrefix="uc1" TagName="Admin" Src="~/controls/admin.ascx" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="Menu" Runat="Server">
     <uc1:Admin ID="Admin1" runat="server" />

@@ -1,5 +1,4 @@
 <%@ Page Language="vb" AutoEventWireup="false" Culture="auto" UICulture="auto" MasterPageFile="~/master.master" Inherits="admin_exclude" Title="Welrarel SpamCenter :: Exclude Mailboxes" EnableEventValidation="false"  %>
-<%@ OutputCache Location="None" %>
 <%@ Register Src="~/controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="uc2" %>
 
 <%@ Register Src="~/controls/exclude.ascx" TagName="exclude" TagPrefix="uc3" %>

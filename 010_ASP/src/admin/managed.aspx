@@ -1,7 +1,7 @@
 <%@ Page Language="vb" MasterPageFile="~/master.master" AutoEventWireup="false" Inherits="admin_managed" Title="Welrarel SpamCenter :: Managed Mailboxes" trace="false" Culture="Auto" UICulture="Auto" EnableEventValidation="false"%>
 <%@ MasterType  VirtualPath="~/master.master" %>
-<%@ Register Src="../controls/admin.ascx" TagName="admin" TagPrefix="uc4" %>
-<%@ Register Src="../controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="uc3" %>
+<%@ Register Src="~/controls/admin.ascx" TagName="admin" TagPrefix="uc4" %>
+<%@ Register Src="~/controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="uc3" %>
 <%@ Import Namespace="ComponentArt.Web.UI" %>
 
 

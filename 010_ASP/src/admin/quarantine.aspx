@@ -1,6 +1,5 @@
 <%@ Page Language="vb" AutoEventWireup="false" Culture="auto" UICulture="auto" MasterPageFile="~/master.master" Inherits="admin_quarantine" Title="Welrarel SpamCenter :: Site Quarantine" EnableEventValidation="false" %>
 <%@ Register Src="~/controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="uc2" %>
-<%@ OutputCache Location="None" %>
 
 <%@ Register Src="~/controls/quarantine.ascx" TagName="quarantine" TagPrefix="uc3" %>
 <%@ Register Src="~/controls/admin.ascx" TagName="Admin" TagPrefix="uc1" %>

@@ -2,7 +2,7 @@
     Inherits="admin_reviewers" Title="Welrarel SpamCenter :: Manage Reviewers"
     Culture="auto" UICulture="auto" EnableEventValidation="false"
     Codebehind="reviewers.aspx.vb" %>
-<%@ Register Src="../controls/admin.ascx" TagName="admin" TagPrefix="uc1" %><%@ Register Src="../controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="spamcenter" %><%@ Register Src="../controls/rolemanager.ascx" TagName="Ctl_RoleUsers" TagPrefix="spamcenter" %>
+<%@ Register Src="~/controls/admin.ascx" TagName="admin" TagPrefix="uc1" %><%@ Register Src="~/controls/ctl_sites.ascx" TagName="ctl_sites" TagPrefix="spamcenter" %><%@ Register Src="~/controls/rolemanager.ascx" TagName="Ctl_RoleUsers" TagPrefix="spamcenter" %>
 
 <asp:Content ID="Content1" runat="server" ContentPlaceHolderID="Menu">
     <uc1:admin id="Admin1" runat="server"></uc1:admin>

@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" Inherits="config_managesites" MasterPageFile="~/master.master" title="Welrarel SpamCenter :: Manage Sites" Culture="Auto" UICulture="Auto" EnableEventValidation="false" %>
+<%@ Page Language="VB" AutoEventWireup="false" Inherits="config_managesites" MasterPageFile="~/master.master" title="Welrarel SpamCenter :: Manage Sites" Culture="auto" UICulture="auto" EnableEventValidation="false" %>
 
 <%@ Register TagPrefix="componentart" Namespace="componentart.web.ui" Assembly="componentart.web.ui" %>
 <%@ Register TagName="superadmin" TagPrefix="Welrarel" Src="~/controls/superadmin.ascx" %>
@@ -42,13 +42,13 @@
                                 IsSearchable="true" Width="225" />
                             <componentart:GridColumn Align="Left" AllowEditing="true" DataField="created" HeadingText="Created" />
                             <componentart:GridColumn Align="Center" DataCellClientTemplateId="ActionTemplate"
-                                EditControlType="Custom" HeadingText="Actions" Width="125" />
+                                EditControlType="EditCommand" HeadingText="Actions" Width="125" />
                         </columns>
                     </ComponentArt:GridLevel>
                 </levels>
                 <ClientTemplates>
                     <ComponentArt:ClientTemplate ID="ActionTemplate">
-                        <a href="javascript:ctl00_Content_Grid1.Table.EditCell();">Edit</a> | <a href="javascript:ctl00_Content_Grid1.Table.EditComplete('siteID', ## DataItem.GetMember('siteID').Value ##);">
+                        <a href="javascript:ctl00_Content_Grid1.Table.EditCell();">Edit</a> | <a href="javascript:deleteSite('## DataItem.ClientId ##');">
                             Delete</a>
                     </ComponentArt:ClientTemplate>
                     <ComponentArt:ClientTemplate ID="InsertCommandTemplate">

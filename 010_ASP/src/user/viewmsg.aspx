@@ -1,4 +1,4 @@
-<%@ page title="Welrarel Spamcenter :: View Message" language="vb" autoeventwireup="false" enableEventValidation="false" codebehind="viewmsg.aspx.vb" Inherits="user_viewmsg" Culture="Auto" UICulture="Auto"  %>
+<%@ page title="Welrarel Spamcenter :: View Message" language="vb" autoeventwireup="false" enableEventValidation="false" codebehind="viewmsg.aspx.vb" Inherits="user_viewmsg" Culture="auto" UICulture="auto"  %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 

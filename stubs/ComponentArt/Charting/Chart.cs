@@ -150,7 +150,7 @@ namespace ComponentArt.Charting
 
         string Path(Series s, string axis) => paths.TryGetValue(s.Name + ":" + axis, out var c) ? c : null;
 
-        static string Val(object o, string f) => f == null ? "" : Convert.ToString(DataBinder.Eval(o, f));
+        static string Val(object o, string f) => f == null ? "" : Convert.ToString(o is System.Data.DataRow r ? r[f] : DataBinder.Eval(o, f));
 
         // The table of the last binding, kept across postbacks: a heading row, then one row per data row.
         protected override void OnDataBinding(EventArgs e)
