@@ -15,6 +15,15 @@ Partial Class system_siteprops
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         SiteId = SiteToShow
         If Not IsPostBack Then LoadSiteSettings(SiteId)
+        ' The labels' texts, as the other pages set theirs
+        lblSiteName.Text = Resources.WebAdmin.Site & ":"
+        lblAdminEmail.Text = Resources.WebAdmin.Email_address & ":"
+        lblDomains.Text = Resources.WebAdmin.Domains & ":"
+        Instructions.Text = Resources.WebAdmin.Options_DomainsInSite
+        lblAdDomain.Text = Resources.WebAdmin.Domain & ":"
+        lblAdServer.Text = Resources.WebAdmin.Server & ":"
+        lblAdPath.Text = Resources.WebAdmin.Options_DefaultOu & ":"
+        btnSaveSite.Text = Resources.WebAdmin.Save
     End Sub
 
     Private Sub LoadSiteSettings(ByVal SiteId As Guid)

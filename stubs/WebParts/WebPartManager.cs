@@ -1,6 +1,7 @@
 // Stands for ASP.NET's WebPartManager, WebPartDisplayMode(Collection) and WebPartPersonalization, which
-// Mono's System.Web lacks. There is no personalization store: the display mode, the scope and the parts
-// added from a catalog (or closed) live in the manager's view state, i.e. for the postbacks of one page.
+// Mono's System.Web lacks. There is no personalization store: the display mode and the scope live in the
+// manager's view state (the postbacks of one page), the parts added from a catalog (or closed) in the
+// session, per page.
 using System.Collections.Generic;
 using System.Linq;
 
@@ -74,9 +75,9 @@ namespace System.Web.UI.WebControls.WebParts
 		internal IEnumerable<string[]> Added { get { return List( "Parts" ).Select( p => p.Split( '/' ) ); } }
 		internal IEnumerable<string> Closed { get { return List( "Closed" ); } }
 
-		IEnumerable<string> List( string key ) { return ( ViewState[key] as string ?? "" ).Split( new[] { ';' }, StringSplitOptions.RemoveEmptyEntries ); }
+		IEnumerable<string> List( string key ) { return ( Page.Session[Page.AppRelativeVirtualPath + key] as string ?? "" ).Split( new[] { ';' }, StringSplitOptions.RemoveEmptyEntries ); }
 
-		void SetList( string key, IEnumerable<string> items ) { ViewState[key] = string.Join( ";", items ); }
+		void SetList( string key, IEnumerable<string> items ) { Page.Session[Page.AppRelativeVirtualPath + key] = string.Join( ";", items ); }
 
 		/// <summary>New instances of the controls of every declarative catalog part on the page, out of any parent.</summary>
 		internal IEnumerable<Control> Catalog

@@ -148,7 +148,7 @@ Public Class ManagerTests
     <Fact>
     Public Sub StartCommandRunsTheServiceUntilTheLicenceCheckEndsIt()
         Assert.Equal(1, Run("bash", "scripts/manager-start.sh"))
-        Assert.Contains("SpamCenter Manager starting", File.ReadAllText(Path.Combine(Root, "010_ASP/src/bin/logs/Manager.log")))
+        Assert.Contains("SpamCenter Manager starting", File.ReadAllText(Path.Combine(Root, "010_ASP/src/logs/Manager.log")))
         Dim refusal = Assert.Throws(Of TargetInvocationException)(Sub() Job("CheckLicense"))
         Assert.IsType(Of ComponentModel.LicenseException)(refusal.InnerException)
     End Sub

@@ -31,6 +31,7 @@ namespace Welrarel.SpamCenter.Common.Encryption
 
         public string Decrypt(string cipherText)
         {
+            if (string.IsNullOrEmpty(cipherText)) return cipherText;
             byte[] all = Convert.FromBase64String(cipherText);
             return Encoding.UTF8.GetString(Cipher(false, all).DoFinal(all, 8, all.Length - 8));
         }
