@@ -31,7 +31,7 @@ Public Class AdminPagesTests
         s.Callback("__Page", s.MsgId.ToString() & ",false,spammer@bad.example")
         Assert.False(New MessagesTableAdapter().GetDataByViewMessage(s.MsgId)(0).IsreleasedNull())
         s.Open("admin/allblocked.aspx")
-        s.PostBack("Grid1", "delete:" & s.MsgId.ToString())
+        s.Web.PostBack("Grid1", "delete:" & s.MsgId.ToString())
         Assert.True(s.Deleted(s.MsgId))
         Dim other = s.AddMessage("More pills")
         s.Open("admin/allblocked.aspx")
@@ -53,7 +53,7 @@ Public Class AdminPagesTests
         Assert.DoesNotContain("Cheap pills", s.Send(New Dictionary(Of String, String) From {{"EmailAddress", stranger}, {"__EVENTTARGET", "ctl00$Content$ShowUser"}}))
         Assert.Contains("Cheap pills", s.Send(New Dictionary(Of String, String) From {{"EmailAddress", s.User}, {"__EVENTTARGET", "ctl00$Content$ShowUser"}}))
         Assert.Contains("Cheap pills", s.Open("admin/quarantine.aspx?user=" & s.UserId.ToString()))
-        s.PostBack("Grid1", "delete:" & s.MsgId.ToString())
+        s.Web.PostBack("Grid1", "delete:" & s.MsgId.ToString())
         Assert.True(s.Deleted(s.MsgId))
     End Sub
 
@@ -109,7 +109,7 @@ Public Class AdminPagesTests
         Assert.Contains(s.User, html)
         Assert.Contains(owner, html)
         Assert.Contains("deleteRow('" & groupId.ToString() & "')", html)
-        s.PostBack("Grid1", "delete:" & groupId.ToString())
+        s.Web.PostBack("Grid1", "delete:" & groupId.ToString())
         Assert.Equal(0, New UserGroupsTableAdapter().GetDataByUserID(ownerId).Count)
         Assert.DoesNotContain(owner, s.Web.Html)
     End Sub
@@ -154,7 +154,7 @@ Public Class AdminPagesTests
         Call New MessagesTableAdapter().InsertMessage(CType(Membership.GetUser(s.Admin).ProviderUserKey, Guid), "a@bad.example", Date.Now, 8, "Pills", "Pills")
         Dim queue = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../010_ASP/src/queue")
         Dim before = Directory.GetFiles(queue).Length
-        s.PostBack("ctl00$Content$hypTestNotification", "")
+        s.Web.PostBack("ctl00$Content$hypTestNotification", "")
         Assert.True(Directory.GetFiles(queue).Length > before)
     End Sub
 

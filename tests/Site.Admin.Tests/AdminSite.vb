@@ -41,11 +41,6 @@ Public Class AdminSite
         Return Open(Nothing, fields)
     End Function
 
-    ' Posts the current page back as the control with the given id (ending) would, with the argument.
-    Public Function PostBack(id As String, argument As String) As String
-        Return Web.Post(New Dictionary(Of String, String) From {{"__EVENTTARGET", If(Web.FullName(id), id)}, {"__EVENTARGUMENT", argument}})
-    End Function
-
     Public Function Deleted(id As Guid) As Boolean
         Return New MessagesTableAdapter().GetDataByViewMessage(id)(0).deleted
     End Function

@@ -24,9 +24,4 @@ Public Class SettingsAdmin
         Next
         Return Web.Html
     End Function
-
-    ' Posts the current page back as the control with the given id (ending) would, with the argument.
-    Public Function PostBack(id As String, argument As String) As String
-        Return Web.Post(New Dictionary(Of String, String) From {{"__EVENTTARGET", Web.FullName(id)}, {"__EVENTARGUMENT", argument}})
-    End Function
 End Class

@@ -35,7 +35,7 @@ Public Class SettingsPagesTests
         Dim s As New SettingsAdmin()
         Assert.Contains("Site " & s.Domain, s.Open("system/managesites.aspx"))
         Dim name = "Added " & s.Domain
-        Assert.Contains(name, s.PostBack("Grid1", "insert:name=" & Uri.EscapeDataString(name)))
+        Assert.Contains(name, s.Web.PostBack("Grid1", "insert:name=" & Uri.EscapeDataString(name)))
         Dim site = New SitesTableAdapter().GetData().Cast(Of SpamCenterDS.SitesRow)().Single(Function(r) r.name = name)
         Assert.Equal(Membership.GetUser(s.User).ProviderUserKey, site.adminID)
         ' The added site's domain and member go with it
@@ -43,7 +43,7 @@ Public Class SettingsPagesTests
         Call New DomainsInSitesTableAdapter().AddDomain(site.siteID, domain)
         Dim member = NewMember(domain)
         Assert.Contains("deleteSite('" & site.siteID.ToString() & "')", s.Web.Html)
-        Assert.DoesNotContain(name, s.PostBack("Grid1", "delete:" & site.siteID.ToString()))
+        Assert.DoesNotContain(name, s.Web.PostBack("Grid1", "delete:" & site.siteID.ToString()))
         Assert.Equal(0, New SitesTableAdapter().GetDataBySiteId(site.siteID).Count)
         Assert.Equal(0, New DomainsInSitesTableAdapter().GetDataBySiteID(site.siteID).Count)
         Assert.Null(Membership.GetUser(member))
@@ -117,11 +117,11 @@ Public Class SettingsPagesTests
         s.Web.Post(Fields("txtRegUser", "Ann", "txtRegOrg", "Org", "txtSerial", "SSC-1234-5678", "btnRegister", "Register"))
         Assert.Contains("No licence is installed.", s.Open("system/license.aspx"))
         ' A mailbox serial that does not decrypt is not stored; the grid deletes a serial
-        s.PostBack("Grid1", "insert:serial=BOGUS-" & s.Domain)
+        s.Web.PostBack("Grid1", "insert:serial=BOGUS-" & s.Domain)
         Dim serials = New LicensesTableAdapter().GetData().Cast(Of SpamCenterDS.LicensesRow)()
         Assert.DoesNotContain(serials, Function(r) r.Serial = "BOGUS-" & s.Domain)
         Dim id = serials.Single(Function(r) r.Serial = serial).licenseID
-        Assert.DoesNotContain(serial, s.PostBack("Grid1", "delete:" & id.ToString()))
+        Assert.DoesNotContain(serial, s.Web.PostBack("Grid1", "delete:" & id.ToString()))
     End Sub
 
     <Fact>

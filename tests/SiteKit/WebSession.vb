@@ -30,6 +30,11 @@ Public Class WebSession
         Return Send(Url, body)
     End Function
 
+    ' Posts the current page back as the control with the given id (ending, or full name) would, with the argument.
+    Public Function PostBack(id As String, argument As String) As String
+        Return Post(New Dictionary(Of String, String) From {{"__EVENTTARGET", If(FullName(id), id)}, {"__EVENTARGUMENT", argument}})
+    End Function
+
     ' The full name of the form field whose name ends with the given control id.
     Public Function FullName(id As String) As String
         Dim m = Regex.Match(Html, "name=""([^""]*\$)?" & Regex.Escape(id) & """")
