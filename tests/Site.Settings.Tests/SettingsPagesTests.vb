@@ -54,7 +54,7 @@ Public Class SettingsPagesTests
         Dim s As New SettingsAdmin()
         Dim page = "system/siteprops.aspx?site=" & s.SiteId.ToString()
         Assert.Contains("value=""Site " & s.Domain & """", s.Open(page))
-        Dim admin = "admin@" & s.Domain, other = "b" & s.Domain
+        Dim admin = "admin@" & s.Domain, other = "z" & s.Domain ' "z" sorts after the hex name, as the page lists domains by name
         s.Web.Post(Fields("txtSite", "Renamed " & s.Domain, "txtEmail", admin, "txtDomains", s.Domain & ", " & other, "chkUseAd", "on",
             "txtAdDomain", "EXAMPLE", "txtAdServer", "127.0.0.1:3890", "txtAdPath", "DC=example,DC=test", "txtAdUserName", "spamcenter", "txtAdPassword", "Lookup-Pass1", "btnSaveSite", "Save"))
         Assert.Contains("The site options were saved.", s.Web.Html)
