@@ -529,13 +529,14 @@ CREATE PROCEDURE aspnet_Membership_FindUsersByEmail(p_ApplicationName VARCHAR(25
   p_PageIndex INT, p_PageSize INT, OUT p_RETURN_VALUE INT)
 CALL aspnet_Membership_FindUsers(p_ApplicationName, NULL, IFNULL(p_EmailToMatch, ''), p_PageIndex, p_PageSize, p_RETURN_VALUE) //
 
+-- Mono's provider sends the time as text, in the invariant culture's form ("12/14/2026 18:52:00")
 CREATE PROCEDURE aspnet_Membership_GetNumberOfUsersOnline(p_ApplicationName VARCHAR(256), p_MinutesSinceLastInActive INT,
-  p_CurrentTimeUtc DATETIME(3), OUT p_RETURN_VALUE INT)
+  p_CurrentTimeUtc VARCHAR(32), OUT p_RETURN_VALUE INT)
 BEGIN
   SELECT COUNT(*) INTO p_RETURN_VALUE FROM aspnet_Applications a JOIN aspnet_Users u ON u.ApplicationId = a.ApplicationId
     JOIN aspnet_Membership m ON m.UserId = u.UserId
   WHERE a.LoweredApplicationName = LOWER(p_ApplicationName)
-    AND u.LastActivityDate > p_CurrentTimeUtc - INTERVAL p_MinutesSinceLastInActive MINUTE;
+    AND u.LastActivityDate > STR_TO_DATE(p_CurrentTimeUtc, '%m/%d/%Y %H:%i:%s') - INTERVAL p_MinutesSinceLastInActive MINUTE;
   SELECT p_RETURN_VALUE;
 END //
 

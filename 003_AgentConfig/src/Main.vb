@@ -171,6 +171,9 @@ Public Class Main
         ' The String array fills {0} to {3} in order: server, database, user, password.
         config.ConnectionStrings.ConnectionStrings.Item("Welrarel.SpamCenter.Agent.My.MySettings.SpamCenterDB").ConnectionString = _
           String.Format("Data Source={0};Initial Catalog={1};User Id={2};Password={3}", connStr)
+        ' The agent's data adapters read SQLServices.
+        config.ConnectionStrings.ConnectionStrings.Item("SQLServices").ConnectionString = _
+          config.ConnectionStrings.ConnectionStrings.Item("Welrarel.SpamCenter.Agent.My.MySettings.SpamCenterDB").ConnectionString
 
         'Pickup folder, badmail maximum age
         config.AppSettings.Settings.Item("resubPickupDir").Value = Me.txtPickup.Text
@@ -655,9 +658,8 @@ Public Class Main
     Private Sub WebBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebBrowse.Click
       Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
       If folder = Windows.Forms.DialogResult.OK Then
-        ' This file name differs from the default path built in Main_Load.
         Me.WebConfigLocation.Text = IO.Path.Combine(Me.FolderBrowserDialog1.SelectedPath, _
-        "SpamCenter", "Config", "Welrarel.SpamCenter.config")
+        "config", "spamcenter.config")
       End If
     End Sub
 

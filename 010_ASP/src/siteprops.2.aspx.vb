@@ -45,7 +45,7 @@ Partial Class system_siteprops
 
         ' This key must match the one used to encrypt in btnSaveSite_Click, or the stored password
         ' will not decrypt.
-        Dim MyEncryptor As New Welrarel.SpamCenter.Common.Encryption.BlowfishSimple("ENCRYPTION_KEY_PLACEHOLDER")
+        Dim MyEncryptor As New Welrarel.SpamCenter.Common.Encryption.BlowfishSimple("SpamCenter")
         txtAdPassword.Text = MyEncryptor.Decrypt(mySO.AdPassword)
 
         Dim DomainAdapter As New DomainsInSitesTableAdapter
@@ -69,7 +69,7 @@ Partial Class system_siteprops
     Protected Sub btnSaveSite_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSaveSite.Click
         Dim SiteAdapter As New SitesTableAdapter
         Dim SiteDT As New SitesDataTable
-        Dim MyEncryptor As New Welrarel.SpamCenter.Common.Encryption.BlowfishSimple("ENCRYPTION_KEY_PLACEHOLDER")
+        Dim MyEncryptor As New Welrarel.SpamCenter.Common.Encryption.BlowfishSimple("SpamCenter")
 
         SiteDT = SiteAdapter.GetDataBySiteId(SiteId)
 

@@ -15,7 +15,7 @@ os.makedirs(folder, exist_ok=True)
 
 def authenticator(server, session, envelope, mechanism, auth_data):
     ok = users.get(auth_data.login.decode()) == auth_data.password.decode()
-    return AuthResult(success=ok, auth_data=auth_data.login.decode())
+    return AuthResult(success=ok, handled=False, auth_data=auth_data.login.decode())  # a refusal answers 535
 
 
 class Handler:

@@ -102,4 +102,9 @@ Public Class AgentServiceTests
         Assert.Empty(Directory.GetFiles(Path.Combine(maildir, "new")).Concat(Directory.GetFiles(Path.Combine(maildir, "cur"))))
     End Sub
 
+    <Fact>
+    Public Sub TheBuildGivesTheAgentTheLogFolderOfItsConfig()
+        Assert.True(Directory.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../build/agent/logs")))
+    End Sub
+
 End Class

@@ -173,6 +173,7 @@ Public Class MainTests
         Click(f, "btnApply")
         Dim expected = "Data Source=127.0.0.1,1433;Initial Catalog=spamcenter;User Id=sa;Password=SpamCenter1"
         Assert.Equal(expected, X(AgentFile, "//connectionStrings/add[@name='Welrarel.SpamCenter.Agent.My.MySettings.SpamCenterDB']/@connectionString"))
+        Assert.Equal(expected, X(AgentFile, "//connectionStrings/add[@name='SQLServices']/@connectionString"))
         Assert.Equal(expected, X(WebFile, "//connectionStrings/add[@name='SQLServices']/@connectionString"))
         Assert.DoesNotContain("Error", Traced(Sub() Click(f, "btnCheckDB")))
         Find(Of TextBox)(f, "txtdbPassword").Text = "wrong"
@@ -206,6 +207,11 @@ Public Class MainTests
         Assert.Equal("pickup", Setting(AgentFile, "resubPickupDir"))
         Assert.Equal("/tmp/pickup", Setting(SiteFile, "PickupDir"))
         Assert.Equal("/srv/other", Setting(other, "PickupDir"))
+        ' Browse for the web site: its config file
+        Dim browser = CType(GetType(AgentConfig.Main).GetProperty("FolderBrowserDialog1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), FolderBrowserDialog)
+        browser.SelectedPath = Site
+        Click(f, "WebBrowse", DialogResult.OK)
+        Assert.Equal(SiteFile, Find(Of TextBox)(f, "WebConfigLocation").Text)
         f.Close()
     End Sub
 

@@ -26,6 +26,7 @@ Public Class SettingsPagesTests
         ' The parts stay for the next visit: the totals, each site with its mailbox count, the settings administrators
         html = s.Open("system/default.aspx")
         Assert.Matches("Total blocked:</span>\s*</td>\s*<td[^>]*>\s*<span[^>]*>\d", html)
+        Assert.Matches("txtUsersOnline""[^>]*>[1-9]", html) ' the administrator who just signed in is online
         Assert.Matches("Site " & Regex.Escape(s.Domain) & "</td><td[^>]*>1</td>", html)
         Assert.Contains("<option value=""" & s.User & """>", html)
     End Sub
@@ -43,6 +44,7 @@ Public Class SettingsPagesTests
         Call New DomainsInSitesTableAdapter().AddDomain(site.siteID, domain)
         Dim member = NewMember(domain)
         Assert.Contains("deleteSite('" & site.siteID.ToString() & "')", s.Web.Html)
+        Assert.Contains("showSite('siteprops.aspx?site=" & site.siteID.ToString() & "')", s.Web.Html)
         Assert.DoesNotContain(name, s.Web.PostBack("Grid1", "delete:" & site.siteID.ToString()))
         Assert.Equal(0, New SitesTableAdapter().GetDataBySiteId(site.siteID).Count)
         Assert.Equal(0, New DomainsInSitesTableAdapter().GetDataBySiteID(site.siteID).Count)
@@ -74,6 +76,29 @@ Public Class SettingsPagesTests
     End Sub
 
     <Fact>
+    Public Sub ADirectorySiteSavedThroughSitePropertiesTakesItsDomainFromAnotherSiteAndLetsItsAccountsSignIn()
+        Dim s As New SettingsAdmin(), holder As New SettingsAdmin()
+        Call New DomainsInSitesTableAdapter().AddDomain(holder.SiteId, "example.test")
+        s.Open("system/siteprops.aspx?site=" & s.SiteId.ToString())
+        s.Web.Post(Fields("txtEmail", s.User, "txtDomains", s.Domain & ",example.test", "chkUseAd", "on", "txtAdDomain", "EXAMPLE",
+            "txtAdServer", "127.0.0.1:3890", "txtAdPath", "DC=example,DC=test", "txtAdUserName", "spamcenter", "txtAdPassword", "Lookup-Pass1", "btnSaveSite", "Save"))
+        Assert.Contains("The site options were saved.", s.Web.Html)
+        Assert.Equal(s.SiteId, New DomainsInSitesTableAdapter().GetDataByDomain("example.test")(0).SiteId)
+        ' In "choose" mode the address's site signs its directory accounts in with the site's look-up account
+        Dim path = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "010_ASP", "src", "config", "spamcenter.config")
+        Dim saved = File.ReadAllBytes(path)
+        Try
+            File.WriteAllText(path, Regex.Replace(File.ReadAllText(path), "key=""ShowADAuth"" value=""\w*""", "key=""ShowADAuth"" value=""Choose"""))
+            Dim web As New WebSession()
+            Assert.Contains("Your login attempt was not successful.", web.SignIn("bob@example.test", "Alice-Pass1"))
+            web.SignIn("bob@example.test", "Bob-Pass1")
+            Assert.Contains("/spamcenter/user/", web.Url)
+        Finally
+            File.WriteAllBytes(path, saved)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SettingsAdministratorsAreAddedAndRemovedButNeverTheLast()
         Dim s As New SettingsAdmin()
         Dim other = NewMember(s.Domain)
@@ -99,7 +124,13 @@ Public Class SettingsPagesTests
         Dim s As New SettingsAdmin()
         Call New QueriesTableAdapter().agent_heartbeat("settings-test-agent")
         Dim agent = New AgentsTableAdapter().GetData().Cast(Of SpamCenterDS.AgentsRow)().Single(Function(r) r.server = "settings-test-agent")
+        Call New QueriesTableAdapter().agent_heartbeat("settings-other-agent")
         Assert.Matches("settings-test-agent</td><td[^>]*>[^<]*" & agent.active.ToString("HH:mm:ss"), s.Open("system/agents.aspx"))
+        ' The grid runs in client mode: it sorts and searches the rows it holds
+        Assert.Matches("settings-test-agent<.*settings-other-agent<", s.Web.PostBack("Grid1", "sort:server DESC"))
+        Dim found = s.Web.PostBack("Grid1", "search:test-agent")
+        Assert.Contains("settings-test-agent<", found)
+        Assert.DoesNotContain("settings-other-agent<", found)
     End Sub
 
     <Fact>

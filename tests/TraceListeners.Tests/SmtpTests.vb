@@ -45,6 +45,15 @@ Public Class SmtpTests
     End Sub
 
     <Fact>
+    Public Sub AWrongPasswordIsRefusedWithTheServersReplyAndNothingIsSent()
+        Dim listener As New SMTPTraceListener("SMTPServer=127.0.0.1, Port=2525, From=a@example.test, To=b@example.test, Subject=S, User=trace, Password=wrong")
+        Dim token = Guid.NewGuid().ToString()
+        Dim ex = Assert.Throws(Of ApplicationException)(Sub() listener.WriteLine(token))
+        Assert.Contains("535", ex.Message)
+        Assert.Null(Received(token))
+    End Sub
+
+    <Fact>
     Public Sub RefusedRecipientThrowsAndTheNextMessageStillGoesOut()
         Dim listener As New SMTPTraceListener("SMTPServer=127.0.0.1, Port=2525, From=a@example.test, To=b@elsewhere.test, Subject=S")
         Dim ex = Assert.Throws(Of ApplicationException)(Sub() listener.WriteLine("refused"))

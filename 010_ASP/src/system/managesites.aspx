@@ -48,7 +48,7 @@
                 </levels>
                 <ClientTemplates>
                     <ComponentArt:ClientTemplate ID="ActionTemplate">
-                        <a href="javascript:ctl00_Content_Grid1.Table.EditCell();">Edit</a> | <a href="javascript:deleteSite('## DataItem.ClientId ##');">
+                        <a href="javascript:showSite('siteprops.aspx?site=## DataItem.GetMember('siteID').Value ##');">Edit</a> | <a href="javascript:deleteSite('## DataItem.ClientId ##');">
                             Delete</a>
                     </ComponentArt:ClientTemplate>
                     <ComponentArt:ClientTemplate ID="InsertCommandTemplate">

@@ -208,8 +208,12 @@ namespace ComponentArt.Web.UI
             GridItem item;
             switch (a.Substring(0, k + 1))
             {
-                case "page:": PageIndexChanged?.Invoke(this, new GridPageIndexChangedEventArgs { NewIndex = int.Parse(x) }); break;
-                case "sort:": SortCommand?.Invoke(this, new GridSortCommandEventArgs { SortExpression = x }); break;
+                case "page:":
+                    if (RunningMode == GridRunningMode.Client) CurrentPageIndex = int.Parse(x);
+                    PageIndexChanged?.Invoke(this, new GridPageIndexChangedEventArgs { NewIndex = int.Parse(x) }); break;
+                case "sort:":
+                    if (RunningMode == GridRunningMode.Client) Sort = x;
+                    SortCommand?.Invoke(this, new GridSortCommandEventArgs { SortExpression = x }); break;
                 case "group:": GroupCommand?.Invoke(this, new GridGroupCommandEventArgs { GroupExpression = x }); break;
                 case "search:":
                     Search = x;
@@ -298,13 +302,21 @@ namespace ComponentArt.Web.UI
         {
             base.OnDataBinding(e);
             var rows = new ArrayList();
-            object ds = DataSource;
+            // In client running mode the grid keeps its rows, as the real one does in the browser, and
+            // sorts, searches and pages them without a new data source.
+            object ds = DataSource ?? (RunningMode == GridRunningMode.Client ? ViewState["a"] : null);
             var l0 = Levels.Count > 0 ? Levels[0] : new GridLevel();
             if (ds is DataSet set)
                 ds = set.Tables.Count == 0 ? null : set.Tables.Contains(l0.DataMember ?? "") ? set.Tables[l0.DataMember] : set.Tables[0];
             if (ds is DataTable t) ds = t.DefaultView;
             if (ds is DataView dv)
             {
+                if (RunningMode == GridRunningMode.Client)
+                {
+                    var held = dv.Table.DefaultView.ToTable(false, l0.Columns.Select(c => c.DataField).Append(l0.DataKeyField)
+                        .Where(f => !string.IsNullOrEmpty(f) && dv.Table.Columns.Contains(f)).Distinct(StringComparer.OrdinalIgnoreCase).ToArray());
+                    ViewState["a"] = held;
+                }
                 var v = new DataView(dv.Table);
                 try
                 {
