@@ -1,7 +1,8 @@
 #!/usr/bin/env python3
 """Build helper of the site (010_ASP/src/App.vbproj).
-  site-build.py res <strings file> <out.res>  the string resource of the generated page classes as a
-      Win32 .res: type and name MONO_PE_RESOURCE_ID_ASPNET_STRING (0x65; Mono 6 matches the name), neutral language.
+  site-build.py res <strings file> <out.res> <version>  the string resource of the generated page classes as a
+      Win32 .res: type and name MONO_PE_RESOURCE_ID_ASPNET_STRING (0x65; Mono 6 matches the name), neutral language;
+      beside it the version resource (VS_VERSIONINFO) that the compiler would have written.
   site-build.py compiled <site dir>  one bin/*.compiled mapping per generated class (ASP.*, from its
       AppRelativeVirtualPath) for Mono's precompiled-site loader, global.asax and the global resources
       (App.dll), an empty placeholder file at each virtual path that has no markup, and per folder the
@@ -9,14 +10,29 @@
       and al), which Mono's VB compiler path cannot embed at run time. The site is at /spamcenter."""
 import glob, os, re, struct, subprocess, sys, tempfile, zlib
 
-def res(src, out):
+def version_info(version):
+    def block(key, value=b'', text=False, children=()):
+        b = (key + '\0').encode('utf-16-le')
+        b += b'\0' * (-(6 + len(b)) % 4) + value
+        for c in children:
+            b += b'\0' * (-(6 + len(b)) % 4) + c
+        return struct.pack('<HHH', 6 + len(b), len(value) // 2 if text else len(value), int(text)) + b
+    string = lambda key, v: block(key, (v + '\0').encode('utf-16-le'), True)
+    n = [int(x) for x in (version.split('.') + ['0'] * 4)[:4]]
+    fixed = struct.pack('<13I', 0xFEEF04BD, 0x10000, n[0] << 16 | n[1], n[2] << 16 | n[3], n[0] << 16 | n[1], n[2] << 16 | n[3],
+                        0x3F, 0, 4, 2, 0, 0, 0)
+    table = block('000004b0', text=True, children=[string('FileVersion', version), string('ProductVersion', version)])
+    return block('VS_VERSION_INFO', fixed, children=[block('StringFileInfo', text=True, children=[table]),
+                                                     block('VarFileInfo', text=True, children=[block('Translation', struct.pack('<HH', 0, 0x4b0))])])
+
+def res(src, out, version):
     data = open(src, 'rb').read()
     def entry(typ, name, body):
         hdr = struct.pack('<HHHHIHHII', 0xFFFF, typ, 0xFFFF, name, 0, 0x30, 0, 0, 0)
         rec = struct.pack('<II', len(body), 8 + len(hdr)) + hdr + body
         return rec + b'\0' * (-len(rec) % 4)
     with open(out, 'wb') as f:
-        f.write(entry(0, 0, b'') + entry(0x65, 0x65, data))
+        f.write(entry(0, 0, b'') + entry(0x65, 0x65, data) + entry(16, 1, version_info(version)))
 
 def compiled(site):
     bindir = os.path.join(site, 'bin')
@@ -67,4 +83,4 @@ def compiled(site):
                     'filehash="0" flags="100" assembly="%s" />\n' % ((rel + '/' if rel else '') + 'App_LocalResources/', name))
 
 if __name__ == '__main__':
-    res(*sys.argv[2:4]) if sys.argv[1] == 'res' else compiled(sys.argv[2])
+    res(*sys.argv[2:5]) if sys.argv[1] == 'res' else compiled(sys.argv[2])

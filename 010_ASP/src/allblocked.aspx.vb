@@ -132,10 +132,17 @@ Partial Public Class admin_allblocked
             sb.Append("    } " & vbCrLf)
             sb.Append(vbCrLf)
 
+            'SCL image of the grid's rows
+            sb.Append("    function SurgicalSCL(scl)" & vbCrLf)
+            sb.Append("    { " & vbCrLf)
+            sb.Append("        return '" & ResolveUrl("~/library/images/") & "' + scl + '.gif';" & vbCrLf)
+            sb.Append("    } " & vbCrLf)
+            sb.Append(vbCrLf)
+
             'Release function
             sb.Append("    function releaseMsg(rowId)" & vbCrLf)
             sb.Append("    { " & vbCrLf)
-            sb.Append("        var doSafeList = document.getElementById('" & chkAddSafeSender.UniqueID & "');" & vbCrLf)
+            sb.Append("        var doSafeList = document.getElementById('" & chkAddSafeSender.ClientID & "');" & vbCrLf)
             sb.Append("        var gridRow = " & Grid1.ClientObjectId & ".GetRowFromClientId(rowId);" & vbCrLf)
             sb.Append("        var senderName = gridRow.GetMember('sender').Value;" & vbCrLf)
             sb.Append("        UseCallback(rowId + ',' + doSafeList.checked + ',' + senderName, """");" & vbCrLf)

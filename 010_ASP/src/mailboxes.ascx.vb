@@ -13,6 +13,7 @@ Partial Class controls_mailboxes
             ' this is a web part
             If Not IsPostBack Then
                 Update()
+                DataBind()
             End If
         Else
             ' Parent must contain a CallBack control with ID "Callback1". Its ClientObjectId is

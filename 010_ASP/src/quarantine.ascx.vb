@@ -162,7 +162,7 @@ Public Class user_quarantine
       sbClick.Append("" & vbCrLf)
       sbClick.Append("    function releaseMsg(rowId)" & vbCrLf)
       sbClick.Append("    { " & vbCrLf)
-      sbClick.Append("        var doSafeList = document.getElementById('" & chkAddSafeSender.UniqueID & "');" & vbCrLf)
+      sbClick.Append("        var doSafeList = document.getElementById('" & chkAddSafeSender.ClientID & "');" & vbCrLf)
       sbClick.Append("        var gridRow = " & Me.Grid1.ClientObjectId & ".GetRowFromClientId(rowId);" & vbCrLf)
       sbClick.Append("        var senderName = gridRow.GetMember('sender').Value;" & vbCrLf)
       sbClick.Append("        UseCallback(rowId + ',' + doSafeList.checked + ',' + senderName, """");" & vbCrLf)

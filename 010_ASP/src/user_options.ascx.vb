@@ -134,7 +134,7 @@ Partial Class user_options
             MaxSCLValidate.MinimumValue = DefaultProfile.MinUserSCL
             MaxSCLValidate.ErrorMessage = _
               String.Format(Resources.WebAdmin.UserOptions_SpamLevel, _
-                DefaultProfile.MaximumSCL, 9)
+                DefaultProfile.MinUserSCL, 9)
 
         End If
 
@@ -300,7 +300,7 @@ Partial Class user_options
                             SaveProfile.EmailEveryNDays = NotificationDays.Text
                             SaveProfile.DeleteDays = DeleteDays.Text
                             SaveProfile.GridItems = txtGridItems.Text
-                            SaveProfile.EmailAddress = List.SelectedItem.Text
+                            SaveProfile.EmailAddress = Me.User.Email
                             SaveProfile.Culture = txtLanguage.Text
 
                             SaveProfile.Save()

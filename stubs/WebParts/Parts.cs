@@ -23,7 +23,13 @@ namespace System.Web.UI.WebControls.WebParts
 
 		public Control ChildControl { get; }
 
-		internal static string TitleOf( Control control ) { return ( control as IAttributeAccessor )?.GetAttribute( "Title" ) ?? control.ID; }
+		// Mono leaves a "<%$Resources:Class,Key%>" title of a user control as text: it is looked up as ASP.NET would.
+		internal static string TitleOf( Control control )
+		{
+			var title = ( control as IAttributeAccessor )?.GetAttribute( "Title" ) ?? control.ID;
+			var m = System.Text.RegularExpressions.Regex.Match( title ?? "", @"^<%\s*\$\s*Resources\s*:\s*(\w+)\s*,\s*(\w+)\s*%>$" );
+			return m.Success ? (string)HttpContext.GetGlobalResourceObject( m.Groups[1].Value, m.Groups[2].Value ) : title;
+		}
 
 		protected override void Render( HtmlTextWriter writer )
 		{

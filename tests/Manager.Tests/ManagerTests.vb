@@ -100,7 +100,7 @@ Public Class ManagerTests
         Dim mail = MimeKit.MimeMessage.Load(Assert.Single(Directory.GetFiles(Pickup)))
         Assert.Equal("due@example.test", mail.To.Mailboxes.Single().Address)
         Dim body = mail.HtmlBody
-        For Each filled In {"due@example.test", "due Tester", "logo.gif", "Cheap &lt;pills&gt;", "spammer@spam.test"}
+        For Each filled In {"due@example.test", "due Tester", "<img src=""logo.gif""", "Cheap &lt;pills&gt;", "spammer@spam.test"}
             Assert.Contains(filled, body)
         Next
         Assert.DoesNotContain("Sent before", body)

@@ -13,9 +13,12 @@ Public Class AdminPagesTests
         For Each part In {"SiteStats", "Mailboxes", "topDomains", "topQuarantines", "topReceivers", "topSenders", "Logo"}
             Assert.Contains("value=""" & part & """", html)
         Next
+        Assert.Contains(">Site Statistics<", html) ' the titles' resource texts
+        Assert.DoesNotContain("$Resources", html)
         html = s.Send(New Dictionary(Of String, String) From {{"list$1", "Mailboxes"}, {"list$2", "topDomains"}, {"add", "Add"}})
-        Assert.Contains("sort:LastLoginDate", html)
+        Assert.Contains("Mailboxes <a", html)
         Assert.Contains(">bad.example<", html)
+        Assert.Contains(s.User & "</a>", s.Open("admin/default.aspx")) ' the Mailboxes part lists the site's mailboxes
     End Sub
 
     <Fact>
@@ -24,6 +27,9 @@ Public Class AdminPagesTests
         Dim html = s.Open("admin/allblocked.aspx")
         Assert.Contains("Cheap pills", html)
         Assert.Contains("function ProcessAction", html)
+        ' The grid's SCL image: SurgicalSCL gives a served image
+        Dim scl = Text.RegularExpressions.Regex.Match(html, "function SurgicalSCL\(scl\)\s*\{\s*return '([^']*)' \+ scl \+ '\.gif'").Groups(1).Value
+        Assert.Equal("GIF89a", New Net.WebClient().DownloadString(New Uri(New Uri(WebSession.Root), scl & "8.gif")).Substring(0, 6))
         Assert.Contains("viewmsg.aspx?msgID=" & s.MsgId.ToString(), html)
         Assert.DoesNotContain("Cheap pills", s.Open("admin/allblocked.aspx?search=nothing-like-it"))
         ' ProcessAction('release', id): the page's callback; ProcessAction('delete', id): the grid's delete
@@ -82,6 +88,8 @@ Public Class AdminPagesTests
         Dim s As New AdminSite()
         Assert.Contains("/spamcenter/about.aspx", s.Open("admin/mailboxes.aspx"))
         Dim html = s.Open("about.aspx")
+        Assert.Matches("txtSCWeb""[^>]*>\d+(\.\d+){3}<", html)
+        Assert.Matches("txtWMVer""[^>]*>\d+(\.\d+){3}<", html)
         Dim dbVer As String = Nothing
         Call New QueriesTableAdapter().getDbVer(dbVer)
         Assert.Contains(">" & dbVer & "<", html)
@@ -174,6 +182,8 @@ Public Class AdminPagesTests
         Dim html = s.Open("admin/viewmsg.aspx?msgID=" & s.MsgId.ToString())
         Assert.Contains("Cheap pills", html)
         Assert.Contains("Buy now", html)
+        Dim scl = Text.RegularExpressions.Regex.Match(html, "imgSCL""[^>]*src=""([^""]*8\.gif)""").Groups(1).Value ' a served image
+        Assert.Equal("GIF89a", New Net.WebClient().DownloadString(New Uri(New Uri(s.Web.Url), scl)).Substring(0, 6))
         s.Callback("__Page", "addBlocked")
         Assert.Equal("spammer@bad.example", New BlackListTableAdapter().GetDataByUserSenders(s.UserId)(0).target)
         s.Open("admin/viewmsg.aspx?msgID=" & s.MsgId.ToString())

@@ -17,7 +17,7 @@ Public Class UserAreaTests
         web.Get("user/default.aspx")
         Assert.Contains("MyOptions.aspx", web.Url)
         web.Post(Fields("FirstName", "Ann", "LastName", "Lee", "MaxSCL", "0", "NotificationDays", "2", "DeleteDays", "20", "txtGridItems", "15", "btnSave", "Save"))
-        Assert.Contains("between", web.Html)
+        Assert.Contains("between 1 and 9", web.Html) ' the site's lowest SCL a member may choose, and 9
         web.Post(Fields("MaxSCL", "6", "btnSave", "Save"))
         Assert.Contains("Your options were saved.", web.Html)
         web.Get("user/MyOptions.aspx")
@@ -104,7 +104,10 @@ Public Class UserAreaTests
         Dim user = SignedIn(web), id = UserId(user).ToString()
         For Each list In {"Safelist1", "Blockedlist1"}
             Dim page = If(list = "Safelist1", "user/safelist.aspx", "user/blockedlist.aspx")
-            web.Get(page & "?sender=pal@ok.test")
+            ' The list's scripts find the text boxes and lists by the ids the page renders
+            For Each m As Match In Regex.Matches(web.Get(page & "?sender=pal@ok.test"), "getElementById\('([^']+)'\)")
+                Assert.Contains("id=""" & m.Groups(1).Value & """", web.Html)
+            Next
             For Each arg In {"addEmail," & id & ",ok.test", "addPhrase," & id & ",hello there"}
                 web.Get(page)
                 web.Post(Fields("__CALLBACKID", "ctl00$Content$" & list, "__CALLBACKPARAM", arg))
@@ -145,6 +148,13 @@ Public Class UserAreaTests
         Assert.Contains("You can now manage this mailbox.", web.Get("user/validate.aspx?id=" & code))
         Quarantine(other, "x@spam.test", "Managed offer")
         Assert.Contains("Managed offer", web.Get("user/MyQuarantine.aspx"))
+        ' Options saved for the member's own entry of the mailbox list keep its address for the next request's mail
+        web.Get("user/MyOptions.aspx")
+        web.Post(Fields("UserList", UserId(user).ToString(), "MaxSCL", "6", "NotificationDays", "2", "DeleteDays", "20", "txtGridItems", "15", "btnSave", "Save"))
+        Dim third = NewMember(user.Split("@"c)(1))
+        web.Get("user/manage.aspx")
+        web.Post(Fields("EmailAddress", third, "btnAdd", "Add"))
+        Assert.Contains(user & " asks to manage the blocked mail of " & third, MailTo(third))
         web.Get("user/managing_now.aspx")
         Assert.Contains(other, web.Html)
         Dim group = New UserGroupsTableAdapter().GetDataByConfirmationCode(code)(0).groupID

@@ -46,6 +46,8 @@ EditCancel:function(){if(this.nc)this.post('cb:');else if(this.nr){this.nr.paren
 sel:function(p){var f=window[this.os];if(!f||f()!==false)this.post('sel:'+p)},
 ShowContextMenu:function(e){var d=document.getElementById(this.id);d.style.left=e.pageX+'px';d.style.top=e.pageY+'px';d.style.display='block';document.onclick=function(){d.style.display='none'}},
 tab:function(i,n){for(var k=0;k<n;k++){var d=document.getElementById(this.mp+'_'+k);if(d)d.style.display=k==i?'':'none'}document.getElementsByName(this.u)[0].value=i}};
+CAO.ev=function(t){var e=document.getElementById(t).getElementsByTagName('*');for(var i=0;i<e.length;i++)for(var j=0;j<e[i].attributes.length;j++){var a=e[i].attributes[j];
+if(a.value.indexOf('{{')>=0)a.value=a.value.replace(/\{\{(\w+)\((""(?:[^""\\]|\\.)*"")\)\}\}/g,function(m,f,v){return window[f](JSON.parse(v))})}};
 CAO.fill=function(r,c){var d=document.getElementById(c);d.innerHTML=r;var s=d.getElementsByTagName('script');for(var i=0;i<s.length;i++)(0,eval)(s[i].text)};";
 
         public ClientTargetLevel ClientTarget { get; set; }

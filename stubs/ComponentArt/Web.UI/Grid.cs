@@ -1,6 +1,8 @@
 // Stand-in for the ComponentArt.Web.UI Grid (not served): renders the rows of its DataSource for its
 // first level's visible columns (a second level's rows under each row), fills client templates from
-// the row, and raises its paging, sort, search, group, delete, insert and check events on postback.
+// the row (a page's own function in a template is called in the browser), and raises its paging, sort,
+// search, group, delete, insert and check events on postback; in client running mode it keeps its rows
+// and sorts, searches and pages them itself.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -354,7 +356,9 @@ namespace ComponentArt.Web.UI
             if (m.Groups[3].Success) return HttpUtility.HtmlAttributeEncode(r[0]);
             int i = l.Columns.FindIndex(c => string.Equals(c.DataField, m.Groups[2].Value, StringComparison.OrdinalIgnoreCase));
             string v = i < 0 ? (string.Equals(l.DataKeyField, m.Groups[2].Value, StringComparison.OrdinalIgnoreCase) ? r[0] : "") : r[3 + 2 * i];
-            return m.Groups[1].Value == "encodeURIComponent" ? Uri.EscapeDataString(v) : HttpUtility.HtmlEncode(v);
+            string f = m.Groups[1].Value;
+            return f == "encodeURIComponent" ? Uri.EscapeDataString(v) : f == "" || f == "htmlEncodeGridValue" ? HttpUtility.HtmlEncode(v)
+                : "{{" + f + "(" + HttpUtility.HtmlEncode(HttpUtility.JavaScriptStringEncode(v, true)) + ")}}"; // another page function: CAO.ev calls it in the browser
         });
 
         string Heads(GridLevel l, bool sortable)
@@ -432,7 +436,7 @@ namespace ComponentArt.Web.UI
             if (child) w.Write("</table></td></tr>");
             if (!Rows.Cast<string[]>().Any(r => r[1] == "0"))
                 w.Write("<tr><td colspan=\"" + cols + "\">" + HttpUtility.HtmlEncode(EmptyGridText) + "</td></tr>");
-            w.Write("</table>");
+            w.Write("</table><script type=\"text/javascript\">CAO.ev('" + ClientID + "_t')</script>");
             if (ShowFooter && AllowPaging && pages > 1)
             {
                 w.Write("<div class=\"" + FooterCssClass + "\">");
