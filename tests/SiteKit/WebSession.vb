@@ -26,7 +26,7 @@ Public Class WebSession
             Dim full = FullName(f.Key)
             form(If(full, f.Key)) = f.Value
         Next
-        Dim body = String.Join("&", form.Select(Function(kv) Uri.EscapeDataString(kv.Key) & "=" & Uri.EscapeDataString(kv.Value)))
+        Dim body = String.Join("&", form.Select(Function(kv) WebUtility.UrlEncode(kv.Key) & "=" & WebUtility.UrlEncode(kv.Value)))
         Return Send(Url, body)
     End Function
 

@@ -306,7 +306,7 @@ namespace ComponentArt.Web.UI
             var rows = new ArrayList();
             // In client running mode the grid keeps its rows, as the real one does in the browser, and
             // sorts, searches and pages them without a new data source.
-            object ds = DataSource ?? (RunningMode == GridRunningMode.Client ? ViewState["a"] : null);
+            object ds = DataSource ?? (RunningMode == GridRunningMode.Client && ViewState["a"] is object[] a ? Held(a) : null);
             var l0 = Levels.Count > 0 ? Levels[0] : new GridLevel();
             if (ds is DataSet set)
                 ds = set.Tables.Count == 0 ? null : set.Tables.Contains(l0.DataMember ?? "") ? set.Tables[l0.DataMember] : set.Tables[0];
@@ -315,9 +315,11 @@ namespace ComponentArt.Web.UI
             {
                 if (RunningMode == GridRunningMode.Client)
                 {
-                    var held = dv.Table.DefaultView.ToTable(false, l0.Columns.Select(c => c.DataField).Append(l0.DataKeyField)
-                        .Where(f => !string.IsNullOrEmpty(f) && dv.Table.Columns.Contains(f)).Distinct(StringComparer.OrdinalIgnoreCase).ToArray());
-                    ViewState["a"] = held;
+                    var f = l0.Columns.Select(c => c.DataField).Append(l0.DataKeyField)
+                        .Where(c => !string.IsNullOrEmpty(c) && dv.Table.Columns.Contains(c)).Distinct(StringComparer.OrdinalIgnoreCase).ToArray();
+                    var types = f.Select(c => dv.Table.Columns[c].DataType).Select(y => typeof(IConvertible).IsAssignableFrom(y) || y == typeof(Guid) ? y : typeof(string));
+                    ViewState["a"] = new object[] { f, types.Select(y => y.FullName).ToArray(),
+                        dv.Table.Rows.Cast<DataRow>().Select(r => f.Select(c => r[c] is DBNull ? null : Str(r[c])).ToArray()).ToArray() };
                 }
                 var v = new DataView(dv.Table);
                 try
@@ -343,6 +345,17 @@ namespace ComponentArt.Web.UI
             }
             ViewState["r"] = rows;
             ViewState["n"] = pages;
+        }
+
+        // The rows kept in client running mode: column names, their types and the rows' values as text.
+        static DataTable Held(object[] a)
+        {
+            var t = new DataTable();
+            for (int i = 0; i < ((string[])a[0]).Length; i++) t.Columns.Add(((string[])a[0])[i], Type.GetType(((string[])a[1])[i]));
+            foreach (string[] r in (string[][])a[2])
+                t.Rows.Add(r.Select((v, i) => v == null ? DBNull.Value : t.Columns[i].DataType == typeof(Guid) ? new Guid(v)
+                    : Convert.ChangeType(v, t.Columns[i].DataType, CultureInfo.InvariantCulture)).ToArray());
+            return t;
         }
 
         string Template(string id) => ClientTemplates.OfType<ClientTemplate>().FirstOrDefault(c => c.ID == id)?.Text;
