@@ -43,8 +43,8 @@ Partial Class system_siteprops
         txtAdPath.Text = mySO.AdPath
         txtAdUserName.Text = mySO.AdUser
 
-        ' This key must match the one used to encrypt in btnSaveSite_Click, or the stored password
-        ' will not decrypt.
+        ' This key must match the one used to encrypt in btnSaveSite_Click, and the one login.aspx,
+        ' the agent and AgentConfig decrypt with, or the stored password will not decrypt.
         Dim MyEncryptor As New Welrarel.SpamCenter.Common.Encryption.BlowfishSimple("SpamCenter")
         txtAdPassword.Text = MyEncryptor.Decrypt(mySO.AdPassword)
 

@@ -102,9 +102,12 @@ Public Class AgentServiceTests
         Assert.Empty(Directory.GetFiles(Path.Combine(maildir, "new")).Concat(Directory.GetFiles(Path.Combine(maildir, "cur"))))
     End Sub
 
+End Class
+
+' The agent's install as the build lays it out (no data needed).
+Public Class AgentBuildTests
     <Fact>
     Public Sub TheBuildGivesTheAgentTheLogFolderOfItsConfig()
         Assert.True(Directory.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../build/agent/logs")))
     End Sub
-
 End Class

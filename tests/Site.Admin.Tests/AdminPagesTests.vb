@@ -16,6 +16,7 @@ Public Class AdminPagesTests
         Assert.Contains(">Site Statistics<", html) ' the titles' resource texts
         Assert.DoesNotContain("$Resources", html)
         html = s.Send(New Dictionary(Of String, String) From {{"list$1", "Mailboxes"}, {"list$2", "topDomains"}, {"add", "Add"}})
+        Assert.Contains("sort:LastLoginDate", html)
         Assert.Contains("Mailboxes <a", html)
         Assert.Contains(">bad.example<", html)
         Assert.Contains(s.User & "</a>", s.Open("admin/default.aspx")) ' the Mailboxes part lists the site's mailboxes

@@ -5,6 +5,8 @@ Imports SpamCenterDSTableAdapters
 ' The settings area (~/system/) over HTTP, each job run as a settings administrator runs it
 ' (needs scripts/site-start.sh).
 Public Class SettingsPagesTests
+    ' The site's settings file, which tests change for a moment and restore.
+    Private Shared ReadOnly SiteConfig As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "010_ASP", "src", "config", "spamcenter.config")
 
     Private Shared Function Fields(ParamArray kv() As String) As Dictionary(Of String, String)
         Dim d As New Dictionary(Of String, String)
@@ -85,7 +87,7 @@ Public Class SettingsPagesTests
         Assert.Contains("The site options were saved.", s.Web.Html)
         Assert.Equal(s.SiteId, New DomainsInSitesTableAdapter().GetDataByDomain("example.test")(0).SiteId)
         ' In "choose" mode the address's site signs its directory accounts in with the site's look-up account
-        Dim path = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "010_ASP", "src", "config", "spamcenter.config")
+        Dim path = SiteConfig
         Dim saved = File.ReadAllBytes(path)
         Try
             File.WriteAllText(path, Regex.Replace(File.ReadAllText(path), "key=""ShowADAuth"" value=""\w*""", "key=""ShowADAuth"" value=""Choose"""))
@@ -158,7 +160,7 @@ Public Class SettingsPagesTests
     <Fact>
     Public Sub GlobalOptionsAreReadFromAndSavedToSpamcenterConfig()
         Dim s As New SettingsAdmin()
-        Dim path = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "010_ASP", "src", "config", "spamcenter.config")
+        Dim path = SiteConfig
         Dim saved = File.ReadAllBytes(path)
         Dim setting = Function(key As String) Regex.Match(File.ReadAllText(path), "key=""" & key & """ value=""([^""]*)""").Groups(1).Value
         Try

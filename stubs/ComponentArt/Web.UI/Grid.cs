@@ -211,8 +211,9 @@ namespace ComponentArt.Web.UI
             switch (a.Substring(0, k + 1))
             {
                 case "page:":
-                    if (RunningMode == GridRunningMode.Client) CurrentPageIndex = int.Parse(x);
-                    PageIndexChanged?.Invoke(this, new GridPageIndexChangedEventArgs { NewIndex = int.Parse(x) }); break;
+                    int page = int.Parse(x);
+                    if (RunningMode == GridRunningMode.Client) CurrentPageIndex = page;
+                    PageIndexChanged?.Invoke(this, new GridPageIndexChangedEventArgs { NewIndex = page }); break;
                 case "sort:":
                     if (RunningMode == GridRunningMode.Client) Sort = x;
                     SortCommand?.Invoke(this, new GridSortCommandEventArgs { SortExpression = x }); break;
@@ -350,8 +351,9 @@ namespace ComponentArt.Web.UI
         // The rows kept in client running mode: column names, their types and the rows' values as text.
         static DataTable Held(object[] a)
         {
+            string[] names = (string[])a[0], types = (string[])a[1];
             var t = new DataTable();
-            for (int i = 0; i < ((string[])a[0]).Length; i++) t.Columns.Add(((string[])a[0])[i], Type.GetType(((string[])a[1])[i]));
+            for (int i = 0; i < names.Length; i++) t.Columns.Add(names[i], Type.GetType(types[i]));
             foreach (string[] r in (string[][])a[2])
                 t.Rows.Add(r.Select((v, i) => v == null ? DBNull.Value : t.Columns[i].DataType == typeof(Guid) ? new Guid(v)
                     : Convert.ChangeType(v, t.Columns[i].DataType, CultureInfo.InvariantCulture)).ToArray());
