@@ -39,10 +39,10 @@ namespace Infragistics.WebUI.WebDataInput
 			
 			value = owner.ToolTip;
 			// When Section508Compliant is set and there is no tooltip, the title falls back to the
-			// control's Text, so the element still has a title.
+			// control's Text (left empty in password mode), so the element still has a title.
 			if ( value.Length > 0 || owner.Section508Compliant )
 			{
-				if ( value.Length == 0 )
+				if ( value.Length == 0 && ! owner.PasswordMode )
 					value = owner.Text;
 				w( " title=\"" );
 				w( WebTextEdit.ToElementValue( value ) );
