@@ -5,7 +5,7 @@
 -- image = LONGBLOB. A T-SQL parameter @X is the procedure parameter p_X; a return value the caller
 -- reads is OUT p_RETURN_VALUE. Blocks appended later set their own DELIMITER and end with DELIMITER ;
 
--- ---------------------------------------------------------------- issue 4: tables of the datasets
+-- ---------------------------------------------------------------- tables of the datasets
 CREATE TABLE Sites (
   siteID CHAR(36) CHARACTER SET ascii NOT NULL PRIMARY KEY,
   adminID CHAR(36) CHARACTER SET ascii NOT NULL,
@@ -241,7 +241,7 @@ CREATE TABLE aspnet_Profile (
   LastUpdatedDate DATETIME(3) NOT NULL
 );
 
--- ---------------------------------------------------------------- issue 4: procedures
+-- ---------------------------------------------------------------- procedures
 DELIMITER //
 
 CREATE PROCEDURE GetSiteInfo(p_siteID CHAR(36) CHARACTER SET ascii)
@@ -750,7 +750,7 @@ END //
 
 DELIMITER ;
 
--- ---------------------------------------------------------------- Data library (issue 6)
+-- ---------------------------------------------------------------- Data library
 -- What the site's TableAdapters (010_ASP/src/SpamCenterDSTableAdapters) call beyond the tables:
 -- CHARINDEX for the top-spam-domains report, and getDbVer (the about page's database version).
 DELIMITER //
@@ -763,7 +763,7 @@ SET p_dbVer = VERSION() //
 
 DELIMITER ;
 
--- ---------------------------------------------------------------- Manager (issue 9)
+-- ---------------------------------------------------------------- Manager
 -- What the Manager's QueriesTableAdapter (005 ManagerDSTableAdapters) calls. A site's members are
 -- the accounts whose address ends in one of its domains (DomainsInSites).
 DELIMITER //
@@ -818,7 +818,7 @@ ON DUPLICATE KEY UPDATE lastMessageSent = NOW() //
 
 DELIMITER ;
 
--- ---------------------------------------------------------------- Site (issue 12): seed
+-- ---------------------------------------------------------------- Site: seed
 -- The site's application and the roles its folders and pages name; nothing else creates them.
 INSERT INTO aspnet_Applications (ApplicationName, LoweredApplicationName, ApplicationId)
 SELECT '/SpamCenter', '/spamcenter', UUID() FROM DUAL
