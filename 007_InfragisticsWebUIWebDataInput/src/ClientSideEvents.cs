@@ -39,7 +39,7 @@ namespace Infragistics.WebUI.WebDataInput
 		private const string MouseUpID					= "R";
 		private const string MouseMoveID					= "S";
 		private const string MouseOutID					= "T";
-		private const string editorName					= "Infragistics.WebUI.Design.ClientSideEventEditor, Pelvalio.WebUI.Design.v6.1, Version=6.1.20061.28, Culture=neutral, PublicKeyToken=7dd5c3163f2cd0cb";
+		private const string editorName					= "Infragistics.WebUI.Design.ClientSideEventEditor, Infragistics2.WebUI.Design.v6.1, Version=6.1.20061.28, Culture=neutral, PublicKeyToken=7dd5c3163f2cd0cb";
 
 		// storage
 		private bool isTrackingViewState;
