@@ -481,7 +481,7 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
             Return _IncludeTimeStamp
         End Get
         Set(ByVal Value As Boolean)
-            _IncludeTimeStamp = CBool(Value)
+            _IncludeTimeStamp = Value
         End Set
     End Property
 
@@ -494,7 +494,7 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
             Return _IncludeCaller
         End Get
         Set(ByVal Value As Boolean)
-            _IncludeCaller = CBool(Value)
+            _IncludeCaller = Value
         End Set
     End Property
 

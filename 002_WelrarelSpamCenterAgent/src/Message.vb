@@ -111,12 +111,12 @@ Public Class Message
     End Sub
 
 
-    Private Function GetReceivers(ByVal Message As HeaderField()) As ArrayList
-        Dim _receivers As New ArrayList
-        For Each myHeader As HeaderField In Message
-            _receivers.Add(myHeader.Value)
+    Private Function GetReceivers(ByVal fields As HeaderField()) As ArrayList
+        Dim receivers As New ArrayList
+        For Each myHeader As HeaderField In fields
+            receivers.Add(myHeader.Value)
         Next
-        Return _receivers
+        Return receivers
     End Function
 
     Public ReadOnly Property SCL() As Byte

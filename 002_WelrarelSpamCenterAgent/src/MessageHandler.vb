@@ -940,8 +940,7 @@ Public Class MessageHandler
     Private Shared Function ComputeCounter(ByVal s0 As CounterSample, ByVal s1 As CounterSample) As Single
         Dim numerator As Single = s1.RawValue - s0.RawValue
         Dim denomenator As Single = CSng(s1.TimeStamp - s0.TimeStamp) / s1.SystemFrequency
-        Dim counterValue As Single = numerator / denomenator
-        ComputeCounter = counterValue
+        ComputeCounter = numerator / denomenator
     End Function
 
 End Class

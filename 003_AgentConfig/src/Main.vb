@@ -339,7 +339,7 @@ Public Class Main
         skey.SetValue("ContentFilterState", 1)
       End If
 
-    Catch nullex As System.Security.SecurityException
+    Catch securityEx As System.Security.SecurityException
       'Skip the exception
     Catch ex As Exception
       'Skip all other exceptions
@@ -521,8 +521,7 @@ Public Class Main
       Try
         If System.IO.File.Exists(ConfigFile) Then
           Dim info As New ConfigEditor(ConfigFile)
-          Dim pass As String = info.Item("dbpass").Value
-          sb.Append(pass)
+          sb.Append(info.Item("dbpass").Value)
         End If
       Catch ex As Exception
       End Try
@@ -571,8 +570,8 @@ Public Class Main
 
 
     Private Sub btnBrowse_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
-      Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
-      If folder = Windows.Forms.DialogResult.OK Then
+      Dim result As DialogResult = Me.FolderBrowserDialog1.ShowDialog
+      If result = Windows.Forms.DialogResult.OK Then
         Me.txtNewFolder.Text = Me.FolderBrowserDialog1.SelectedPath
       End If
   End Sub
@@ -604,8 +603,8 @@ Public Class Main
   End Sub
 
   Private Sub btnPickupBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPickupBrowse.Click
-    Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
-    If folder = Windows.Forms.DialogResult.OK Then
+    Dim result As DialogResult = Me.FolderBrowserDialog1.ShowDialog
+    If result = Windows.Forms.DialogResult.OK Then
       Me.txtPickup.Text = Me.FolderBrowserDialog1.SelectedPath
     End If
   End Sub
@@ -647,8 +646,8 @@ Public Class Main
 
 
     Private Sub agentBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles agentBrowse.Click
-      Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
-      If folder = Windows.Forms.DialogResult.OK Then
+      Dim result As DialogResult = Me.FolderBrowserDialog1.ShowDialog
+      If result = Windows.Forms.DialogResult.OK Then
         ' TextChanged then ticks chkUpdateAgent only if the file exists in the chosen folder.
         Me.AgentConfigLocation.Text = IO.Path.Combine(Me.FolderBrowserDialog1.SelectedPath, _
         "Welrarel.SpamCenter.Agent.exe.config")
@@ -656,8 +655,8 @@ Public Class Main
     End Sub
 
     Private Sub WebBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebBrowse.Click
-      Dim folder As DialogResult = Me.FolderBrowserDialog1.ShowDialog
-      If folder = Windows.Forms.DialogResult.OK Then
+      Dim result As DialogResult = Me.FolderBrowserDialog1.ShowDialog
+      If result = Windows.Forms.DialogResult.OK Then
         Me.WebConfigLocation.Text = IO.Path.Combine(Me.FolderBrowserDialog1.SelectedPath, _
         "config", "spamcenter.config")
       End If

@@ -186,7 +186,6 @@ Public Class Manager_Service
 #Region "Private Methods"
 
     Private Sub ReadInitialSettings()
-        Dim m_EventLogFile As String
         Dim ServiceConfig As ConfigEditor
         'read logging level, database location from service configuration file
         Try
@@ -195,9 +194,7 @@ Public Class Manager_Service
             If CurrentLevel.Level >= TraceLevel.Info Then
                 Trace.WriteLine(My.Resources.Reading_settings)
             End If
-            m_EventLogFile = Path.Combine(WebDirectory, "config", "spamcenter.config")
-
-            ServiceConfig = New ConfigEditor(m_EventLogFile)
+            ServiceConfig = New ConfigEditor(Path.Combine(WebDirectory, "config", "spamcenter.config"))
             ' The config value is parsed as a time on today's date, for example "09:00" becomes
             ' today at 09:00. If that time has already passed, the first run moves to tomorrow at
             ' the same time.
@@ -340,10 +337,10 @@ Public Class Manager_Service
                     End If
 
                     'Update accounts deleted
-                    Dim id As New ManagerDSTableAdapters.QueriesTableAdapter()
-                    id.CommandTimeout = Manager_Service.TimeOut
+                    Dim queries As New ManagerDSTableAdapters.QueriesTableAdapter()
+                    queries.CommandTimeout = Manager_Service.TimeOut
                     'Delete the user from the membership DB, but leave the message profile, as those will be cleaned up
-                    id.DeleteUser(CType(currentUser.ProviderUserKey, Guid))
+                    queries.DeleteUser(CType(currentUser.ProviderUserKey, Guid))
                     ' True also removes the user's related membership data, such as roles and
                     ' profile.
                     Membership.DeleteUser(currentUser.UserName, True)
@@ -365,9 +362,9 @@ Public Class Manager_Service
         Dim updateActivityDT As ManagerDS.SitesDataTable = updateActivityTA.GetData()
 
         For Each SiteRow As ManagerDS.SitesRow In updateActivityDT.Rows
-            Dim lastActivityDate As New ManagerDSTableAdapters.QueriesTableAdapter()
-            lastActivityDate.CommandTimeout = Manager_Service.TimeOut
-            lastActivityDate.updateActivity(SiteRow.siteID)
+            Dim queries As New ManagerDSTableAdapters.QueriesTableAdapter()
+            queries.CommandTimeout = Manager_Service.TimeOut
+            queries.updateActivity(SiteRow.siteID)
             If CurrentLevel.Level >= TraceLevel.Info Then
                 Trace.WriteLine(String.Format(My.Resources.Update_Activity, SiteRow.name))
             End If
@@ -549,8 +546,7 @@ Public Class Manager_Service
         ' this method.
         Timer1.Enabled = False
         Timer1.Stop()
-        Dim EventLogFile As String = Path.Combine(WebDirectory, "config", "spamcenter.config")
-        Dim ServiceConfig As New ConfigEditor(EventLogFile)
+        Dim ServiceConfig As New ConfigEditor(Path.Combine(WebDirectory, "config", "spamcenter.config"))
         ' Processing continues when the Notifications key is absent or true, and stops only when
         ' it is present and false.
         If Not ServiceConfig.Exists("Notifications") OrElse CBool(ServiceConfig.Item("Notifications").Value) Then
@@ -574,7 +570,7 @@ Public Class Manager_Service
             'get each unique user in this site
             Dim uniqueUsersInSites As New ManagerDSTableAdapters.UsersInSiteTableAdapter()
             uniqueUsersInSites.SelectCommandTimeout = Manager_Service.TimeOut
-            Dim UsersInSiteDT As ManagerDS.UsersInSiteDataTable = uniqueUsersInSites.GetDataBySiteId(CType(SiteDR.siteID, Guid))
+            Dim UsersInSiteDT As ManagerDS.UsersInSiteDataTable = uniqueUsersInSites.GetDataBySiteId(SiteDR.siteID)
             'Pull all site options up front
             Dim currentSiteOptions As New SiteOptions(SiteDR.siteID)
             If CurrentLevel.Level >= TraceLevel.Verbose Then
@@ -658,13 +654,13 @@ Public Class Manager_Service
                             Trace.WriteLine(String.Format(My.Resources.SendHTML_User, _
                                                           currentUser.Email))
                         End If
-                        messagesDT = messages.GetDataByUserID(CType(UsersInSiteDR.UserId, Guid), _
-                                                              CType(lastsent, Date))
+                        messagesDT = messages.GetDataByUserID(UsersInSiteDR.UserId, _
+                                                              lastsent)
                         If CurrentLevel.Level >= TraceLevel.Verbose Then
                             Trace.WriteLine("Messages count: " & messagesDT.Rows.Count)
                         End If
                         Dim newMessagesCount As Integer = messagesDT.Rows.Count
-                        Dim TotalMessagesCount As Integer = getTotalMessages(CType(UsersInSiteDR.UserId, Guid))
+                        Dim TotalMessagesCount As Integer = getTotalMessages(UsersInSiteDR.UserId)
                         If CurrentLevel.Level >= TraceLevel.Verbose Then
                             Trace.WriteLine("Total messages: " & TotalMessagesCount)
                         End If
@@ -685,7 +681,7 @@ Public Class Manager_Service
 
                             Dim updateSent As New ManagerDSTableAdapters.QueriesTableAdapter()
                             updateSent.CommandTimeout = Manager_Service.TimeOut
-                            updateSent.UpdateMailSent(CType(UsersInSiteDR.UserId, Guid))
+                            updateSent.UpdateMailSent(UsersInSiteDR.UserId)
 
                             If CurrentLevel.Level >= TraceLevel.Verbose Then
                                 Trace.WriteLine("Updated MailSent")
@@ -773,7 +769,7 @@ Public Class Manager_Service
                                 MyMail.BodyEncoding = System.Text.Encoding.UTF8
                                 MyMail.SubjectEncoding = System.Text.Encoding.UTF8
                                 MyMail.Subject = My.Resources.Welrarel_SpamCenter_Update
-                                MyMail.From = New MailAddress(CType(currentSiteOptions.Email.ToString(), String), My.Resources.Welrarel_SpamCenter)
+                                MyMail.From = New MailAddress(currentSiteOptions.Email.ToString(), My.Resources.Welrarel_SpamCenter)
                                 MyMail.IsBodyHtml = True
                                 MyMail.Body = df
                                 MyMail.To.Add(currentUser.Email)

@@ -179,11 +179,11 @@ Public Class Message
         End Try
     End Sub
 
-    Private Function GetReceivers(ByVal Message As Welrarel.Email.Mime.HeaderField()) As ArrayList
+    Private Function GetReceivers(ByVal fields As Welrarel.Email.Mime.HeaderField()) As ArrayList
         Dim hf As HeaderField
         Dim tmpList As New ArrayList
 
-        For Each hf In Message
+        For Each hf In fields
             tmpList.Add(hf.Value)
         Next
 
