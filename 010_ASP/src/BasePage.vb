@@ -42,8 +42,8 @@ Public Class BasePage : Inherits System.Web.UI.Page
                 Else
                     If Session.Item("site") Is Nothing Or CType(Session.Item("site"), Guid) = Guid.Empty Then
                         'get the user's site ID
-                        Dim rencentSite As MailHelper = New MailHelper
-                        site = rencentSite.GetSiteID(My.User.Name)
+                        Dim mh As MailHelper = New MailHelper
+                        site = mh.GetSiteID(My.User.Name)
                         Session.Item("site") = site
                         Return site
                     Else

@@ -70,11 +70,11 @@ Public Class MailHelper
         messagedt = messagest.GetDataByViewMessage(Message)
 
         For Each thisrow As SpamCenterDS.MessagesRow In messagedt
-            Dim fork As New System.IO.StreamWriter(IO.Path.Combine(AppDir, "queue", MessageName), True, System.Text.Encoding.ASCII)
+            Dim writer As New System.IO.StreamWriter(IO.Path.Combine(AppDir, "queue", MessageName), True, System.Text.Encoding.ASCII)
             thisrow.released = Now
-            fork.Write(thisrow.message)
-            fork.Flush()
-            fork.Close()
+            writer.Write(thisrow.message)
+            writer.Flush()
+            writer.Close()
         Next
 
         messagest.Update(messagedt)

@@ -108,9 +108,9 @@ Public Class Message
             _htmlBody = ""
         End Try
     End Sub
-    Private Function GetReceivers(ByVal Message() As HeaderField) As ArrayList
+    Private Function GetReceivers(ByVal fields() As HeaderField) As ArrayList
         Dim oResult As New ArrayList()
-        For Each oField As HeaderField In Message
+        For Each oField As HeaderField In fields
             oResult.Add(oField.Value)
         Next
 

@@ -15,9 +15,7 @@ Public Class WebService
         Dim UserId As Guid = GetUserId(Email)
         If UserId <> Nothing Then
             Dim taSiteMessages As New SpamCenterDSTableAdapters.GetSiteMessagesTableAdapter
-            Dim dtSiteMessages As SpamCenterDS.GetSiteMessagesDataTable
-            dtSiteMessages = taSiteMessages.GetDataByUserID(UserId)
-            Return dtSiteMessages
+            Return taSiteMessages.GetDataByUserID(UserId)
         End If
         Return Nothing
     End Function
@@ -39,8 +37,7 @@ Public Class WebService
         If dtMessage.Rows.Count > 0 Then
             Dim drMessage As SpamCenterDS.MessagesRow
             drMessage = dtMessage.Rows(0)
-            Dim __Message As New Message(drMessage.message, True)
-            Return __Message
+            Return New Message(drMessage.message, True)
         End If
         Return Nothing
     End Function
@@ -49,9 +46,9 @@ Public Class WebService
     Public Function AddBlackListPhrase(ByVal Email As String, ByVal Item As String) As Guid
         Dim UserId As Guid = GetUserId(Email)
         If UserId <> Nothing Then
-            Dim taWhiteList As New SpamCenterDSTableAdapters.BlackListTableAdapter
+            Dim taBlackList As New SpamCenterDSTableAdapters.BlackListTableAdapter
             Dim result As Guid = Nothing
-            taWhiteList.addBlackListPhrase(UserId, Item, result)
+            taBlackList.addBlackListPhrase(UserId, Item, result)
             Return result
         End If
         Return Guid.Empty
@@ -60,9 +57,9 @@ Public Class WebService
     Public Function AddBlackListItem(ByVal Email As String, ByVal Item As String) As Guid
         Dim UserId As Guid = GetUserId(Email)
         If UserId <> Nothing Then
-            Dim taWhiteList As New SpamCenterDSTableAdapters.BlackListTableAdapter
+            Dim taBlackList As New SpamCenterDSTableAdapters.BlackListTableAdapter
             Dim result As Guid = Nothing
-            taWhiteList.addBlackListSender(UserId, Item, result)
+            taBlackList.addBlackListSender(UserId, Item, result)
             Return result
         End If
         Return Guid.Empty
@@ -94,7 +91,6 @@ Public Class WebService
         If oMembershipUser Is Nothing Then
             Return Guid.Empty
         End If
-        Dim result As Guid = oMembershipUser.ProviderUserKey
-        Return result
+        Return oMembershipUser.ProviderUserKey
     End Function
 End Class

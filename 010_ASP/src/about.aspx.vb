@@ -13,20 +13,20 @@ Partial Class about
             LoadResources()
 
             Dim fileName As String
-            Dim fileVersio As System.Diagnostics.FileVersionInfo
+            Dim fileVersion As System.Diagnostics.FileVersionInfo
             ' Each version lookup has its own Try, so a missing file or failed query leaves only
             ' that label unchanged while the others still fill.
             Try
                 fileName = Me.AppDir & "/bin/App.dll"
-                fileVersio = System.Diagnostics.FileVersionInfo.GetVersionInfo(fileName)
-                txtSCWeb.Text = fileVersio.FileVersion
+                fileVersion = System.Diagnostics.FileVersionInfo.GetVersionInfo(fileName)
+                txtSCWeb.Text = fileVersion.FileVersion
             Catch ex As Exception
 
             End Try
             Try
                 fileName = Me.AppDir & "/bin/Welrarel.SpamCenter.Manager.exe"
-                fileVersio = System.Diagnostics.FileVersionInfo.GetVersionInfo(fileName)
-                txtWMVer.Text = fileVersio.FileVersion
+                fileVersion = System.Diagnostics.FileVersionInfo.GetVersionInfo(fileName)
+                txtWMVer.Text = fileVersion.FileVersion
             Catch ex As Exception
 
             End Try

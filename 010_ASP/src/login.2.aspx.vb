@@ -12,7 +12,6 @@ Imports System.Web.Security
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Text.RegularExpressions
-Imports SystemdotText = System.Text
 #End Region
 
 Public Class recover
@@ -61,8 +60,8 @@ Public Class recover
                 Else
                     TemplateFile = IO.Path.Combine(AppDir, "library", "templates", "en", "recover.htm")
                 End If
-                Dim intro As New StreamReader(TemplateFile)
-                Dim body As String = intro.ReadToEnd()
+                Dim reader As New StreamReader(TemplateFile)
+                Dim body As String = reader.ReadToEnd()
                 body = Regex.Replace(body, "{UserName}", member.UserName, RegexOptions.IgnoreCase)
                 body = Regex.Replace(body, "{UserPass}", myUserPass.Replace("$", "$$"), RegexOptions.IgnoreCase)
                 Dim o As New SiteOptions(txtEmail.Text)

@@ -119,9 +119,9 @@ Partial Class controls_mailboxes
     ''' Binding happens in OnNeedRebind.
     ''' </summary>
     Sub Update()
-        Dim sql1 As New SpamCenterDSTableAdapters.UserInfoTableAdapter
+        Dim ta As New SpamCenterDSTableAdapters.UserInfoTableAdapter
         Dim mbData As New SpamCenterDS.UserInfoDataTable
-        mbData = sql1.GetData(SiteToShow)
+        mbData = ta.GetData(SiteToShow)
         For Each row As SpamCenterDS.UserInfoRow In mbData
             ' ToLocalTime treats values whose Kind is not Local as UTC, so stored dates display in
             ' the server's time zone.

@@ -115,8 +115,8 @@ Partial Public Class user_manage
 
             'Sometimes the userID has not been copied to the profile var, and an exception occurs.
             If Profile.UserID = System.Guid.Empty Then
-                Dim membershipGuid As MembershipUser = Membership.GetUser(My.User.Name)
-                Profile.UserID = CType(membershipGuid.ProviderUserKey, System.Guid)
+                Dim currentUser As MembershipUser = Membership.GetUser(My.User.Name)
+                Profile.UserID = CType(currentUser.ProviderUserKey, System.Guid)
             End If
 
             Dim isAdmin As Boolean

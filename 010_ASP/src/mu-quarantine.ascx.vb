@@ -46,9 +46,7 @@ Partial Public Class mu_quarantine
     End Sub
 
     Public Function GetCallbackResult() As String Implements System.Web.UI.ICallbackEventHandler.GetCallbackResult
-        Dim result As String = ""
-
-        Return result
+        Return ""
     End Function
 
 #End Region
@@ -296,12 +294,12 @@ Partial Public Class mu_quarantine
 
     Protected Sub deleteAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles deleteAll.Click
         ' Update all items for the current mailbox to Deleted.
-        Dim membersAdapter As New SpamCenterDSTableAdapters.MessagesTableAdapter
+        Dim messagesAdapter As New SpamCenterDSTableAdapters.MessagesTableAdapter
 
         Dim currentTable As New SpamCenterDS.MessagesDataTable
-        currentTable = membersAdapter.GetNonDeletedByUserID(Me.UserToShow)
+        currentTable = messagesAdapter.GetNonDeletedByUserID(Me.UserToShow)
         For Each row As SpamCenterDS.MessagesRow In currentTable
-            membersAdapter.UpdateMessageDeletedStatus(True, row.msgID)
+            messagesAdapter.UpdateMessageDeletedStatus(True, row.msgID)
         Next
         UpdateGrid()
         Grid1.DataBind()

@@ -363,23 +363,23 @@ Partial Public Class admin_options
             End Try
 
 
-            Dim subjects As String = StreamReader.ReadToEnd()
+            Dim mailBody As String = StreamReader.ReadToEnd()
             ' Placeholders are replaced wherever they occur, ignoring case. Text values are
             ' HTML-encoded because the template is HTML.
-            subjects = Regex.Replace(subjects, "{mailbox}", System.Web.HttpUtility.HtmlEncode(User.Email), RegexOptions.IgnoreCase)
-            subjects = Regex.Replace(subjects, "{now}", System.Web.HttpUtility.HtmlEncode(Now.ToString("f", ThisCulture)), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{mailbox}", System.Web.HttpUtility.HtmlEncode(User.Email), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{now}", System.Web.HttpUtility.HtmlEncode(Now.ToString("f", ThisCulture)), RegexOptions.IgnoreCase)
             ' Both {newMessages} and {totalMsgs} receive the same count.
-            subjects = Regex.Replace(subjects, "{newMessages}", MessagesTable.Rows.Count.ToString("N0", ThisCulture), RegexOptions.IgnoreCase)
-            subjects = Regex.Replace(subjects, "{totalMsgs}", MessageCount.ToString("N0", ThisCulture), RegexOptions.IgnoreCase)
-            subjects = Regex.Replace(subjects, "{lastLogin}", LastLogin, RegexOptions.IgnoreCase)
-            subjects = Regex.Replace(subjects, "{logo}", Options.Logo, RegexOptions.IgnoreCase)
-            subjects = Regex.Replace(subjects, "{SpamCenterURL}", System.Web.HttpUtility.HtmlEncode(Options.WebURL), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{newMessages}", MessagesTable.Rows.Count.ToString("N0", ThisCulture), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{totalMsgs}", MessageCount.ToString("N0", ThisCulture), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{lastLogin}", LastLogin, RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{logo}", Options.Logo, RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{SpamCenterURL}", System.Web.HttpUtility.HtmlEncode(Options.WebURL), RegexOptions.IgnoreCase)
 
 
             Dim FirstName As String = UserProfile("FirstName")
-            subjects = Regex.Replace(subjects, "{firstName}", System.Web.HttpUtility.HtmlEncode(FirstName), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{firstName}", System.Web.HttpUtility.HtmlEncode(FirstName), RegexOptions.IgnoreCase)
             Dim FullName As String = FirstName & " " & UserProfile("LastName")
-            subjects = Regex.Replace(subjects, "{fullName}", System.Web.HttpUtility.HtmlEncode(FullName), RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{fullName}", System.Web.HttpUtility.HtmlEncode(FullName), RegexOptions.IgnoreCase)
 
             If MessagesTable.Rows.Count > 0 Then
                 writer.WriteLine()
@@ -507,7 +507,7 @@ Partial Public Class admin_options
 
             ' {grid} is filled only after the writer is flushed and closed, so StrOutput holds the
             ' whole table.
-            subjects = Regex.Replace(subjects, "{grid}", StrOutput.ToString, RegexOptions.IgnoreCase)
+            mailBody = Regex.Replace(mailBody, "{grid}", StrOutput.ToString, RegexOptions.IgnoreCase)
             Dim mail As New MailMessage
             Try
                 mail.SubjectEncoding = System.Text.Encoding.UTF8
@@ -517,7 +517,7 @@ Partial Public Class admin_options
                 ' that error in Result.
                 mail.From = New MailAddress(Options.Email.ToString, Resources.WebAdmin.ProductName)
                 mail.IsBodyHtml = True
-                mail.Body = subjects
+                mail.Body = mailBody
                 mail.To.Add(User.Email)
                 Dim sc As New SmtpClient
                 ' The message is written as a file into AppDir\queue rather than handed to a

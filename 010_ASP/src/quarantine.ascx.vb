@@ -50,9 +50,9 @@ Public Class user_quarantine
 
   Public Sub RaiseCallbackEvent(ByVal eventArgument As String) Implements System.Web.UI.ICallbackEventHandler.RaiseCallbackEvent
 
-    Dim Method As String = eventArgument
-    Method = Method.Substring(Method.IndexOf(" ") + 1)
-    Dim MySplit() As String = Method.Split(","c)
+    Dim argument As String = eventArgument
+    argument = argument.Substring(argument.IndexOf(" ") + 1)
+    Dim MySplit() As String = argument.Split(","c)
     Dim mh As New MailHelper
     mh.ReleaseMessage(New Guid(MySplit(0)))
     If Boolean.Parse(MySplit(1)) Then
@@ -72,8 +72,7 @@ Public Class user_quarantine
   Public Function GetCallbackResult() As String Implements System.Web.UI.ICallbackEventHandler.GetCallbackResult
 
     ' Return results to the callback event handler.
-    Dim Result As String = ""
-    Return Result
+    Return ""
 
   End Function
 

@@ -13,8 +13,8 @@ Partial Class user_safelist
         End If
     End Sub
 
-    Private Sub ShowNewUser(ByVal Guid As Guid)
-        Safelist1.Update(Guid)
+    Private Sub ShowNewUser(ByVal UserId As Guid)
+        Safelist1.Update(UserId)
     End Sub
 
     Protected Sub Callback1_Callback(ByVal sender As Object, ByVal e As ComponentArt.Web.UI.CallBackEventArgs) Handles Callback1.Callback

@@ -24,7 +24,7 @@ Public Class controls_siteinfo
         Dim dt As New SpamCenterDS.LicenseDataDataTable
 
         dt = ta.GetData
-        Dim siteCount As Integer = ta.TotalUsers
+        Dim userCount As Integer = ta.TotalUsers
 
         Grid1.DataSource = dt
         Grid1.DataBind()

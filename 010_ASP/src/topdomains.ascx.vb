@@ -102,8 +102,8 @@ Public Partial Class geo_admin_reports_topdomains
                 For Each MyRow As SpamCenterDS.ReportsRow In MyTable.Rows
                     'Does a geolookup and adds a push pin
                     Dim MyLoc As New Locator.LocationInfo
-                    Dim ip As New Locator.Locator
-                    MyLoc = ip.GetLocationFromDomain(MyRow.Item("Domain"))
+                    Dim theLocator As New Locator.Locator
+                    MyLoc = theLocator.GetLocationFromDomain(MyRow.Item("Domain"))
                     Dim MyString As String = ""
                     ' Each part is added only when present. City Leeds, region West Yorkshire and
                     ' country UK give "Leeds, West Yorkshire UK".

@@ -227,8 +227,8 @@ Partial Class user_options
 
                 If Not Request.QueryString("user") Is Nothing Then
 
-                    Dim UserAddress As New Guid(Request.QueryString("user"))
-                    Dim thisUser As MembershipUser = System.Web.Security.Membership.GetUser(UserAddress)
+                    Dim UserId As New Guid(Request.QueryString("user"))
+                    Dim thisUser As MembershipUser = System.Web.Security.Membership.GetUser(UserId)
                     Dim Selected As ProfileCommon = CType(Profile.Create(thisUser.UserName), ProfileCommon)
 
 

@@ -86,17 +86,17 @@ Partial Public Class admin_viewmsg
                 BLA.addBlackListSender(Mes.userID, Mes.sender, Nothing)
                 _callbackResult = String.Format(Resources.WebAdmin.BlockedSenderAdded, Server.HtmlEncode(Mes.sender))
             Case "addSafe"
-                Dim BLA As New WhiteListTableAdapter
+                Dim WLA As New WhiteListTableAdapter
                 Dim Mes As SpamCenterDS.MessagesRow
                 Mes = MessageDT.Rows(0)
-                BLA.addWhiteListSender(Mes.userID, Mes.sender, Nothing)
+                WLA.addWhiteListSender(Mes.userID, Mes.sender, Nothing)
                 _callbackResult = String.Format(Resources.WebAdmin.SafeSenderAdded, Server.HtmlEncode(Mes.sender))
             Case "addSafeDomain"
-                Dim BLA As New WhiteListTableAdapter
+                Dim WLA As New WhiteListTableAdapter
                 Dim Mes As SpamCenterDS.MessagesRow
                 Mes = MessageDT.Rows(0)
                 Dim Mail As New Mailbox(Mes.sender)
-                BLA.addWhiteListSender(Mes.userID, Mail.Domain, Nothing)
+                WLA.addWhiteListSender(Mes.userID, Mail.Domain, Nothing)
                 _callbackResult = String.Format(Resources.WebAdmin.SafeSenderAdded, Server.HtmlEncode(Mail.Domain))
         End Select
     End Sub
@@ -181,9 +181,7 @@ Partial Public Class admin_viewmsg
 
     Private Function GetMessage(ByVal MsgID As Guid) As SpamCenterDS.MessagesDataTable
         Dim msgTa As New SpamCenterDSTableAdapters.MessagesTableAdapter
-        Dim msgDt As SpamCenterDS.MessagesDataTable
-        msgDt = msgTa.GetDataByViewMessage(MsgID)
-        Return msgDt
+        Return msgTa.GetDataByViewMessage(MsgID)
     End Function
 
     Private Sub NoMessageToView()
