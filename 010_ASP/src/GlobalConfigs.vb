@@ -187,8 +187,7 @@ Public Class SiteOptions
     ''' </summary>
     Public Sub New(ByVal Email As String)
         Dim s As New MailHelper
-        Dim id As Guid = s.GetSiteID(Email)
-        LoadProperties(id)
+        LoadProperties(s.GetSiteID(Email))
     End Sub
 
     Public Sub New(ByVal SiteID As Guid)
@@ -337,8 +336,7 @@ Public Class SiteOptions
             _name = s.name
             ' Membership.GetUser returns Nothing when no user matches, so Administrator can be
             ' Nothing for a site that exists.
-            Dim user As Web.Security.MembershipUser = Web.Security.Membership.GetUser(s.adminID)
-            _admin = user
+            _admin = Web.Security.Membership.GetUser(s.adminID)
             _webURL = s.webURL
             _maxSpamAge = s.maxSpamAge
             _allowUserChoiceSpamAge = s.allowUserChoiceSpamAge

@@ -134,9 +134,7 @@ Partial Class user_viewmsg
 	End Sub
 	Private Function GetMessage(ByVal MsgID As Guid) As SpamCenterDS.MessagesDataTable
 		Dim TA As New SpamCenterDSTableAdapters.MessagesTableAdapter
-        Dim DT As SpamCenterDS.MessagesDataTable = TA.GetDataByViewMessage(MsgID)
-
-        Return DT
+        Return TA.GetDataByViewMessage(MsgID)
 	End Function
 	Private Sub NoMessageToView()
         Literal1.Text = "<strong>" & Resources.WebAdmin.NoMessage & "</strong>"

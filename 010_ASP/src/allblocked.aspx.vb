@@ -237,9 +237,7 @@ Partial Public Class admin_allblocked
     End Function
 
     Public Function GetCallbackResult() As String Implements System.Web.UI.ICallbackEventHandler.GetCallbackResult
-        Dim strResult As String = ""
-
-        Return strResult
+        Return ""
     End Function
 
     'Delete and release commands

@@ -30,13 +30,13 @@ Partial Class admin_reports
         ' value to Callback1's client object.
         If Not cs.IsClientScriptBlockRegistered(Me.GetType(), "UserCallbackScript") Then
             Dim sb As New StringBuilder
-            sb.Append("<script type=""text/javascript"">" + Chr(13) + Chr(10))
-            sb.Append("    function selectSite(param) " + Chr(13) + Chr(10))
-            sb.Append("    { " + Chr(13) + Chr(10))
-            sb.Append("    var userId = param.options[param.selectedIndex].value; " + Chr(13) + Chr(10))
-            sb.Append("      " + Me.Callback1.ClientObjectId + ".Callback(userId); " + Chr(13) + Chr(10))
-            sb.Append("    } " + Chr(13) + Chr(10))
-            sb.Append("  </script>" + Chr(13) + Chr(10))
+            sb.Append("<script type=""text/javascript"">" + vbCrLf)
+            sb.Append("    function selectSite(param) " + vbCrLf)
+            sb.Append("    { " + vbCrLf)
+            sb.Append("    var userId = param.options[param.selectedIndex].value; " + vbCrLf)
+            sb.Append("      " + Me.Callback1.ClientObjectId + ".Callback(userId); " + vbCrLf)
+            sb.Append("    } " + vbCrLf)
+            sb.Append("  </script>" + vbCrLf)
             cs.RegisterClientScriptBlock(Me.GetType(), "UserCallbackScript", sb.ToString(), False)
         End If
 

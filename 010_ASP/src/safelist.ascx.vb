@@ -33,7 +33,7 @@ Partial Class controls_safelist
     End Sub
 
     Public Sub RaiseCallbackEvent(ByVal eventArgument As String) Implements System.Web.UI.ICallbackEventHandler.RaiseCallbackEvent
-        Dim parts() As String = eventArgument.Split(New Char() {Chr(44)}, 3)
+        Dim parts() As String = eventArgument.Split(New Char() {","c}, 3)
         Dim actionToTake As String = parts(0)
 
         Dim newId As Guid

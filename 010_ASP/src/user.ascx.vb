@@ -30,36 +30,36 @@ Partial Class controls_user
             End If
 
             ' Each lookup swaps the built-in English caption for the Resources.Menus text of the
-            ' current UI culture. Every ID used here must exist in NavBar1, or the cast and the
-            ' Text assignment have no item to work on.
+            ' current UI culture. Every ID used here must exist in NavBar1, or the Text assignment
+            ' has no item to work on.
             menuItem = Me.NavBar1.FindItemById("Home")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.Welcome
+            menuItem.Text = Resources.Menus.Welcome
             menuItem = Me.NavBar1.FindItemById("MySpamCenterToday")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.MySpamCenterToday
+            menuItem.Text = Resources.Menus.MySpamCenterToday
             menuItem = Me.NavBar1.FindItemById("ViewBlockedMail")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.ViewBlockedMail
+            menuItem.Text = Resources.Menus.ViewBlockedMail
             menuItem = Me.NavBar1.FindItemById("Lists")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.Lists
+            menuItem.Text = Resources.Menus.Lists
             menuItem = Me.NavBar1.FindItemById("MySafeLists")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.MySafeLists
+            menuItem.Text = Resources.Menus.MySafeLists
             menuItem = Me.NavBar1.FindItemById("MyBlockLists")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.MyBlockedLists
+            menuItem.Text = Resources.Menus.MyBlockedLists
 
             menuItem = Me.NavBar1.FindItemById("Options")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.Options
+            menuItem.Text = Resources.Menus.Options
             menuItem = Me.NavBar1.FindItemById("ChangePass")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.ChangePass
+            menuItem.Text = Resources.Menus.ChangePass
             menuItem = Me.NavBar1.FindItemById("SetOptions")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.SetOptions
+            menuItem.Text = Resources.Menus.SetOptions
             menuItem = Me.NavBar1.FindItemById("ManageOtherMailbox")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.ManageOtherMailbox
+            menuItem.Text = Resources.Menus.ManageOtherMailbox
 
             menuItem = Me.NavBar1.FindItemById("Navigate")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.Navigate
+            menuItem.Text = Resources.Menus.Navigate
             menuItem = Me.NavBar1.FindItemById("AdminWeb")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.NavAdminWeb
+            menuItem.Text = Resources.Menus.NavAdminWeb
             menuItem = Me.NavBar1.FindItemById("SettingsWeb")
-            CType(menuItem, ComponentArt.Web.UI.NavigationNode).Text = Resources.Menus.NavSystemSettings
+            menuItem.Text = Resources.Menus.NavSystemSettings
         End If
     End Sub
 
