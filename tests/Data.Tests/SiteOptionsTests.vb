@@ -6,8 +6,7 @@ Public Class SiteOptionsTests
 
     Private Shared Function AddSite(ByVal domain As String) As Guid
         Dim id = Guid.NewGuid()
-        Dim ta As New SitesTableAdapter()
-        ta.Insert(id, Guid.NewGuid(), "Test " & domain, "http://" & domain, 14, True, 30, 7, False, 3, "quarantine@" & domain,
+        Call New SitesTableAdapter().Insert(id, Guid.NewGuid(), "Test " & domain, "http://" & domain, 14, True, 30, 7, False, 3, "quarantine@" & domain,
                   True, False, 2, New Date(2026, 1, 2, 3, 4, 0), True, False, "ldap." & domain, "DC=test", 60, "TEST", "logo.gif", Nothing, Nothing)
         Call New DomainsInSitesTableAdapter().AddDomain(id, domain)
         Return id

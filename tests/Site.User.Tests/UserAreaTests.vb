@@ -40,10 +40,10 @@ Public Class UserAreaTests
         web.Get("user/MyOptions.aspx")
         web.Post(Fields("MaxSCL", "5", "txtGridItems", "2", "btnSave", "Save"))
         web.Get("user/MyQuarantine.aspx")
-        web.Post(Fields("__EVENTTARGET", web.FullName("Grid1"), "__EVENTARGUMENT", "sort:Subject ASC"))
+        web.PostBack("Grid1", "sort:Subject ASC")
         Assert.Matches("Alpha offer[\s\S]*Beta offer", web.Html)
         Assert.DoesNotContain("Gamma offer", web.Html)
-        web.Post(Fields("__EVENTTARGET", web.FullName("Grid1"), "__EVENTARGUMENT", "page:1"))
+        web.PostBack("Grid1", "page:1")
         Assert.Contains("Gamma offer", web.Html)
         ' Release from the grid (a client callback) with "add sender to the safe list"
         web.Post(Fields("__CALLBACKID", "ctl00$Content$Quarantine1", "__CALLBACKPARAM", a.ToString() & ",true,a@spam.test"))
@@ -51,7 +51,7 @@ Public Class UserAreaTests
         Assert.Contains("Body of Alpha offer for " & user, Queued())
         Assert.Equal("a@spam.test", Safe(user))
         web.Get("user/MyQuarantine.aspx")
-        web.Post(Fields("__EVENTTARGET", web.FullName("Grid1"), "__EVENTARGUMENT", "delete:" & b.ToString()))
+        web.PostBack("Grid1", "delete:" & b.ToString())
         Assert.True(Msg(b).deleted)
         Assert.DoesNotContain("Beta offer", web.Html)
         web.Post(Fields("deleteAll", "Delete All"))
@@ -158,7 +158,7 @@ Public Class UserAreaTests
         web.Get("user/managing_now.aspx")
         Assert.Contains(other, web.Html)
         Dim group = New UserGroupsTableAdapter().GetDataByConfirmationCode(code)(0).groupID
-        web.Post(Fields("__EVENTTARGET", web.FullName("Grid1"), "__EVENTARGUMENT", "delete:" & group.ToString()))
+        web.PostBack("Grid1", "delete:" & group.ToString())
         Assert.DoesNotContain(other, web.Html)
     End Sub
 

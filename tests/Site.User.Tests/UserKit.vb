@@ -3,7 +3,7 @@ Imports SpamCenterDSTableAdapters
 ' Test data for the user area: a site with its own domain, a member of it signed in, quarantined messages.
 Public Module UserKit
     Public Function NewSite() As String
-        Dim domain = "u13" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".test", id = Guid.NewGuid()
+        Dim domain = "u" & Guid.NewGuid().ToString("N").Substring(0, 10) & ".test", id = Guid.NewGuid()
         Call New SitesTableAdapter().Insert(id, Guid.Empty, domain, "", 30, True, 60, 9, True, 1, "spam@" & domain, True, True, 1, Now, True, False, "", "", 0, domain, "", "", "")
         Call New DomainsInSitesTableAdapter().AddDomain(id, domain)
         Return domain
@@ -29,7 +29,7 @@ End Module
 
 Public Module Db
     Public Function Msg(id As Guid) As SpamCenterDS.MessagesRow
-        Return CType(New MessagesTableAdapter().GetDataByViewMessage(id).Rows(0), SpamCenterDS.MessagesRow)
+        Return New MessagesTableAdapter().GetDataByViewMessage(id)(0)
     End Function
 
     Public Function Safe(user As String) As String

@@ -23,8 +23,7 @@ Public Class WebSession
             If name <> "" AndAlso (type = "hidden" OrElse type = "text" OrElse type = "password") Then form(name) = WebUtility.HtmlDecode(Attr(m.Value, "value"))
         Next
         For Each f In fields
-            Dim full = FullName(f.Key)
-            form(If(full, f.Key)) = f.Value
+            form(If(FullName(f.Key), f.Key)) = f.Value
         Next
         Dim body = String.Join("&", form.Select(Function(kv) WebUtility.UrlEncode(kv.Key) & "=" & WebUtility.UrlEncode(kv.Value)))
         Return Send(Url, body)

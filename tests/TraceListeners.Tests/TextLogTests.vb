@@ -19,8 +19,7 @@ Public Class TextLogTests
             Trace.Listeners.Remove(listener)
             listener.Close()
         End Try
-        Dim text = File.ReadAllText(Path.Combine(d, "Agent.log"))
-        Assert.Contains("first line", text)
+        Assert.Contains("first line", File.ReadAllText(Path.Combine(d, "Agent.log")))
     End Sub
 
     <Fact>
