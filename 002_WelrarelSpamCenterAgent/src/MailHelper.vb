@@ -11,8 +11,8 @@ Imports System.Text
 ''' into the mail server's pickup folder.
 ''' </summary>
 Public Class MailHelper
-    Private Declare Function GetTempFileName Lib "Kernel32" Alias "GetTempFileNameA" (ByVal lpszPath As String, ByVal lpPrefixString As String, ByVal wUnique As Long, ByVal lpTempFileName As String) As Long
-    Private Declare Function GetTempPath Lib "Kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Long, ByVal lpBuffer As String) As Long
+    Private Declare Function GetTempFileName Lib "Kernel32" Alias "GetTempFileNameA" (ByVal lpszPath As String, ByVal lpPrefixString As String, ByVal wUnique As Integer, ByVal lpTempFileName As String) As Integer
+    Private Declare Function GetTempPath Lib "Kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
 
     ''' <summary>
     ''' Finds or creates the member for an address and returns its key. The ShowADAuth app setting
@@ -59,7 +59,7 @@ Public Class MailHelper
                 Membership.UpdateUser(MyUser)
             End If
         Else
-            MyUser = Membership.GetUser(userEmail)
+            MyUser = Membership.GetUser(userEmail.ToLower.Trim)
             If MyUser Is Nothing Then
                 MyUser = Membership.CreateUser(userEmail.ToLower.Trim, Membership.GeneratePassword(Membership.MinRequiredPasswordLength, Membership.MinRequiredNonAlphanumericCharacters), userEmail.ToLower.Trim)
                 Dim MyProfile As New ProfileBase()
@@ -149,8 +149,8 @@ Public Class MailHelper
         ' Writing happens outside the Try, so write errors are thrown rather than returned as
         ' False.
         Dim tempFile As String = IO.Path.GetTempFileName()
-        ' ASCII encoding turns any non-ASCII character into "?".
-        Dim objwriter As New System.IO.StreamWriter(tempFile, False, Encoding.ASCII)
+        ' UTF-8 without a byte order mark keeps non-ASCII characters intact.
+        Dim objwriter As New System.IO.StreamWriter(tempFile, False, New UTF8Encoding(False))
         objwriter.Write(message.ToString())
         objwriter.Flush()
         objwriter.Close()

@@ -79,9 +79,7 @@ Public Class MessageHandler
                 connectionResult = client.GetRawEmail(messageTicket, messageString)
 
                 If Not messageString Is Nothing Then
-                    ' Encoding.ASCII replaces every non-ASCII character with "?", so 8-bit content
-                    ' is altered before parsing and in any badmail copy.
-                    rawMessage = New IO.MemoryStream(System.Text.Encoding.ASCII.GetBytes(messageString))
+                    rawMessage = New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(messageString))
                     rawMessage.Position = 0
 
                     parsedMessage = Nothing
@@ -102,7 +100,7 @@ Public Class MessageHandler
                         myPath = IO.Path.GetDirectoryName(myPath)
                         ' A GUID in "N" format gives a 32-digit hex name, so badmail files from
                         ' POP messages do not collide.
-                        badWriter = New IO.StreamWriter(IO.Path.Combine(myPath, "badmail", Guid.NewGuid.ToString("N") & ".eml"), False, System.Text.Encoding.ASCII)
+                        badWriter = New IO.StreamWriter(IO.Path.Combine(myPath, "badmail", Guid.NewGuid.ToString("N") & ".eml"), False, New System.Text.UTF8Encoding(False))
                         badWriter.Write(messageString)
                         badWriter.Flush()
                         badWriter.Close()

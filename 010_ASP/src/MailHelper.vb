@@ -70,7 +70,7 @@ Public Class MailHelper
         messagedt = messagest.GetDataByViewMessage(Message)
 
         For Each thisrow As SpamCenterDS.MessagesRow In messagedt
-            Dim writer As New System.IO.StreamWriter(IO.Path.Combine(AppDir, "queue", MessageName), True, System.Text.Encoding.ASCII)
+            Dim writer As New System.IO.StreamWriter(IO.Path.Combine(AppDir, "queue", MessageName), True, New System.Text.UTF8Encoding(False))
             thisrow.released = Now
             writer.Write(thisrow.message)
             writer.Flush()

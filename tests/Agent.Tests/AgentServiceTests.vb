@@ -94,11 +94,12 @@ Public Class AgentServiceTests
         Dim maildir = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../.data/pop3/mail")
         Drop(Path.Combine(maildir, "new"), "someone@other.test", "Pop quarantined")
         Drop(Path.Combine(maildir, "new"), "boss@partner.test", "Pop site safe")
+        Drop(Path.Combine(maildir, "new"), "boss@partner.test", "Grüße")
 
         Agent.CheckMail()
 
         Assert.Equal("Pop quarantined " & Domain, Quarantined().subject)
-        AssertPickedUp({"Pop site safe"})
+        AssertPickedUp({"Pop site safe", "Grüße"})
         Assert.Empty(Directory.GetFiles(Path.Combine(maildir, "new")).Concat(Directory.GetFiles(Path.Combine(maildir, "cur"))))
     End Sub
 
