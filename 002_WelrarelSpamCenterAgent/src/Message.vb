@@ -22,8 +22,8 @@ Public Class Message
 
     Public Sub New(ByVal Message As String, ByVal FromString As Boolean)
         Dim myMessage As Byte()
-        Dim myEncoder As New System.Text.UnicodeEncoding
-        ' The text is encoded as UTF-16 bytes before parsing.
+        Dim myEncoder As New System.Text.UTF8Encoding
+        ' The text is encoded as UTF-8 bytes before parsing.
         myMessage = myEncoder.GetBytes(Message)
         _baseMessage = Mime.Parse(myMessage)
         ParseProperties(_baseMessage)
