@@ -39,14 +39,14 @@ Public Class Mailbox
     ''' </summary>
     ''' <param name="RFC822Address">address to decompose</param>
     Public Sub New(ByVal RFC822Address As String)
-        ' The domain is taken from the untrimmed input, while ToString returns the trimmed form. A
+        ' GetDomain trims the input itself, and ToString returns the trimmed form. A
         ' Nothing address makes Trim throw.
         _domain = GetDomain(RFC822Address)
         _address = RFC822Address.Trim
 
         'get e-mail name only (remove domain)
         Try
-            _email = RFC822Address.Substring(0, RFC822Address.IndexOf("@"))
+            _email = RFC822Address.Substring(RFC822Address.IndexOf("<") + 1, RFC822Address.IndexOf("@") - RFC822Address.IndexOf("<") - 1)
         Catch ex As Exception
             _email = RFC822Address
         End Try
@@ -71,7 +71,7 @@ Public Class Mailbox
     Private Function GetDomain(ByVal email As String) As String
         Try
             ' Without "@", IndexOf + 1 is 0, so the whole address is returned as the domain.
-            Return email.Substring(email.IndexOf("@") + 1)
+            Return email.Trim.Substring(email.Trim.IndexOf("@") + 1).TrimEnd(">"c)
         Catch ex As Exception
             Return email
         End Try
