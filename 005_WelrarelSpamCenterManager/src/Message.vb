@@ -77,11 +77,11 @@ Public Class Message
     End Sub
     ''' <summary>
     ''' FromString only separates this overload from the file-path constructor. The text is encoded
-    ''' as UTF-16 before parsing.
+    ''' as UTF-8 before parsing.
     ''' </summary>
     Public Sub New(ByVal Message As String, ByVal FromString As Boolean)
         Dim eMail As Byte()
-        Dim MyEncoding As New System.Text.UnicodeEncoding
+        Dim MyEncoding As New System.Text.UTF8Encoding(False)
 
         eMail = MyEncoding.GetBytes(Message)
         _baseMessage = Welrarel.Email.Mime.Mime.Parse(eMail)
