@@ -4,6 +4,7 @@ Public Class Mailbox
     Private _address As String
 
     Sub New(ByVal RFC822Address As String)
+        RFC822Address = RFC822Address.Trim
         _domain = GetDomain(RFC822Address)
         _address = RFC822Address.Trim
         ' Without an "@", IndexOf returns -1 and this Substring throws
