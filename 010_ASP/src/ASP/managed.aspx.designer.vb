@@ -283,7 +283,7 @@ Namespace ASP
                 "                                    <td style=""padding:8px;"" valign=""top"">" & vbCrLf & _
                 "                                        <table cellspacing=""0"" cellpadding=""0"" border=""0"" width=""100%"">" & vbCrLf & _
                 "                                            <tr>" & vbCrLf & _
-                "                                                <td href=""the team"" style=""font-size:10px;""># DataItem.GetMember('OwnerEmail').Value #</span></td>" & vbCrLf & _
+                "                                                <td href=""the team"" style=""font-size:10px;"">## DataItem.GetMember('OwnerEmail').Value ##</span></td>" & vbCrLf & _
                 "                                            </tr>" & vbCrLf & _
                 "                                        </table>" & vbCrLf & _
                 "                                    </td>" & vbCrLf & _
