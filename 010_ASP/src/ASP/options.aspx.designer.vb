@@ -446,7 +446,7 @@ Public Class admin_options_aspx
         ctrl.Template = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control13))
         ctrl.ID = "grpMessageDeletion"
         ctrl.CssClass = "GroupBox"
-        ctrl.ImageDirectory = "~/libary/images"
+        ctrl.ImageDirectory = "~/library/images"
         ctrl.Text = "Message Deletion Options"
         Return ctrl
     End Function
@@ -537,7 +537,7 @@ Public Class admin_options_aspx
         ctrl.Template = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control14))
         ctrl.ID = "grpSCLPolicy"
         ctrl.CssClass = "GroupBox"
-        ctrl.ImageDirectory = "~/libary/images"
+        ctrl.ImageDirectory = "~/library/images"
         ctrl.Text = "SCL Policy Options"
         Return ctrl
     End Function
