@@ -67,7 +67,7 @@ Public Class BaseControl
     ''' </summary>
     Property UserToShow() As Guid
         Get
-            If My.Request.QueryString("user") IsNot Nothing Then
+            If My.Request.QueryString("user") IsNot Nothing AndAlso BasePage.CanShowUser(New Guid(Request.QueryString("user"))) Then
                 Return New Guid(Request.QueryString("user"))
             Else
                 Dim p As New ProfileCommon()

@@ -69,7 +69,7 @@ Public Class BasePage : Inherits System.Web.UI.Page
 
     Public Property UserToShow() As System.Guid
         Get
-            If Not My.Request.QueryString.Item("user") Is Nothing Then
+            If Not My.Request.QueryString.Item("user") Is Nothing AndAlso CanShowUser(New Guid(My.Request.QueryString.Item("user"))) Then
                 Return New Guid(My.Request.QueryString.Item("user"))
             Else
                 Dim theUser As New ProfileCommon
@@ -101,5 +101,11 @@ Public Class BasePage : Inherits System.Web.UI.Page
             End If
         End Set
     End Property
+
+    Friend Shared Function CanShowUser(ByVal requested As Guid) As Boolean
+        If My.User.IsInRole("Reviewers") OrElse My.User.IsInRole("Admins") OrElse My.User.IsInRole("SettingsAdmins") Then Return True
+        Dim memberUser As MembershipUser = Membership.GetUser()
+        Return memberUser IsNot Nothing AndAlso CType(memberUser.ProviderUserKey, Guid) = requested
+    End Function
 
 End Class
