@@ -62,6 +62,10 @@ Partial Class user_default
             nowViewing.Text = String.Format(Resources.WebAdmin.SiteToday_Created, Resources.WebAdmin.AllMailboxes)
         Else
             Dim u As MembershipUser = Membership.GetUser(UserToShow)
+            If u Is Nothing Then
+                nowViewing.Text = String.Empty
+                Exit Sub
+            End If
 
             Dim profileDP As New ProfileCommon
             profileDP = profileDP.GetProfile(u.UserName)
