@@ -107,6 +107,7 @@ Public Class MailHelper
 
         If userId = Guid.Empty Then Return Guid.Empty
         Dim user As MembershipUser = Membership.GetUser(userId)
+        If user Is Nothing Then Return Guid.Empty
         Return GetSiteID(user.Email)
 
     End Function
