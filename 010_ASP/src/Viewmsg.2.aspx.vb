@@ -109,10 +109,10 @@ Partial Class user_viewmsg
 
     Private Sub ShowMessage(ByVal Message As SpamCenterDS.MessagesRow)
 		' Show the message
-		txtSubject.Text = Message.subject
+		txtSubject.Text = Server.HtmlEncode(Message.subject)
 		imgSCL.ImageUrl = "~/library/images/" & Message.SCL & ".gif"
 		imgSCL.ToolTip = "SCL: " & Message.SCL
-		txtFrom.Text = Message.sender
+		txtFrom.Text = Server.HtmlEncode(Message.sender)
 		Dim User As MembershipUser = Membership.GetUser(Message.userID)
 		txtTo.Text = User.Email
 		txtDate.Text = Format(Message.receivedDate, System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.LongDatePattern & " " & System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortTimePattern)
@@ -120,10 +120,10 @@ Partial Class user_viewmsg
 		Dim m As New Message(Message.message, True)
 
 		If m.HTMLBody = "" Then
-			Literal1.Text = m.TextBody
+			Literal1.Text = Server.HtmlEncode(m.TextBody)
             Trace.Warn(m.TextBody)
 		Else
-			Literal1.Text = m.HTMLBody
+			Literal1.Text = RemoveActiveContent(m.HTMLBody)
 		End If
 		If chkShowImages.Checked = False Then
 			Literal1.Text = Regex.Replace(Literal1.Text, "<(\/{0,1})img(.|[\n\r])*?(\/{0,1})\>", "[" & Resources.WebAdmin.Image & "]", RegexOptions.IgnoreCase)
@@ -132,6 +132,21 @@ Partial Class user_viewmsg
 		End If
 
 	End Sub
+	Friend Shared Function RemoveActiveContent(ByVal Html As String) As String
+		Html = Regex.Replace(Html, "<script\b[\s\S]*?</script\s*>", "", RegexOptions.IgnoreCase)
+		Html = Regex.Replace(Html, "</?(script|iframe|frame|frameset|object|embed|applet|meta|link|base|form)\b[^>]*>", "", RegexOptions.IgnoreCase)
+		Html = Regex.Replace(Html, "(?<=<[^<>]*)[\s/""']on\w+\s*=\s*(""[^""]*""|'[^']*'|[^\s>]*)", " ", RegexOptions.IgnoreCase)
+		Html = Regex.Replace(Html, "(?<=<[^<>]*)[\s/""'](href|src|action|background|dynsrc|lowsrc)\s*=\s*(""[^""]*""|'[^']*'|[^\s>]*)", New MatchEvaluator(AddressOf CleanUrlAttribute), RegexOptions.IgnoreCase)
+		Html = Regex.Replace(Html, "(?<=<[^<>]*)(expression|behavior|-moz-binding)(\s*[:(])", "x$2", RegexOptions.IgnoreCase)
+		Return Html
+	End Function
+	Private Shared Function CleanUrlAttribute(ByVal m As Match) As String
+		Dim Url As String = Regex.Replace(HttpUtility.HtmlDecode(m.Groups(2).Value), "[\s\x00-\x1f""']", "")
+		If Regex.IsMatch(Url, "^(javascript|vbscript|livescript):", RegexOptions.IgnoreCase) Then
+			Return " " & m.Groups(1).Value & "=""#"""
+		End If
+		Return m.Value
+	End Function
 	Private Function GetMessage(ByVal MsgID As Guid) As SpamCenterDS.MessagesDataTable
 		Dim TA As New SpamCenterDSTableAdapters.MessagesTableAdapter
         Return TA.GetDataByViewMessage(MsgID)
@@ -166,7 +181,7 @@ Partial Class user_viewmsg
 
         Dim CS As System.Web.UI.ClientScriptManager = Page.ClientScript
         If FromGrid.Value = "false" Then
-            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""JavaScript"");window.close()</script>")
+            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.close()</script>")
         Else
             cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""RefreshGrid()"",""JavaScript"");window.close()</script>")
         End If
@@ -183,13 +198,13 @@ Partial Class user_viewmsg
 			whiteRow = whiteDT.NewWhiteListRow
 			whiteRow.id = Guid.NewGuid
 			whiteRow.userID = UserToShow
-			whiteRow.address = txtFrom.Text
+			whiteRow.address = Server.HtmlDecode(txtFrom.Text)
 			whiteDT.AddWhiteListRow(whiteRow)
 			whiteTA.Update(whiteDT)
 		End If
         Dim CS As System.Web.UI.ClientScriptManager = Page.ClientScript
         If FromGrid.Value = "false" Then
-            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""JavaScript"");window.close()</script>")
+            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.close()</script>")
         Else
             cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""RefreshGrid()"",""JavaScript"");window.close()</script>")
         End If
