@@ -45,7 +45,7 @@ Partial Public Class admin_allblocked
 
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not IsPostBack Then
-            deleteAll.Attributes.Add("onclick", "confirmDelete();")
+            deleteAll.Attributes.Add("onclick", "if (!confirmDelete()) return false;")
             deleteAll.Text = Resources.WebAdmin.DeleteAll
             Page.Title = Resources.PageTitles.TitlePrefix & Resources.PageTitles.AllBlockedMessages
             PageTitle.Text = Resources.PageTitles.AllBlockedMessages
@@ -67,7 +67,7 @@ Partial Public Class admin_allblocked
             sb.Append("    function allowPostback(v)" & vbCrLf)
             sb.Append("    { " & vbCrLf)
             sb.Append("       if (!v && document.all) event.returnValue = false;" & vbCrLf)
-            sb.Append("       return false;" & vbCrLf)
+            sb.Append("       return v;" & vbCrLf)
             sb.Append("    } " & vbCrLf)
             sb.Append("  </script>" & vbCrLf)
             cs.RegisterClientScriptBlock(Me.GetType(), "ConfirmScript", sb.ToString(), False)

@@ -55,7 +55,7 @@ Partial Public Class mu_quarantine
 
         If IsPostBack = False Then
             'Add the Confirmation
-            Me.deleteAll.Attributes.Add("onclick", "confirmDelete();")
+            Me.deleteAll.Attributes.Add("onclick", "if (!confirmDelete()) return false;")
             Me.deleteAll.Text = Resources.WebAdmin.DeleteAll
             Me.chkAddSafeSender.Text = Resources.WebAdmin.AddSafeSender
             Me.Label1.Text = Resources.WebAdmin.SelectMultiple
@@ -74,7 +74,7 @@ Partial Public Class mu_quarantine
             scriptString.Append("    function allowPostback(v)" & vbCrLf)
             scriptString.Append("    { " & vbCrLf)
             scriptString.Append("       if (!v && document.all) event.returnValue = false;" & vbCrLf)
-            scriptString.Append("       return false;" & vbCrLf)
+            scriptString.Append("       return v;" & vbCrLf)
             scriptString.Append("    } " & vbCrLf)
 
             scriptString.Append("  </script>" & vbCrLf)

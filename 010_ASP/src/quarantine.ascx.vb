@@ -91,7 +91,7 @@ Public Class user_quarantine
       End With
     End If
     If Not IsPostBack Then
-      deleteAll.Attributes.Add("onclick", "confirmDelete();")
+      deleteAll.Attributes.Add("onclick", "if (!confirmDelete()) return false;")
       deleteAll.Text = Resources.WebAdmin.DeleteAll
       chkAddSafeSender.Text = Resources.WebAdmin.AddSafeSender
 
@@ -110,7 +110,7 @@ Public Class user_quarantine
       sbClick.Append("    function allowPostback(v)" & vbCrLf)
       sbClick.Append("    { " & vbCrLf)
       sbClick.Append("       if (!v && document.all) event.returnValue = false;" & vbCrLf)
-      sbClick.Append("       return false;" & vbCrLf)
+      sbClick.Append("       return v;" & vbCrLf)
       sbClick.Append("    } " & vbCrLf)
       sbClick.Append("  </script>" & vbCrLf)
       PageClientScript.RegisterClientScriptBlock(Me.GetType(), "ConfirmScript", sbClick.ToString(), False)
