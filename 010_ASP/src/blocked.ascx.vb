@@ -9,6 +9,7 @@ Partial Class admin_reports_blocked
             'to get data
             Me.LoadResources()
             ' Clearing first keeps repeated loads from adding duplicate entries.
+            Dim selectedValue As String = lstDateRange.SelectedValue
             lstDateRange.Items.Clear()
             Dim lstItem As ListItem
             ' The values must stay whole numbers because UpdateGrid parses them with CInt. NDays
@@ -19,6 +20,8 @@ Partial Class admin_reports_blocked
             lstDateRange.Items.Add(lstItem)
             lstItem = New ListItem(String.Format(Resources.WebAdmin.NDays, 30), 30)
             lstDateRange.Items.Add(lstItem)
+            Dim selectedItem As ListItem = lstDateRange.Items.FindByValue(selectedValue)
+            If selectedItem IsNot Nothing Then selectedItem.Selected = True
             Me.UpdateGrid()
             Grid1.DataBind()
 
@@ -64,6 +67,7 @@ Partial Class admin_reports_blocked
         ' The chart is built only when there are rows. With no data it is hidden and the grid
         ' shows EmptyGridText.
         If MyTable.Rows.Count > 0 Then
+            Chart1.Visible = True
             Chart1.Series.Clear()
             Dim blockedSeries As ComponentArt.Charting.Series = New ComponentArt.Charting.Series()
             Dim releasedSeries As ComponentArt.Charting.Series = New ComponentArt.Charting.Series()
