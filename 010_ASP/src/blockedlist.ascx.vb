@@ -24,17 +24,17 @@ Partial Class controls_blockedlist
             Case "addEmail"   'Add the sender to the block list
                 Dim daBlockedSender As New SpamCenterDSTableAdapters.BlackListTableAdapter
                 Dim BlockedSenderId As Guid
-                daBlockedSender.addBlackListSender(New Guid(args(1)), args(2), BlockedSenderId)
+                daBlockedSender.addBlackListSender(CurrentOwner(), args(2), BlockedSenderId)
                 _callbackResult = args(0) & "," & BlockedSenderId.ToString
             Case "addPhrase"   'Add the phrase to the block list
                 Dim daBlockedPhrase As New SpamCenterDSTableAdapters.BlackListTableAdapter
                 Dim BlockedPhraseId As Guid
-                daBlockedPhrase.addBlackListPhrase(New Guid(args(1)), args(2), BlockedPhraseId)
+                daBlockedPhrase.addBlackListPhrase(CurrentOwner(), args(2), BlockedPhraseId)
                 _callbackResult = args(0) & "," & BlockedPhraseId.ToString
 
             Case "delete"
                 Dim daBlackList As New SpamCenterDSTableAdapters.BlackListTableAdapter
-                daBlackList.DeleteRow(New Guid(args(1)))
+                If OwnsEntry(New Guid(args(1))) Then daBlackList.DeleteRow(New Guid(args(1)))
                 _callbackResult = args(0)
 
             Case Else
@@ -54,6 +54,22 @@ Partial Class controls_blockedlist
         Dim BlockedSenderId As Guid
         daBlockList.addBlackListSender(CurrentUser, Sender, BlockedSenderId)
     End Sub
+
+    Private Function CurrentOwner() As Guid
+        If IsAdminPage() Then Return SiteToShow
+        Return UserToShow
+    End Function
+
+    Private Function OwnsEntry(ByVal entryId As Guid) As Boolean
+        Dim da As New SpamCenterDSTableAdapters.BlackListTableAdapter
+        Dim owner As Guid = CurrentOwner()
+        For Each table As System.Data.DataTable In New System.Data.DataTable() {da.GetDataByUserSenders(owner), da.GetDataByUserPhrases(owner)}
+            For Each row As System.Data.DataRow In table.Rows
+                If entryId.Equals(row("id")) Then Return True
+            Next
+        Next
+        Return False
+    End Function
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -93,7 +109,7 @@ Partial Class controls_blockedlist
             jScriptString.Append("    function deleteEmail()" + Constants.vbCrLf)
             jScriptString.Append("    { " + Constants.vbCrLf)
             jScriptString.Append("    var lstSenders = document.getElementById('" & lstSenders.ClientID & "');" + Constants.vbCrLf)
-            jScriptString.Append("    for ( var i=0; i < lstSenders.options.length; i++ )" + Constants.vbCrLf)
+            jScriptString.Append("    for ( var i=lstSenders.options.length-1; i >= 0; i-- )" + Constants.vbCrLf)
             jScriptString.Append("         { " + Constants.vbCrLf)
             jScriptString.Append("         if ( ( lstSenders.options[i].selected == true ) )" + Constants.vbCrLf)
             jScriptString.Append("             { " + Constants.vbCrLf)
@@ -118,7 +134,7 @@ Partial Class controls_blockedlist
             jScriptString.Append("    function deletePhrase()" + Constants.vbCrLf)
             jScriptString.Append("    { " + Constants.vbCrLf)
             jScriptString.Append("    var lstPhrases = document.getElementById('" & lstPhrases.ClientID & "');" + Constants.vbCrLf)
-            jScriptString.Append("    for ( var i=0; i < lstPhrases.options.length; i++ )" + Constants.vbCrLf)
+            jScriptString.Append("    for ( var i=lstPhrases.options.length-1; i >= 0; i-- )" + Constants.vbCrLf)
             jScriptString.Append("         { " + Constants.vbCrLf)
             jScriptString.Append("         if ( ( lstPhrases.options[i].selected == true ) )" + Constants.vbCrLf)
             jScriptString.Append("             { " + Constants.vbCrLf)
@@ -167,7 +183,8 @@ Partial Class controls_blockedlist
 
         'Check to see if control is hosted within a webpart
         If TypeOf Parent Is WebParts.GenericWebPart Then
-
+            cbReference = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
+            cs.RegisterClientScriptBlock(Me.GetType, "useCallback", "function useCallback(arg, context){" & cbReference & ";}", True)
         Else
             MyCallback = DirectCast(Me.Parent.FindControl("Callback1"), ComponentArt.Web.UI.CallBack)
 
