@@ -112,7 +112,9 @@ Partial Class controls_exclude
                     Addlt.Text = Addlt.Value
                 End If
 
-                lstExcluded.Items.Add(Addlt)
+                If lstExcluded.Items.FindByValue(Addlt.Value) Is Nothing Then
+                    lstExcluded.Items.Add(Addlt)
+                End If
 
                 ' Setting both values to 0 is what makes Update list this mailbox as exempt.
                 UserProfile.DeleteDays = 0
@@ -141,11 +143,11 @@ Partial Class controls_exclude
         End If
 
         Dim UserProfile As New ProfileCommon
-        UserProfile = UserProfile.Create(lstExcluded.SelectedItem.Text)
+        UserProfile = UserProfile.Create(lstExcluded.SelectedItem.Value)
 
         ' The site's default retention and notification interval go back into the profile, so the
         ' mailbox no longer passes the exempt test in Update.
-        Dim DefaultOptions As New SiteOptions(lstExcluded.SelectedItem.Text)
+        Dim DefaultOptions As New SiteOptions(lstExcluded.SelectedItem.Value)
 
         UserProfile.DeleteDays = DefaultOptions.MaximumSpamAge
         UserProfile.EmailEveryNDays = DefaultOptions.NotificationFrequency

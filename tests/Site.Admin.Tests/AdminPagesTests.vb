@@ -170,11 +170,15 @@ Public Class AdminPagesTests
     <Fact>
     Public Sub ExcludedMailboxesLeaveTheSitesPolicy()
         Dim s As New AdminSite()
+        s.Open("user/MyOptions.aspx?user=" & s.UserId.ToString())
+        s.Send(New Dictionary(Of String, String) From {{"FirstName", "Ann"}, {"LastName", "Lee"}, {"btnSave", "Save"}})
         s.Open("admin/exclude.aspx")
         Dim html = s.Send(New Dictionary(Of String, String) From {{"txtEmail", s.User}, {"btnAdd", "Add"}})
-        Assert.Contains(s.User, html)
+        Assert.Contains(s.User & " (Ann Lee)", html)
         ' listed again only as the profile's DeleteDays and EmailEveryNDays are 0
         Assert.Contains(s.User, s.Open("admin/exclude.aspx"))
+        s.Send(New Dictionary(Of String, String) From {{"lstExcluded", s.User}, {"btnRemove", "Remove"}})
+        Assert.DoesNotContain(s.User, s.Open("admin/exclude.aspx"))
     End Sub
 
     <Fact>
