@@ -36,6 +36,7 @@ Partial Public Class geo_admin_reports_topsenders
 
             'data for lstTopN
 
+            Dim selectedTopN As String = lstTopN.SelectedValue
             Me.lstTopN.Items.Clear()
             ' The integer values are stored as the strings "10", "25" and "50", and CInt reads
             ' them back.
@@ -45,6 +46,7 @@ Partial Public Class geo_admin_reports_topsenders
             lstTopN.Items.Add(theItem)
             theItem = New ListItem(String.Format(Resources.WebAdmin.TopN, 50), 50)
             lstTopN.Items.Add(theItem)
+            If lstTopN.Items.FindByValue(selectedTopN) IsNot Nothing Then lstTopN.SelectedValue = selectedTopN
 
             SetupGrid()
             UpdateGrid()
@@ -160,7 +162,7 @@ Partial Public Class geo_admin_reports_topsenders
                         sImageUrl = String.Format("{0}/library/images/yellow_circle.png", BaseUri)
                     End If
 
-                    theScript.Append("         var loc = new VELatLong(" & theLocation.Latitude & "," & theLocation.Longitude & ");" & vbCrLf)
+                    theScript.Append("         var loc = new VELatLong(" & Convert.ToString(theLocation.Latitude, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(theLocation.Longitude, System.Globalization.CultureInfo.InvariantCulture) & ");" & vbCrLf)
                     ' The sender is HTML-encoded first and then JavaScript-escaped. Doing it in
                     ' the reverse order would leave the JavaScript escapes exposed to HTML
                     ' encoding. The pushpin ids stay unique because iCount rises once per row.
