@@ -151,13 +151,15 @@ Partial Public Class user_manage
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
+        ' The page title is not kept in view state, so it is set on every request.
+        Page.Title = Resources.PageTitles.TitlePrefix & Resources.WebAdmin.Manage_Other_Title
+
         ' These texts are set only on the first request. View state carries them across postbacks.
         If Not IsPostBack Then
             ' Returning false stops the image button from posting back. The button also skips
             ' validation.
             HelpButton.Attributes.Add("onClick", "showHelp('help/manage.aspx'); return false;")
             PageTitle.Text = Resources.WebAdmin.Manage_Other_Title
-            Page.Title = Resources.PageTitles.TitlePrefix & Resources.WebAdmin.Manage_Other_Title
 
             Page_Instructions.Text = Resources.WebAdmin.Manage_Other_Instructions
 
@@ -166,8 +168,8 @@ Partial Public Class user_manage
 
             HyperLink1.Text = Resources.WebAdmin.ViewMyManagedMailboxes
 
-            ' DefaultFocus needs the rendered UniqueID, not the server ID.
-            Page.Form.DefaultFocus = Me.EmailAddress.UniqueID
+            ' DefaultFocus needs the rendered ClientID, not the server ID.
+            Page.Form.DefaultFocus = Me.EmailAddress.ClientID
             btnAdd.Text = Resources.WebAdmin.Add
 
         End If
