@@ -125,7 +125,7 @@ Partial Class config_managesites
         For Each r As SpamCenterDS.UsersInSiteRow In users
             qta.DeleteUser(r.UserId)
             Dim user As MembershipUser = Membership.GetUser(r.UserId)
-            Membership.DeleteUser(user.UserName, True)
+            If user IsNot Nothing Then Membership.DeleteUser(user.UserName, True)
         Next
 
         Dim sta As New SpamCenterDSTableAdapters.QueriesTableAdapter
