@@ -251,7 +251,7 @@ Partial Public Class mu_quarantine
             aTable = aAdapter.GetNonDeletedByUserID(UserToShow)
             Grid1.DataSource = aTable
             Dim currentUser As MembershipUser = Membership.GetUser(UserToShow)
-            Me.nowViewing.Text = String.Format(Resources.WebAdmin.Quarantine_Viewing, currentUser.Email)
+            Me.nowViewing.Text = String.Format(Resources.WebAdmin.Quarantine_Viewing, If(currentUser Is Nothing, String.Empty, currentUser.Email))
 
         End If
 

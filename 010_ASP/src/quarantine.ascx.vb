@@ -263,7 +263,7 @@ Public Class user_quarantine
       dt = ta.GetAllMessagesByUserId(UserToShow)
     End If
     Dim mu As MembershipUser = Membership.GetUser(UserToShow)
-    nowViewing.Text = String.Format(Resources.WebAdmin.Quarantine_Viewing, mu.Email)
+    nowViewing.Text = String.Format(Resources.WebAdmin.Quarantine_Viewing, If(mu Is Nothing, String.Empty, mu.Email))
     Grid1.DataSource = dt
   End Sub
 

@@ -34,7 +34,9 @@ Partial Public Class admin_quarantine
                 ' FormatException.
                 Dim UserToReview = New Guid(Request("user"))
                 Dim User = Membership.GetUser(UserToReview)
-                EmailAddress.Text = User.Email.ToLower
+                If User IsNot Nothing Then
+                    EmailAddress.Text = User.Email.ToLower
+                End If
             End If
             LoadResources()
         End If

@@ -19,7 +19,8 @@ Public Class rss
             w.WriteStartElement("channel")
             w.WriteElementString("title", Resources.Menus.ViewBlockedMail)
             w.WriteElementString("link", Root & "/user/MyQuarantine.aspx")
-            w.WriteElementString("description", String.Format(Resources.WebAdmin.Quarantine_Viewing, Membership.GetUser(UserId).Email))
+            Dim Member As MembershipUser = Membership.GetUser(UserId)
+            w.WriteElementString("description", String.Format(Resources.WebAdmin.Quarantine_Viewing, If(Member Is Nothing, String.Empty, Member.Email)))
             For Each r As Data.DataRow In ta.GetDataByUserID(UserId).Rows
                 w.WriteStartElement("item")
                 w.WriteElementString("title", r("subject").ToString)
