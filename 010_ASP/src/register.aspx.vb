@@ -42,13 +42,15 @@ Partial Class register
         ' The length and symbol count come from the provider's own minimums, so CreateUser does
         ' not refuse the password. The field keeps the password so it can go into the message.
         Password = GeneratePassword(MinRequiredPasswordLength, MinRequiredNonAlphanumericCharacters)
+        Dim Created As Boolean = False
         Try
             Result.Visible = True
             Result.Font.Bold = True
             ' The address serves as both user name and e-mail. The account exists from this line
-            ' on. The handler below catches only MembershipCreateUserException, so a later failure
-            ' with the template or the mail leaves the account in place.
+            ' on. A later failure with the template or the mail removes the account again, so the
+            ' address can be registered anew.
             Dim NewUser As MembershipUser = Membership.CreateUser(txtEmail.Text, Password, txtEmail.Text)
+            Created = True
             Dim langinfo As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentCulture
             Dim TemplateFile As String
 
@@ -62,6 +64,7 @@ Partial Class register
 
             Dim stream As New System.IO.StreamReader(TemplateFile)
             Dim MyMessage As String = stream.ReadToEnd()
+            stream.Close()
             MyMessage = Regex.Replace(MyMessage, "{UserName}", NewUser.UserName, RegexOptions.IgnoreCase)
             ' In a Regex replacement string "$" starts a substitution, so each "$" is doubled to
             ' keep it literal. For example, the password "x$0y" becomes "x$$0y" and is written as
@@ -89,6 +92,9 @@ Partial Class register
         Catch e As MembershipCreateUserException
             Result.Text = e.Message
             Result.Visible = True
+        Catch ex As Exception
+            If Created Then Membership.DeleteUser(txtEmail.Text, True)
+            Throw
         End Try
     End Sub
 
