@@ -53,7 +53,7 @@ Partial Class admin_reports
                 'report2 = Top Domains
                 Dim t As System.Web.UI.Control
                 ' The match is case-insensitive; any other view value shows the plain list report.
-                If Request.QueryString("view").ToLower = "geo" Then
+                If LCase(Request.QueryString("view")) = "geo" Then
                     t = LoadControl("reports/geo_topdomains.ascx")
                 Else
                     t = LoadControl("reports/topdomains.ascx")
@@ -67,7 +67,7 @@ Partial Class admin_reports
                 Me.MyPanel.Controls.Add(t)
             ElseIf rId = "5" Then
                 Dim t As System.Web.UI.Control
-                If Request.QueryString("view").ToLower = "geo" Then
+                If LCase(Request.QueryString("view")) = "geo" Then
                     t = LoadControl("reports/geo_topsenders.ascx")
                 Else
                     t = LoadControl("reports/topsenders.ascx")
@@ -115,7 +115,7 @@ Partial Class admin_reports
         ElseIf rId = "2" Then
             'report2 = Top Domains
             Dim t As System.Web.UI.Control
-            If Request.QueryString("view").ToLower = "geo" Then
+            If LCase(Request.QueryString("view")) = "geo" Then
                 t = LoadControl("reports/geo_topdomains.ascx")
             Else
                 t = LoadControl("reports/topdomains.ascx")
@@ -130,7 +130,7 @@ Partial Class admin_reports
             Me.MyPanel.Controls.Add(t)
         ElseIf rId = "5" Then
             Dim t As System.Web.UI.Control
-            If Request.QueryString("view").ToLower = "geo" Then
+            If LCase(Request.QueryString("view")) = "geo" Then
                 t = LoadControl("reports/geo_topsenders.ascx")
             Else
                 t = LoadControl("reports/topsenders.ascx")
