@@ -116,10 +116,10 @@ Partial Class controls_rolemanager
 
             If MailHelper.UserIsInSite(txtEmail.Text, SiteToShow, True) Then
                 System.Web.Security.Roles.AddUserToRole(txtEmail.Text, System.Enum.GetName(GetType(RoleType), RoleToShow))
+                Result.Visible = True
+                Result.Text = String.Format(Resources.WebAdmin.RoleManager_Added, txtEmail.Text, System.Enum.GetName(GetType(RoleType), RoleToShow))
             End If
         End If
-        Result.Visible = True
-        Result.Text = String.Format(Resources.WebAdmin.RoleManager_Added, txtEmail.Text, System.Enum.GetName(GetType(RoleType), RoleToShow))
         txtEmail.Text = String.Empty
         Update()
     End Sub

@@ -133,9 +133,9 @@ Public Class AdminPagesTests
             Assert.Contains("<option value=""" & s.UserId.ToString() & """>" & s.User, s.Web.Html)
             s.Send(New Dictionary(Of String, String) From {{"UsersInRole", s.UserId.ToString()}, {"btnRemove", "Remove"}})
             Assert.False(Roles.IsUserInRole(s.User, role))
-            ' a member of another site is refused, with the control's message
+            ' a member of another site is refused, and the control does not say it was added
             Dim other = NewMember("x" & s.Domain)
-            Assert.Contains(other, s.Send(New Dictionary(Of String, String) From {{"txtEmail", other}, {"btnAdd", "Add"}}))
+            Assert.DoesNotContain(other & " was added", s.Send(New Dictionary(Of String, String) From {{"txtEmail", other}, {"btnAdd", "Add"}}))
             Assert.False(Roles.IsUserInRole(other, role))
         Next
     End Sub
