@@ -36,21 +36,39 @@ Partial Class controls_safelist
         Dim parts() As String = eventArgument.Split(New Char() {","c}, 3)
         Dim actionToTake As String = parts(0)
 
+        Dim ownerId As Guid
+        If IsAdminPage() Then
+            ownerId = SiteToShow
+        Else
+            ownerId = UserToShow
+        End If
+
         Dim newId As Guid
-        If actionToTake = "addEmail" Then
+        If actionToTake = "addEmail" AndAlso New Guid(parts(1)) = ownerId Then
             Dim WhiteListTA = New SpamCenterDSTableAdapters.WhiteListTableAdapter()
             WhiteListTA.addWhiteListSender(New Guid(parts(1)), parts(2), newId)
             _callbackResult = parts(0) + "," + newId.ToString()
-        ElseIf actionToTake = "addPhrase" Then
+        ElseIf actionToTake = "addPhrase" AndAlso New Guid(parts(1)) = ownerId Then
             Dim WhiteListTA = New SpamCenterDSTableAdapters.WhiteListTableAdapter()
             WhiteListTA.addWhiteListPhrase(New Guid(parts(1)), parts(2), newId)
             _callbackResult = parts(0) + "," + newId.ToString()
-        ElseIf actionToTake = "delete" Then
+        ElseIf actionToTake = "delete" AndAlso OwnsRow(ownerId, New Guid(parts(1))) Then
             Dim WhiteListTA = New SpamCenterDSTableAdapters.WhiteListTableAdapter()
             WhiteListTA.DeleteRow(New Guid(parts(1)))
             _callbackResult = parts(0)
         End If
     End Sub
+
+    Private Function OwnsRow(ByVal ownerId As Guid, ByVal rowId As Guid) As Boolean
+        Dim Adp As New SpamCenterDSTableAdapters.WhiteListTableAdapter()
+        For Each row As System.Data.DataRow In Adp.GetDataByUserSenders(ownerId).Rows
+            If rowId.Equals(row("id")) Then Return True
+        Next
+        For Each row As System.Data.DataRow In Adp.GetDataByUserPhrases(ownerId).Rows
+            If rowId.Equals(row("id")) Then Return True
+        Next
+        Return False
+    End Function
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -159,6 +177,12 @@ Partial Class controls_safelist
         End If
 
         If TypeOf Me.Parent Is System.Web.UI.WebControls.WebParts.GenericWebPart Then
+            Dim callbackRef As String = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
+            Dim cbscript As String = "function useCallback(arg, context)" & _
+                                     "{" & _
+                                     callbackRef & ";" & _
+                                     "}"
+            cs.RegisterClientScriptBlock(Me.GetType(), "useCallback", cbscript, True)
         Else
             MyCallback = CType(Me.Parent.FindControl("Callback1"), ComponentArt.Web.UI.CallBack)
 
