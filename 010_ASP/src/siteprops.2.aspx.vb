@@ -137,7 +137,7 @@ Partial Class system_siteprops
     ''' </summary>
     Private Sub ProcessMoves(ByVal DomainList As String(), ByVal DomainDT As DomainsInSitesDataTable)
         For Each Domain As String In DomainList
-            If Not ExistsInDataTable(Domain, DomainDT) Then
+            If Domain.Length > 0 AndAlso Not ExistsInDataTable(Domain, DomainDT) Then
                 Dim DisAdapter As New DomainsInSitesTableAdapter
                 DisAdapter.MoveDomain(SiteToShow, Domain)
             End If
@@ -146,7 +146,7 @@ Partial Class system_siteprops
 
     Private Sub ProcessAdds(ByVal DomainList As String(), ByVal DomainDT As DomainsInSitesDataTable)
         For Each Domain As String In DomainList
-            If Not ExistsInDataTable(Domain, DomainDT) Then
+            If Domain.Length > 0 AndAlso Not ExistsInDataTable(Domain, DomainDT) Then
                 Dim DisAdapter As New DomainsInSitesTableAdapter
                 DisAdapter.AddDomain(SiteToShow, Domain)
             End If
