@@ -20,6 +20,7 @@ Public Class admin_reports_topdomains
         ' them across postbacks.
         If TypeOf Parent Is System.Web.UI.WebControls.WebParts.GenericWebPart Then
             LoadResources()
+            Dim selectedTopN As String = lstTopN.SelectedValue
             lstTopN.Items.Clear()
             Dim item As New System.Web.UI.WebControls.ListItem(String.Format(Resources.WebAdmin.TopN, 10), 10)
             lstTopN.Items.Add(item)
@@ -27,6 +28,7 @@ Public Class admin_reports_topdomains
             lstTopN.Items.Add(item)
             item = New System.Web.UI.WebControls.ListItem(String.Format(Resources.WebAdmin.TopN, 50), 50)
             lstTopN.Items.Add(item)
+            If lstTopN.Items.FindByValue(selectedTopN) IsNot Nothing Then lstTopN.SelectedValue = selectedTopN
             SetupGrid()
             UpdateGrid()
             Grid1.DataBind()
@@ -73,6 +75,7 @@ Public Class admin_reports_topdomains
         Grid1.DataSource = MyTable
         ' On an empty result the chart is hidden and the grid shows its NoData text instead.
         If MyTable.Rows.Count > 0 Then
+            Chart1.Visible = True
             'apply data source to the chart
             Chart1.Series.Clear()
             Dim serie As New Series
@@ -123,5 +126,6 @@ Public Class admin_reports_topdomains
 
     Protected Sub lstDateRange_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstTopN.SelectedIndexChanged
         UpdateGrid()
+        Grid1.DataBind()
     End Sub
 End Class
