@@ -24,6 +24,7 @@ Public Partial Class geo_admin_reports_topdomains
         ' that.
         If TypeOf Me.Parent Is WebParts.GenericWebPart Then
             LoadResources()
+            Dim SelectedTopN As String = Page.Request.Form(lstTopN.UniqueID)
             lstTopN.Items.Clear()
             ' UpdateGrid reads the item values 10, 25 and 50 back through CInt, so each value must
             ' stay a whole number. The TopN resource formats the count into the visible text.
@@ -33,6 +34,7 @@ Public Partial Class geo_admin_reports_topdomains
             lstTopN.Items.Add(MyItem)
             MyItem = New ListItem(String.Format(Resources.WebAdmin.TopN, 50), 50)
             lstTopN.Items.Add(MyItem)
+            If lstTopN.Items.FindByValue(SelectedTopN) IsNot Nothing Then lstTopN.SelectedValue = SelectedTopN
             SetupGrid()
             UpdateGrid()
             Grid1.DataBind()
@@ -125,8 +127,8 @@ Public Partial Class geo_admin_reports_topdomains
                         circleimage = BaseUri & "/library/images/yellow_circle.png"
                     End If
                     sb.Append("         var loc = new VELatLong(" & _
-                        MyLoc.Latitude & "," & _
-                        MyLoc.Longitude & ");" & vbCrLf)
+                        Convert.ToString(MyLoc.Latitude, System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                        Convert.ToString(MyLoc.Longitude, System.Globalization.CultureInfo.InvariantCulture) & ");" & vbCrLf)
                     sb.Append("         var pin = new VEPushpin('pinid" & i & "', loc,'" & _
                         JsString(circleimage) & "','" & _
                         JsString(System.Web.HttpUtility.HtmlEncode(CStr(MyRow.Item("Domain")))) & "', '" & _
