@@ -11,6 +11,7 @@ Partial Class admin_reports_topquarantines
         ' In a web part the list and grid are rebuilt on every request, postbacks included;
         ' otherwise only on the first load.
         If TypeOf (Me.Parent) Is System.Web.UI.WebControls.WebParts.GenericWebPart Then
+            Dim selectedTopN As String = lstTopN.SelectedValue
             lstTopN.Items.Clear()
             Dim item As ListItem
             item = New ListItem(String.Format(Resources.WebAdmin.TopN, 10), CStr(10))
@@ -19,6 +20,7 @@ Partial Class admin_reports_topquarantines
             lstTopN.Items.Add(item)
             item = New ListItem(String.Format(Resources.WebAdmin.TopN, 50), CStr(50))
             lstTopN.Items.Add(item)
+            If lstTopN.Items.FindByValue(selectedTopN) IsNot Nothing Then lstTopN.SelectedValue = selectedTopN
 
             LoadResources()
             SetupGrid()
@@ -121,6 +123,7 @@ Partial Class admin_reports_topquarantines
 
     Protected Sub lstDateRange_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstTopN.SelectedIndexChanged
         UpdateGrid()
+        Grid1.DataBind()
     End Sub
 
 End Class

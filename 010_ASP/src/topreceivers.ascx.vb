@@ -10,6 +10,7 @@ Partial Class admin_reports_topreceivers
         If TypeOf Parent Is System.Web.UI.WebControls.WebParts.GenericWebPart Then
             'I am in dashboard mode
             Loadresources()
+            Dim selectedTopN As String = lstTopN.SelectedValue
             lstTopN.Items.Clear()
             Dim ListItem As ListItem
             ListItem = New ListItem(String.Format(Resources.WebAdmin.TopN, 10), CStr(10))
@@ -18,6 +19,7 @@ Partial Class admin_reports_topreceivers
             lstTopN.Items.Add(ListItem)
             ListItem = New ListItem(String.Format(Resources.WebAdmin.TopN, 50), CStr(50))
             lstTopN.Items.Add(ListItem)
+            If lstTopN.Items.FindByValue(selectedTopN) IsNot Nothing Then lstTopN.SelectedValue = selectedTopN
             SetupGrid()
             UpdateGrid()
             Grid1.DataBind()
@@ -120,6 +122,7 @@ Partial Class admin_reports_topreceivers
 
     Protected Sub lstDateRange_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstTopN.SelectedIndexChanged
         UpdateGrid()
+        Grid1.DataBind()
     End Sub
 
 End Class
