@@ -154,10 +154,10 @@ Partial Public Class admin_viewmsg
     End Sub
 
     Private Sub ShowMessage(ByVal Message As SpamCenterDS.MessagesRow)
-        txtSubject.Text = Message.subject
+        txtSubject.Text = Server.HtmlEncode(Message.subject)
         imgSCL.ImageUrl = "~/library/images/" & Message.SCL & ".gif"
         imgSCL.ToolTip = "SCL: " & Message.SCL
-        txtFrom.Text = Message.sender
+        txtFrom.Text = Server.HtmlEncode(Message.sender)
         Dim User As MembershipUser = Membership.GetUser(Message.userID)
         txtTo.Text = User.Email
         txtDate.Text = Format(Message.receivedDate, _
@@ -170,7 +170,7 @@ Partial Public Class admin_viewmsg
             Literal1.Text = Server.HtmlEncode(msg.TextBody)
             Trace.Warn(msg.TextBody)
         Else
-            Literal1.Text = msg.HTMLBody
+            Literal1.Text = user_viewmsg.RemoveActiveContent(msg.HTMLBody)
         End If
         If chkShowImages.Checked = False Then
             Literal1.Text = Regex.Replace(Literal1.Text, "<(\/{0,1})img(.|[\n\r])*?(\/{0,1})\>", "[" & Resources.WebAdmin.Image & "]", RegexOptions.IgnoreCase)
@@ -213,7 +213,7 @@ Partial Public Class admin_viewmsg
         Dim cs As ClientScriptManager = Page.ClientScript
 
         If FromGrid.Value = "false" Then
-            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""JavaScript"");window.close()</script>")
+            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.close()</script>")
         Else
             cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""RefreshGrid()"",""JavaScript"");window.close()</script>")
         End If
@@ -228,7 +228,7 @@ Partial Public Class admin_viewmsg
             Dim dr As SpamCenterDS.WhiteListRow = WLdt.NewWhiteListRow
             dr.id = Guid.NewGuid
             dr.userID = UserToShow
-            dr.address = txtFrom.Text
+            dr.address = Server.HtmlDecode(txtFrom.Text)
             WLdt.AddWhiteListRow(dr)
             WLTA.Update(WLdt)
         End If
@@ -236,7 +236,7 @@ Partial Public Class admin_viewmsg
         Dim cs As ClientScriptManager = Page.ClientScript
 
         If FromGrid.Value = "false" Then
-            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""JavaScript"");window.close()</script>")
+            cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.close()</script>")
         Else
             cs.RegisterStartupScript(Me.GetType, "closeScript", "<script language=JavaScript>window.opener.execScript(""RefreshGrid()"",""JavaScript"");window.close()</script>")
         End If
