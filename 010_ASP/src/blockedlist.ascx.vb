@@ -183,8 +183,7 @@ Partial Class controls_blockedlist
 
         'Check to see if control is hosted within a webpart
         If TypeOf Parent Is WebParts.GenericWebPart Then
-            cbReference = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
-            cs.RegisterClientScriptBlock(Me.GetType, "useCallback", "function useCallback(arg, context){" & cbReference & ";}", True)
+
         Else
             MyCallback = DirectCast(Me.Parent.FindControl("Callback1"), ComponentArt.Web.UI.CallBack)
 
@@ -208,18 +207,18 @@ Partial Class controls_blockedlist
 
                 cs.RegisterClientScriptBlock(Me.GetType, "CallbackScript", jScriptStringCB.ToString, False)
 
-                'get reference to client-side script to do the callback
-                cbReference = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
-
-                'script to call server from client. Used by addEmail, deleteEmail, addPhrase, deletePhrase
-                Dim callbackScript As String
-                callbackScript = "function useCallback(arg, context){" & cbReference & ";}"
-
-                'register script with client Page
-                cs.RegisterClientScriptBlock(Me.GetType, "useCallback", callbackScript, True)
-
             End If
         End If
+
+        'get reference to client-side script to do the callback
+        cbReference = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
+
+        'script to call server from client. Used by addEmail, deleteEmail, addPhrase, deletePhrase
+        Dim callbackScript As String
+        callbackScript = "function useCallback(arg, context){" & cbReference & ";}"
+
+        'register script with client Page
+        cs.RegisterClientScriptBlock(Me.GetType, "useCallback", callbackScript, True)
 
         Load_Resources()
         If Not IsPostBack Then

@@ -177,12 +177,6 @@ Partial Class controls_safelist
         End If
 
         If TypeOf Me.Parent Is System.Web.UI.WebControls.WebParts.GenericWebPart Then
-            Dim callbackRef As String = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
-            Dim cbscript As String = "function useCallback(arg, context)" & _
-                                     "{" & _
-                                     callbackRef & ";" & _
-                                     "}"
-            cs.RegisterClientScriptBlock(Me.GetType(), "useCallback", cbscript, True)
         Else
             MyCallback = CType(Me.Parent.FindControl("Callback1"), ComponentArt.Web.UI.CallBack)
 
@@ -203,15 +197,15 @@ Partial Class controls_safelist
                 cstext.Append(vbCrLf)
                 cstext.Append("  </script>")
                 cs.RegisterClientScriptBlock(cstype, csname, cstext.ToString(), False)
-
-                Dim callbackRef As String = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
-                Dim cbscript As String = "function useCallback(arg, context)" & _
-                                         "{" & _
-                                         callbackRef & ";" & _
-                                         "}"
-                cs.RegisterClientScriptBlock(Me.GetType(), "useCallback", cbscript, True)
             End If
         End If
+
+        Dim callbackRef As String = Page.ClientScript.GetCallbackEventReference(Me, "arg", "callbackUpdate", "context")
+        Dim cbscript As String = "function useCallback(arg, context)" & _
+                                 "{" & _
+                                 callbackRef & ";" & _
+                                 "}"
+        cs.RegisterClientScriptBlock(Me.GetType(), "useCallback", cbscript, True)
 
         Load_Resources()
 
