@@ -29,6 +29,14 @@ Public Class BaseControl
     End Function
 
     ''' <summary>
+    ''' Whose safe and block lists are shown: the site's on admin pages, else the shown user's.
+    ''' </summary>
+    Function CurrentOwner() As Guid
+        If IsAdminPage() Then Return SiteToShow
+        Return UserToShow
+    End Function
+
+    ''' <summary>
     ''' Which site is currently being viewed
     ''' </summary>
     Property SiteToShow() As Guid

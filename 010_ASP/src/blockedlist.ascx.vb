@@ -44,21 +44,9 @@ Partial Class controls_blockedlist
 
     Private Sub AddSender(ByVal Sender As String)
         Dim daBlockList As New SpamCenterDSTableAdapters.BlackListTableAdapter
-        Dim CurrentUser As Guid
-        If IsAdminPage() Then
-            CurrentUser = SiteToShow
-        Else
-            CurrentUser = UserToShow
-        End If
-
         Dim BlockedSenderId As Guid
-        daBlockList.addBlackListSender(CurrentUser, Sender, BlockedSenderId)
+        daBlockList.addBlackListSender(CurrentOwner(), Sender, BlockedSenderId)
     End Sub
-
-    Private Function CurrentOwner() As Guid
-        If IsAdminPage() Then Return SiteToShow
-        Return UserToShow
-    End Function
 
     Private Function OwnsEntry(ByVal entryId As Guid) As Boolean
         Dim da As New SpamCenterDSTableAdapters.BlackListTableAdapter
@@ -231,11 +219,7 @@ Partial Class controls_blockedlist
             End If
 
 
-            If IsAdminPage() Then
-                Update(SiteToShow)
-            Else
-                Update(UserToShow)
-            End If
+            Update(CurrentOwner())
 
 
         End If

@@ -21,14 +21,7 @@ Partial Class controls_safelist
     Private Sub AddSender(ByVal Sender As String)
         Dim WhiteListTA As New SpamCenterDSTableAdapters.WhiteListTableAdapter()
 
-        Dim UserId As Guid
-        If IsAdminPage() Then
-            UserId = SiteToShow
-        Else
-            UserId = UserToShow
-        End If
-
-        WhiteListTA.addWhiteListSender(UserId, Sender, Nothing)
+        WhiteListTA.addWhiteListSender(CurrentOwner(), Sender, Nothing)
 
     End Sub
 
@@ -36,12 +29,7 @@ Partial Class controls_safelist
         Dim parts() As String = eventArgument.Split(New Char() {","c}, 3)
         Dim actionToTake As String = parts(0)
 
-        Dim ownerId As Guid
-        If IsAdminPage() Then
-            ownerId = SiteToShow
-        Else
-            ownerId = UserToShow
-        End If
+        Dim ownerId As Guid = CurrentOwner()
 
         Dim newId As Guid
         If actionToTake = "addEmail" AndAlso New Guid(parts(1)) = ownerId Then
@@ -216,11 +204,7 @@ Partial Class controls_safelist
             If Request.QueryString("sender") IsNot Nothing Then
                 addSender(Request.QueryString("sender"))
             End If
-            If IsAdminPage() Then
-                Update(SiteToShow)
-            Else
-                Update(UserToShow)
-            End If
+            Update(CurrentOwner())
         End If
     End Sub
 
