@@ -20,8 +20,7 @@ Partial Class admin_reports_blocked
             lstDateRange.Items.Add(lstItem)
             lstItem = New ListItem(String.Format(Resources.WebAdmin.NDays, 30), 30)
             lstDateRange.Items.Add(lstItem)
-            Dim selectedItem As ListItem = lstDateRange.Items.FindByValue(selectedValue)
-            If selectedItem IsNot Nothing Then selectedItem.Selected = True
+            If lstDateRange.Items.FindByValue(selectedValue) IsNot Nothing Then lstDateRange.SelectedValue = selectedValue
             Me.UpdateGrid()
             Grid1.DataBind()
 

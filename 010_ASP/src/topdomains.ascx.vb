@@ -24,7 +24,7 @@ Public Partial Class geo_admin_reports_topdomains
         ' that.
         If TypeOf Me.Parent Is WebParts.GenericWebPart Then
             LoadResources()
-            Dim SelectedTopN As String = Page.Request.Form(lstTopN.UniqueID)
+            Dim SelectedTopN As String = lstTopN.SelectedValue
             lstTopN.Items.Clear()
             ' UpdateGrid reads the item values 10, 25 and 50 back through CInt, so each value must
             ' stay a whole number. The TopN resource formats the count into the visible text.

@@ -28,7 +28,7 @@ Partial Public Class admin_reports_topsenders
         ' Inside a web part this runs on every request, postbacks included.
         If TypeOf Me.Parent Is WebParts.GenericWebPart Then
             LoadResources()
-            Dim selectedTopN As String = Context.Request.Form(lstTopN.UniqueID)
+            Dim selectedTopN As String = lstTopN.SelectedValue
             ' Clearing first keeps the three options from being added twice.
             lstTopN.Items.Clear()
             Dim li As New ListItem(String.Format(Resources.WebAdmin.TopN, 10), 10)
@@ -37,9 +37,7 @@ Partial Public Class admin_reports_topsenders
             lstTopN.Items.Add(li)
             li = New ListItem(String.Format(Resources.WebAdmin.TopN, 50), 50)
             lstTopN.Items.Add(li)
-            If selectedTopN IsNot Nothing AndAlso lstTopN.Items.FindByValue(selectedTopN) IsNot Nothing Then
-                lstTopN.SelectedValue = selectedTopN
-            End If
+            If lstTopN.Items.FindByValue(selectedTopN) IsNot Nothing Then lstTopN.SelectedValue = selectedTopN
             SetupGrid()
             UpdateGrid()
             Grid1.DataBind()
