@@ -44,14 +44,14 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
                         ' Only add elements count. Comments, clear and remove entries are skipped.
                         If node.Name = "add" Then
                             Dim TempType As String
-                            ' Every add element needs a type attribute, and a matched one also
-                            ' needs initializeData. A missing attribute throws, the outer Catch
-                            ' swallows it, and OpenLog is then skipped.
+                            ' Every add element needs a type attribute; a missing one throws, the
+                            ' outer Catch swallows it, and OpenLog is then skipped. A matched one
+                            ' without initializeData keeps the defaults.
                             TempType = node.Attributes("type").Value.ToString
                             ' This is a substring match, so an assembly-qualified type name also
                             ' matches. Every matching element is parsed in turn, and later ones
                             ' override earlier values.
-                            If TempType.IndexOf("Welrarel.TraceListeners.TextLogTraceListener") <> -1 Then
+                            If TempType.IndexOf("Welrarel.TraceListeners.TextLogTraceListener") <> -1 AndAlso node.Attributes("initializeData") IsNot Nothing Then
                                 Tempstring = node.Attributes("initializeData").Value.ToString
                                 Dim TempArray() As String
                                 ' Entries are comma separated, so no value may contain a comma;
@@ -249,7 +249,8 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
         Try
             If MyFile Is Nothing Then
                 ' Append False truncates an existing file, so its earlier content survives only in
-                ' backup 01. An IOException here is swallowed and leaves MyFile as Nothing.
+                ' backup 01. An IOException here is swallowed and leaves MyFile as Nothing, and
+                ' Write then drops its messages until the next OpenLog.
                 MyFile = New StreamWriter(MyString, False)
             Else
                 MyFile = Nothing
@@ -323,7 +324,7 @@ Public Class TextLogTraceListener : Inherits TextWriterTraceListener
 
             End If
             'Configview : logge die message
-            MyFile.Write(TextString)
+            If MyFile IsNot Nothing Then MyFile.Write(TextString)
             ' Flushing every message keeps FileInfo.Length current for the next size check.
             Flush()
             'Configview: Ende

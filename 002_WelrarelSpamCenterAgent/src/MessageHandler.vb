@@ -330,9 +330,10 @@ Public Class MessageHandler
             Next
 
         Catch ex As Exception
-            ' Every exception raised after parsing ends here, so ProcessPop3Server's badmail
-            ' handler only sees exceptions thrown while the Message is constructed.
+            ' Every exception raised after parsing is logged here and passed on, so
+            ' ProcessPop3Server's badmail handler keeps the message before it is deleted.
             Trace.WriteLine(String.Format(My.Resources.CouldNotAdd, ParsedMail.Subject))
+            Throw
         Finally
             Dim processingInterval As TimeSpan = Now.Subtract(processingStart)
             procTimeCounter.RawValue = processingInterval.TotalMilliseconds
@@ -691,8 +692,8 @@ Public Class MessageHandler
         Dim matched As Boolean = False
 
         For Each whitelistRow As SpamCenterDS.WhiteListRow In WList.Rows
-            If Regex.IsMatch(fromAddress.ToString, whitelistRow.target, RegexOptions.IgnoreCase) Or _
-            whitelistRow.target.IndexOf("*.*") > -1 Then
+            If whitelistRow.target.IndexOf("*.*") > -1 OrElse _
+            Regex.IsMatch(fromAddress.ToString, whitelistRow.target, RegexOptions.IgnoreCase) Then
 
                 If CurrentLevel.Level = TraceLevel.Verbose Then
                     Dim mu As MembershipUser

@@ -68,7 +68,7 @@ Public Class Main
 
   Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
     Try
-      ' SaveSettings handles its own errors, so the restart prompt and the close still happen
+      ' SaveSettings shows its own errors, so the restart prompt and the close still happen
       ' after a failed save.
       Me.SaveSettings()
       Me.SetSCL()
@@ -134,7 +134,7 @@ Public Class Main
   ''' <summary>
   ''' The agent file is written only when chkUpdateAgent is ticked, and the web files only when
   ''' chkUpdateWeb is ticked. Any exception, such as a key Item returns as Nothing, stops the
-  ''' remaining writes and is only traced, with no message to the user.
+  ''' remaining writes; it is traced and shown to the user.
   ''' </summary>
   Public Sub SaveSettings()
     Try
@@ -297,6 +297,7 @@ Public Class Main
       End If
     Catch ex As Exception
       Trace.WriteLine("Error " & ex.Message)
+      MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Try
 
   End Sub

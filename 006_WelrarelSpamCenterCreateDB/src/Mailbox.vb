@@ -7,9 +7,8 @@ Public Class Mailbox
         RFC822Address = RFC822Address.Trim
         _domain = GetDomain(RFC822Address)
         _address = RFC822Address.Trim
-        ' Without an "@", IndexOf returns -1 and this Substring throws
-        ' ArgumentOutOfRangeException.
-        _email = RFC822Address.Substring(0, RFC822Address.IndexOf("@"))
+        ' Without an "@", the whole address is the local part.
+        _email = If(RFC822Address.IndexOf("@") = -1, RFC822Address, RFC822Address.Substring(0, RFC822Address.IndexOf("@")))
     End Sub
 
     Public ReadOnly Property Email() As String

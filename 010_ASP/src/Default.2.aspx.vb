@@ -104,8 +104,8 @@ Partial Class user_default
 
         If Not IsPostBack Then
             HelpButton.Attributes.Add("onClick", "showHelp('help/default.aspx'); return false;")
-            ' Runs only on the first request. Labels keep their text across postbacks through view
-            ' state.
+            ' Runs on the first request and again when the scope checkbox changes. Labels keep their
+            ' text across other postbacks through view state.
             LoadResources()
         End If
         'This injects the code to add user names on the click of the graphic and db icon
@@ -143,6 +143,7 @@ Partial Class user_default
                 WebPartManager1.Personalization.ToggleScope()
             End If
         End If
+        LoadResources()
     End Sub
 
 End Class

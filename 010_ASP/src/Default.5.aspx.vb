@@ -130,6 +130,7 @@ Partial Class admin_default
             End If
 
         End If
+        LoadResources()
     End Sub
 
 

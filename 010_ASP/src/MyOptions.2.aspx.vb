@@ -26,8 +26,11 @@ Public Partial Class user_MyOptions
     Protected Sub Callback1_Callback(ByVal sender As Object, ByVal e As ComponentArt.Web.UI.CallBackEventArgs) Handles Callback1.Callback
 
         Dim NewGUID As New Guid(e.Parameter)
-        UserToShow = NewGUID
-        ShowNewUser()
+        Dim MyMailHelper As New MailHelper
+        If MyMailHelper.UserIsInSite(NewGUID, SiteToShow) Then
+            UserToShow = NewGUID
+            ShowNewUser()
+        End If
         MyPanel.RenderControl(e.Output)
 
     End Sub

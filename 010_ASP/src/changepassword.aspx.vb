@@ -3,6 +3,9 @@ Partial Public Class user_changepassword
     Implements System.Web.SessionState.IRequiresSessionState
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The page title is the shared prefix followed by the same text shown in PageTitle. The
+        ' title is not kept in view state, so it is set on every request.
+        Me.Page.Title = Resources.PageTitles.TitlePrefix & Resources.Password.ChangePasswordTitleText
         ' The localized strings are set on the first request only. On postbacks they come back
         ' from view state, because they are assigned after tracking has started. With view state
         ' off, a postback would show the English defaults set in __BuildControlChangePassword1.
@@ -29,8 +32,6 @@ Partial Public Class user_changepassword
             ChangePassword1.UserNameLabelText = Resources.Password.UserNameLabelText
             ChangePassword1.UserNameRequiredErrorMessage = Resources.Password.UserNameRequiredErrorMessage
             ChangePassword1.PasswordLabelText = Resources.Password.PasswordLabelText
-            ' The page title is the shared prefix followed by the same text shown in PageTitle.
-            Me.Page.Title = Resources.PageTitles.TitlePrefix & Resources.Password.ChangePasswordTitleText
             PageTitle.Text = Resources.Password.ChangePasswordTitleText
         End If
     End Sub

@@ -29,6 +29,9 @@ Partial Public Class mu_quarantine
         Dim Argument = eventArgument
         Argument = Argument.Substring(Argument.IndexOf(" ") + 1)
         Dim args() As String = Argument.Split(","c)
+        ' Only a message of the grid's own mailbox is released.
+        UpdateGrid()
+        If CType(Grid1.DataSource, System.Data.DataTable).Rows.Find(New Guid(args(0))) Is Nothing Then Exit Sub
         Dim mh As New MailHelper
         mh.ReleaseMessage(New Guid(args(0)))
 
@@ -132,7 +135,7 @@ Partial Public Class mu_quarantine
             scriptString.Append(vbCrLf)
             scriptString.Append("    function releaseMsg(rowId)" & vbCrLf)
             scriptString.Append("    { " & vbCrLf)
-            scriptString.Append("        var doSafeList = document.getElementById('" & Me.chkAddSafeSender.UniqueID & "');" & vbCrLf)
+            scriptString.Append("        var doSafeList = document.getElementById('" & Me.chkAddSafeSender.ClientID & "');" & vbCrLf)
             scriptString.Append("        var gridRow = " & Grid1.ClientObjectId & ".GetRowFromClientId(rowId);" & vbCrLf)
             scriptString.Append("        var senderName = gridRow.GetMember('sender').Value;" & vbCrLf)
             scriptString.Append("        UseCallback(rowId + ',' + doSafeList.checked + ',' + senderName, """");" & vbCrLf)

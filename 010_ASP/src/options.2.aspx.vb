@@ -527,6 +527,7 @@ Partial Public Class admin_options
                 sc.Send(mail)
             Catch ex As Exception
                 Result.Text = ex.Message
+                Return -1
             End Try
         End If
 
@@ -536,10 +537,10 @@ Partial Public Class admin_options
         Dim NoOfMessages As Integer = SendHTMLMail()
 
         If NoOfMessages > 0 Then
-            ' The message count decides which text is shown. The address shown is the signed-in
-            ' name in lower case.
+            ' The message count decides which text is shown; a failed send (-1) keeps its error.
+            ' The address shown is the signed-in name in lower case.
             Result.Text = String.Format(Resources.WebAdmin.NotificationSent, My.User.Name.ToLower)
-        Else
+        ElseIf NoOfMessages = 0 Then
             Result.Text = String.Format(Resources.WebAdmin.NotificationNotSent, My.User.Name.ToLower)
         End If
         Result.Visible = True

@@ -53,6 +53,9 @@ Public Class user_quarantine
     Dim argument As String = eventArgument
     argument = argument.Substring(argument.IndexOf(" ") + 1)
     Dim MySplit() As String = argument.Split(","c)
+    ' Only a message of the grid's own mailbox is released.
+    UpdateGrid()
+    If CType(Grid1.DataSource, System.Data.DataTable).Rows.Find(New Guid(MySplit(0))) Is Nothing Then Exit Sub
     Dim mh As New MailHelper
     mh.ReleaseMessage(New Guid(MySplit(0)))
     If Boolean.Parse(MySplit(1)) Then

@@ -237,7 +237,7 @@ Partial Class user_options
                     Selected.MaxSCL = MaxSCL.Text
                     Selected.EmailEveryNDays = NotificationDays.Text
                     Selected.DeleteDays = DeleteDays.Text
-                    Selected.EmailAddress = My.User.Name
+                    Selected.EmailAddress = thisUser.Email
 
                     Selected.UserID = thisUser.ProviderUserKey
 

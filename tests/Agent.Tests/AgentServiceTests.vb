@@ -101,6 +101,18 @@ Public Class AgentServiceTests
         Assert.Equal("Pop quarantined " & Domain, Quarantined().subject)
         AssertPickedUp({"Pop site safe", "Grüße"})
         Assert.Empty(Directory.GetFiles(Path.Combine(maildir, "new")).Concat(Directory.GetFiles(Path.Combine(maildir, "cur"))))
+        ' a mail whose routing fails (a blocked phrase that is no regular expression) is kept in badmail
+        Dim id As Guid
+        Call New BlackListTableAdapter().addBlackListPhrase(Members(0), "*free*", id)
+        Drop(Path.Combine(maildir, "new"), "someone@other.test", "Pop unroutable")
+        Agent.CheckMail()
+        Dim badmail = Path.Combine(Path.GetDirectoryName(GetType(Agent_Service).Assembly.Location), "badmail")
+        Assert.Contains(Directory.GetFiles(badmail), Function(f) File.ReadAllText(f).Contains("Pop unroutable " & Domain))
+        ' the safe list's wildcard entry lets every sender through
+        Call New WhiteListTableAdapter().addWhiteListSender(Members(0), "*.*", id)
+        Drop(Path.Combine(maildir, "new"), "someone@other.test", "Pop wildcard safe")
+        Agent.CheckMail()
+        AssertPickedUp({"Pop wildcard safe"})
     End Sub
 
 End Class

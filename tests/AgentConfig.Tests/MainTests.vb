@@ -207,6 +207,9 @@ Public Class MainTests
         Assert.Equal("pickup", Setting(AgentFile, "resubPickupDir"))
         Assert.Equal("/tmp/pickup", Setting(SiteFile, "PickupDir"))
         Assert.Equal("/srv/other", Setting(other, "PickupDir"))
+        ' a save that fails is shown
+        Find(Of CheckBox)(f, "chkUpdateAgent").Checked = True
+        Assert.Equal("Error;", Click(f, "btnApply"))
         ' Browse for the web site: its config file
         Dim browser = CType(GetType(AgentConfig.Main).GetProperty("FolderBrowserDialog1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), FolderBrowserDialog)
         browser.SelectedPath = Site

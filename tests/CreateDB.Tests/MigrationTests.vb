@@ -94,14 +94,16 @@ Public Class MigrationTests
     End Sub
 
     <Fact>
-    Public Sub AddressWithoutAtStopsTheRunAtThatUser()
-        Seed("ben")
-        Assert.Throws(Of ArgumentOutOfRangeException)(AddressOf Program.Main)
+    Public Sub AddressWithoutAtBecomesAMemberOfThatName()
+        Dim ben = "ben-" & domain.Split("."c)(0)
+        Seed(ben)
+        Program.Main()
 
-        ' users read before it are members; none after it, and no other row is migrated
-        Assert.NotNull(Membership.GetUser("anna@" & domain))
-        Assert.Null(Membership.GetUser("carl@" & domain))
-        Assert.Equal("", Messages())
+        ' every user and row is migrated, ben under his address as given
+        Assert.Equal("ben bad@x.test ", Rows("SELECT u.UserName, l.address, l.domain FROM BlackList l JOIN aspnet_Users u ON u.UserId = l.userID WHERE u.UserName = @b", ben).Replace(ben, "ben"))
+        Assert.Equal("anna Hi 1; carl Yo 0", Messages())
+        db.Run("DELETE FROM BlackList WHERE userID IN (SELECT UserId FROM aspnet_Users WHERE UserName = @b)", ben)
+        Membership.DeleteUser(ben, True)
     End Sub
 
 End Class

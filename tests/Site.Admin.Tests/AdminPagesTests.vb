@@ -165,6 +165,10 @@ Public Class AdminPagesTests
         Dim before = Directory.GetFiles(queue).Length
         s.Web.PostBack("ctl00$Content$hypTestNotification", "")
         Assert.True(Directory.GetFiles(queue).Length > before)
+        ' without a sender address the mail cannot be sent, and the page says why
+        s.Send(New Dictionary(Of String, String) From {{"EmailFrom", ""}, {"btnSave", "Save"}})
+        Assert.DoesNotContain("notification was sent", s.Web.PostBack("ctl00$Content$hypTestNotification", ""))
+        Assert.Contains("address", s.Web.Html)
     End Sub
 
     <Fact>
@@ -172,6 +176,12 @@ Public Class AdminPagesTests
         Dim s As New AdminSite()
         s.Open("user/MyOptions.aspx?user=" & s.UserId.ToString())
         s.Send(New Dictionary(Of String, String) From {{"FirstName", "Ann"}, {"LastName", "Lee"}, {"btnSave", "Save"}})
+        ' the member's profile keeps the member's own address
+        Using c As New SqlClient.SqlConnection(Configuration.ConfigurationManager.ConnectionStrings("SQLServices").ConnectionString), cmd As New SqlClient.SqlCommand("SELECT PropertyValuesString FROM aspnet_Profile WHERE UserId = @id", c)
+            cmd.Parameters.AddWithValue("@id", s.UserId)
+            c.Open()
+            Assert.Contains(s.User, CStr(cmd.ExecuteScalar()))
+        End Using
         s.Open("admin/exclude.aspx")
         Dim html = s.Send(New Dictionary(Of String, String) From {{"txtEmail", s.User}, {"btnAdd", "Add"}})
         Assert.Contains(s.User & " (Ann Lee)", html)

@@ -13,7 +13,7 @@ Public Class UserAreaTests
     <Fact>
     Public Sub OptionsAreSavedWithinTheSiteLimitsAndTodayShowsItsParts()
         Dim web As New WebSession()
-        SignedIn(web)
+        SignedIn(web, "SettingsAdmins")
         web.Get("user/default.aspx")
         Assert.Contains("MyOptions.aspx", web.Url)
         web.Post(Fields("FirstName", "Ann", "LastName", "Lee", "MaxSCL", "0", "NotificationDays", "2", "DeleteDays", "20", "txtGridItems", "15", "btnSave", "Save"))
@@ -30,6 +30,9 @@ Public Class UserAreaTests
         Assert.Contains("Today for Ann Lee", web.Html)
         Assert.Contains("My Statistics", web.Html)
         Assert.Contains("Viewing the quarantine of", web.Html)
+        ' a settings administrator changes the shared page of all mailboxes
+        web.Post(Fields("__EVENTTARGET", web.FullName("chkModifyShared"), "chkModifyShared", "on"))
+        Assert.Contains("Today for all mailboxes", web.Html)
     End Sub
 
     <Fact>
@@ -134,6 +137,7 @@ Public Class UserAreaTests
         web.Get("user/changepassword.aspx")
         web.Post(Fields("CurrentPassword", "Wrong-pass1", "NewPassword", "N3w-pass!", "ConfirmNewPassword", "N3w-pass!", "ChangePasswordPushButton", "Change Password"))
         Assert.Contains("Password incorrect", web.Html)
+        Assert.Matches("<title>\s*Welrarel SpamCenter :: Change Your Password", web.Html) ' the localized title after a postback too
         web.Post(Fields("CurrentPassword", "Passw0rd!", "NewPassword", "N3w-pass!", "ConfirmNewPassword", "N3w-pass!", "ChangePasswordPushButton", "Change Password"))
         Assert.Contains("Your password has been changed.", web.Html)
         Assert.True(System.Web.Security.Membership.ValidateUser(user, "N3w-pass!"))

@@ -22,6 +22,27 @@ Public Class TextLogTests
         Assert.Contains("first line", File.ReadAllText(Path.Combine(d, "Agent.log")))
     End Sub
 
+    ' app.config declares the listener "log" without initializeData: it logs to its default file.
+    <Fact>
+    Public Sub ListenerDeclaredWithoutInitializeDataLogsToItsDefaultFile()
+        Dim token = Guid.NewGuid().ToString()
+        Trace.WriteLine(token)
+        Dim log = CType(Trace.Listeners("log"), TextLogTraceListener)
+        Using r As New StreamReader(New FileStream(Path.Combine(log.Directory, "Welrarel.log"), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Assert.Contains(token, r.ReadToEnd())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALogFileThatCannotBeOpenedDropsLinesInsteadOfThrowing()
+        Dim d = NewDir()
+        Using other As New FileStream(Path.Combine(d, "Held.log"), FileMode.Create, FileAccess.Write, FileShare.Read) ' as a second instance holds it
+            Dim listener As New TextLogTraceListener("directoryName=" & d & ", filePrefix=Held")
+            Assert.Null(Record.Exception(Sub() listener.WriteLine("dropped")))
+            listener.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FileRotatesIntoNumberedBackupsAndKeepsAtMostMaxNumber()
         Dim d = NewDir()
