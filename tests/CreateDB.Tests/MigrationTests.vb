@@ -100,7 +100,7 @@ Public Class MigrationTests
         Program.Main()
 
         ' every user and row is migrated, ben under his address as given
-        Assert.Equal("ben bad@x.test ", Rows("SELECT u.UserName, l.address, l.domain FROM BlackList l JOIN aspnet_Users u ON u.UserId = l.userID WHERE u.UserName = @b", ben).Replace(ben, "ben"))
+        Assert.Equal(ben & " bad@x.test ", Rows("SELECT u.UserName, l.address, l.domain FROM BlackList l JOIN aspnet_Users u ON u.UserId = l.userID WHERE u.UserName = @b", ben))
         Assert.Equal("anna Hi 1; carl Yo 0", Messages())
         db.Run("DELETE FROM BlackList WHERE userID IN (SELECT UserId FROM aspnet_Users WHERE UserName = @b)", ben)
         Membership.DeleteUser(ben, True)
